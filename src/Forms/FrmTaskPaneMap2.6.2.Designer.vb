@@ -1,0 +1,6 @@
+Namespace Forms
+Partial Class FrmTaskPaneMap2
+    Inherits System.Windows.Forms.Form
+
+End Class
+End Namespace
