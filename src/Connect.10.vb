@@ -4,7 +4,7 @@ Imports Microsoft.VisualBasic.FileIO
 Partial Public Class Connect
     Implements Extensibility.IDTExtensibility2
 
-    Public Shared Sub cMapTaskEffortDays_Click()
+    Public Shared Sub cMapTaskEffortDays_Click() Handles cmd_MapTaskEffortDays.Click
         ' ActiveDocument is read directly here, with no check for an open document or a non-empty
         ' selection.
         For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
@@ -52,7 +52,7 @@ Partial Public Class Connect
     ''' empty selection, pEnabled is never assigned and keeps whatever value the caller passed in.
     ''' pChecked is never set.
     ''' </summary>
-    Public Sub ccmd_MapTaskEffortWeeks_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub ccmd_MapTaskEffortWeeks_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTaskEffortWeeks.UpdateState
         Dim flgQuickCheck As Boolean = True
         If OMapMm.Application.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
@@ -78,7 +78,7 @@ Partial Public Class Connect
     ''' This mirrors the days command with the "#TEwks" tag. The searched tag and the tag in the new
     ''' name must stay identical.
     ''' </summary>
-    Public Shared Sub cmd_MapTaskEffortWeeks_Click()
+    Public Shared Sub cmd_MapTaskEffortWeeks_Click() Handles cmd_MapTaskEffortWeeks.Click
         For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
             If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 If oItem.Task.HasEffort = True Then
@@ -110,7 +110,7 @@ Partial Public Class Connect
     ''' Same rule as the weeks state: enabled when any selected topic has effort above zero, and
     ''' left unchanged with no document or no selection.
     ''' </summary>
-    Public Sub cMapTaskEffortMonths_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTaskEffortMonths_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTaskEffortMonths.UpdateState
         Dim flgQuickCheck As Boolean = True
 
         If OMapMm.Application.Documents.Count > 0 Then
@@ -132,7 +132,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' This is the months counterpart; both occurrences of "#TEmths" must stay identical.
     ''' </summary>
-    Public Shared Sub cMapTaskEffortMonths_Click()
+    Public Shared Sub cMapTaskEffortMonths_Click() Handles cmd_MapTaskEffortMonths.Click
         For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
             If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 If oItem.Task.HasEffort = True Then
@@ -164,7 +164,7 @@ Partial Public Class Connect
     ''' Enables the command only when every selected item is a topic, so a single other object
     ''' disables it. pEnabled is left unchanged when no document is open or nothing is selected.
     ''' </summary>
-    Public Sub cMapNumberOfSubTopics_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapNumberOfSubTopics_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapNumberOfSubTopics.UpdateState
         Dim flgQuickCheck As Boolean = True
 
         If OMapMm.Application.Documents.Count > 0 Then
@@ -189,7 +189,7 @@ Partial Public Class Connect
     ''' Unlike the effort commands, this adds the property to every selected topic, with or without
     ''' effort.
     ''' </summary>
-    Public Shared Sub cMapNumberOfSubTopics_Click()
+    Public Shared Sub cMapNumberOfSubTopics_Click() Handles cmd_MapNumberOfSubTopics.Click
 		For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
             If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -220,7 +220,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Same topic-only enabling rule as the sub-topic count.
     ''' </summary>
-    Public Sub cMapNumberOfDescendants_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapNumberOfDescendants_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapNumberOfDescendants.UpdateState
         Dim flgQuickCheck As Boolean = True
 
         If OMapMm.Application.Documents.Count > 0 Then
@@ -239,7 +239,7 @@ Partial Public Class Connect
             End If
         End If
     End Sub
-    Public Shared Sub cMapNumberOfDescendants_Click()
+    Public Shared Sub cMapNumberOfDescendants_Click() Handles cmd_MapNumberOfDescendants.Click
 		For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
             If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -272,7 +272,7 @@ Partial Public Class Connect
     ''' Same topic-only enabling rule; pEnabled keeps its incoming value with no document or no
     ''' selection.
     ''' </summary>
-    Public Sub cMapTopiclevel_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTopiclevel_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTopiclevel.UpdateState
         Dim flgQuickCheck As Boolean = True
         If OMapMm.Application.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
@@ -291,7 +291,7 @@ Partial Public Class Connect
             End If
         End If
     End Sub
-    Public Shared Sub cMapTopicLevel_Click()
+    Public Shared Sub cMapTopicLevel_Click() Handles cmd_MapTopiclevel.Click
 		For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
             If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -321,7 +321,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Same topic-only enabling rule as the other non-effort commands.
     ''' </summary>
-    Public Sub cmd_MapRevisionNumber_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_MapRevisionNumber_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapRevisionNumber.UpdateState
         Dim flgQuickCheck As Boolean = True
 
         If OMapMm.Application.Documents.Count > 0 Then
@@ -340,7 +340,7 @@ Partial Public Class Connect
             End If
         End If
     End Sub
-    Public Shared Sub cmd_MapRevisionNumber_Click()
+    Public Shared Sub cmd_MapRevisionNumber_Click() Handles cmd_MapRevisionNumber.Click
         For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
             If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -369,7 +369,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Same topic-only enabling rule; pChecked is never set.
     ''' </summary>
-    Public Sub cmd_TopicChangeDateAndTime_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_TopicChangeDateAndTime_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_TopicChangeDateAndTime.UpdateState
         Dim flgQuickCheck As Boolean = True
 
         If OMapMm.Application.Documents.Count > 0 Then
@@ -388,7 +388,7 @@ Partial Public Class Connect
             End If
         End If
     End Sub
-	Public Shared Sub cmd_TopicChangeDateAndTime_Click()
+	Public Shared Sub cmd_TopicChangeDateAndTime_Click() Handles cmd_TopicChangeDateAndTime.Click
 		For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
 			If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
 				If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -418,7 +418,7 @@ Partial Public Class Connect
 	''' Same topic-only enabling rule; pEnabled keeps its incoming value when no document is open or
 	''' nothing is selected.
 	''' </summary>
-	Public Sub cmd_MindManagerUserName_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+	Public Shared Sub cmd_MindManagerUserName_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MindManagerUserName.UpdateState
         Dim flgQuickCheck As Boolean = True
 
         If OMapMm.Application.Documents.Count > 0 Then

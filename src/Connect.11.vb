@@ -20,7 +20,7 @@ Partial Public Class Connect
     ''' whose data container is of another kind are left unchanged, and each one is reported in its
     ''' own message box.
     ''' </summary>
-    Public Shared Sub cmd_MindManagerUserName_Click()
+    Public Shared Sub cmd_MindManagerUserName_Click() Handles cmd_MindManagerUserName.Click
         Dim oTopicItem As Mindjet.MindManager.Interop.Topic
         Dim bCustPropItemExists As Boolean
 
@@ -75,7 +75,7 @@ Partial Public Class Connect
     ''' every selected item is a topic. When the count is zero or the selection is empty, pEnabled
     ''' keeps the value the caller passed in. pChecked is never written.
     ''' </summary>
-    Public Sub cmd_MindManagerUseremail_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_MindManagerUseremail_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MindManagerUserEmail.UpdateState
         Dim bDisable As Boolean = True
 
         ' Checked before ActiveDocument is read, so the selection is never touched when the count
@@ -102,7 +102,7 @@ Partial Public Class Connect
     ''' Same steps as the #MUN command, using the #MUE tag. The duplicate scan looks only for
     ''' "#MUE", so a #MUN field on the same topic does not block this one.
     ''' </summary>
-    Public Shared Sub cmd_MindManagerUseremail_Click()
+    Public Shared Sub cmd_MindManagerUseremail_Click() Handles cmd_MindManagerUserEmail.Click
         Dim oTopicItem As Mindjet.MindManager.Interop.Topic
         Dim bCustPropItemExists As Boolean
 
@@ -142,7 +142,7 @@ Partial Public Class Connect
     ''' Same enable rule as the #MUE command. The Click handler below relies on it only for the menu
     ''' state; it checks each item's Type again itself.
     ''' </summary>
-    Public Sub cmd_MapCreatedBy_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_MapCreatedBy_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapCreatedBy.UpdateState
         Dim bDisable As Boolean = True
 
         If OMapMm(False).Count > 0 Then
@@ -164,7 +164,7 @@ Partial Public Class Connect
     ''' m_Main.AddMindManagerCreatedBy for that topic. A topic that already carries a #MCB field
     ''' gets neither the field nor the call.
     ''' </summary>
-    Public Shared Sub cmd_MapCreatedBy_Click()
+    Public Shared Sub cmd_MapCreatedBy_Click() Handles cmd_MapCreatedBy.Click
 
         'Declare and/or initialize variables
         Dim oTopicItem As Mindjet.MindManager.Interop.Topic
@@ -213,7 +213,7 @@ Partial Public Class Connect
     '# Created by email = #MCE
     '##########################
 #Region "Created by email= #MCE"
-    Public Sub cmd_MapCreatedEmail_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_MapCreatedEmail_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapCreatedEmail.UpdateState
         Dim bDisable As Boolean = True
 
         If OMapMm(False).Count > 0 Then
@@ -234,7 +234,7 @@ Partial Public Class Connect
     ''' Same steps as the #MCB command, using the #MCE tag and m_Main.AddMindManagerCreatedByEmail.
     ''' The call happens only on a topic that just received the field.
     ''' </summary>
-    Public Shared Sub cmd_MapCreatedEmail_Click()
+    Public Shared Sub cmd_MapCreatedEmail_Click() Handles cmd_MapCreatedEmail.Click
 
         'Declare and/or initialize variables
         Dim oTopicItem As Mindjet.MindManager.Interop.Topic
@@ -284,7 +284,7 @@ Partial Public Class Connect
     '##########################
 #Region "Map Created Time/Date= #MCT"
 
-    Public Sub cmd_MapCreatedTime_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_MapCreatedTime_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapCreatedTime.UpdateState
         Dim bDisable As Boolean = True
 
         If OMapMm(False).Count > 0 Then
@@ -308,7 +308,7 @@ Partial Public Class Connect
     ''' fixed when the field is added, so a change here reaches only topics that get the field
     ''' afterwards.
     ''' </summary>
-    Public Shared Sub cmd_MapCreatedTime_Click()
+    Public Shared Sub cmd_MapCreatedTime_Click() Handles cmd_MapCreatedTime.Click
 
         Dim oTopicItem As Topic
         Dim oCustPropertyItem As CustomProperty
@@ -351,7 +351,7 @@ Partial Public Class Connect
     '# Map Modified Time/Date = #MMT
     '##########################
 #Region "Map Modified Time/Date  = #MMT"
-    Public Sub cmd_MapModifedTime_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_MapModifedTime_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapModifedTime.UpdateState
         Dim bDisable As Boolean = True
 
         If OMapMm(False).Count > 0 Then
@@ -371,7 +371,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Same shape as the #MCT command, using the #MMT tag and a date-and-time field.
     ''' </summary>
-    Public Shared Sub cmd_MapModifedTime_Click()
+    Public Shared Sub cmd_MapModifedTime_Click() Handles cmd_MapModifedTime.Click
 
         Dim oTopicItem As Topic
         Dim oCustPropertyItem As CustomProperty
@@ -412,7 +412,7 @@ Partial Public Class Connect
     '# Map File Size = #MFS
     '##########################
 #Region "Map File Size = #MFS"
-    Public Sub cmd_MapFileSize_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_MapFileSize_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapFileSize.UpdateState
         Dim bDisable As Boolean = True
 
         If OMapMm(False).Count > 0 Then
@@ -433,7 +433,7 @@ Partial Public Class Connect
     ''' Same shape as the #MCT command, using the #MFS tag. This field uses the integer format
     ''' rather than text.
     ''' </summary>
-    Public Shared Sub cmd_MapFileSize_Click()
+    Public Shared Sub cmd_MapFileSize_Click() Handles cmd_MapFileSize.Click
 
         Dim oTopicItem As Topic
         Dim oCustPropertyItem As CustomProperty
@@ -472,7 +472,7 @@ Partial Public Class Connect
     '# Map Author Name = #MAN
     '##########################
 #Region "Map Author Name = #MAN"
-    Public Sub cmd_MapAuthorName_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_MapAuthorName_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapAuthorName.UpdateState
         Dim bDisable As Boolean = True
 
         If OMapMm(False).Count > 0 Then
@@ -491,7 +491,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Same shape as the #MCT command, using the #MAN tag and a text field.
     ''' </summary>
-    Public Shared Sub cmd_MapAuthorName_Click()
+    Public Shared Sub cmd_MapAuthorName_Click() Handles cmd_MapAuthorName.Click
 
         Dim oTopicItem As Topic
         Dim oCustPropertyItem As CustomProperty
@@ -536,7 +536,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Same enable rule as the other commands: enabled only when every selected item is a topic.
     ''' </summary>
-    Public Sub cmd_MapCompanyName_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_MapCompanyName_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapCompanyName.UpdateState
         Dim bDisable As Boolean = True
 
         If OMapMm(False).Count > 0 Then

@@ -28,7 +28,7 @@ Partial Public Class Connect
     ''' topic. A topic is skipped if any existing property name contains "#MCN", so repeated clicks
     ''' do not add a second one. Each new property gets a fresh GUID as its key.
     ''' </summary>
-    Public Shared Sub cmd_MapCompanyName_Click()
+    Public Shared Sub cmd_MapCompanyName_Click() Handles cmd_MapCompanyName.Click
 
         ' Adds custom property values for company name to the Extended Properties dialog in MindManager.
 
@@ -73,7 +73,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' The command is always enabled, and its check mark mirrors the saved setting.
     ''' </summary>
-    Public Sub cMapExtendedPropertiesReadOnly_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Sub cMapExtendedPropertiesReadOnly_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapExtendedPropertiesReadOnly.UpdateState
 
         pEnabled = True
         If My.Settings.SettExtendedPropertiesReadOnly Then
@@ -89,7 +89,7 @@ Partial Public Class Connect
     ''' calling m_Main.UpdateExtendedProperties. Set_16.png and Not_Set_16.png must exist under
     ''' Images in str_MapAppPath.
     ''' </summary>
-    Public Sub cMapExtendedPropertiesReadOnly_Click()
+    Public Sub cMapExtendedPropertiesReadOnly_Click() Handles cmd_MapExtendedPropertiesReadOnly.Click
 
         If My.Settings.SettExtendedPropertiesReadOnly = False Then
 
@@ -113,7 +113,7 @@ Partial Public Class Connect
     ''' Same rule as cMapExtendedPropertiesReadOnly_UpdateState, applied to
     ''' SettAutoRemoveExtendedProperties.
     ''' </summary>
-    Public Sub cMapAutoRemoveExtendedProperties_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Sub cMapAutoRemoveExtendedProperties_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapAutoRemoveExtendedProperties.UpdateState
 
         pEnabled = True
         If My.Settings.SettAutoRemoveExtendedProperties Then
@@ -128,7 +128,7 @@ Partial Public Class Connect
     ''' Same toggle as cMapExtendedPropertiesReadOnly_Click, applied to
     ''' SettAutoRemoveExtendedProperties.
     ''' </summary>
-    Public Sub cMapAutoRemoveExtendedProperties_Click()
+    Public Sub cMapAutoRemoveExtendedProperties_Click() Handles cmd_MapAutoRemoveExtendedProperties.Click
 
         If My.Settings.SettAutoRemoveExtendedProperties = False Then
 
@@ -691,7 +691,7 @@ Partial Public Class Connect
     ''' is shorter than 3.773584905660377. Any other selection, including an empty one, applies
     ''' settFixedTopicWidthDefaultWidth to every selected topic.
     ''' </summary>
-    Public Shared Sub cMapTopicLengthMain_Click()
+    Public Shared Sub cMapTopicLengthMain_Click() Handles cmd_MapTopicLengthMain.Click
 
         Dim customWidth As Boolean = True
         Dim hasImage As Boolean = False
@@ -788,7 +788,7 @@ Partial Public Class Connect
     ''' Same steps as the default-width branch of cMapTopicLengthMain_Click, with the width fixed at
     ''' 50. The 75 to 150 handlers below differ only in that number.
     ''' </summary>
-    Public Shared Sub _cMapTopicLength50_Click()
+    Public Shared Sub _cMapTopicLength50_Click() Handles cmd_MapTopicLength50.Click
         Dim tM As Single = My.Settings.settFixedTopicWidthTopMargin
         Dim bM As Single = My.Settings.settFixedTopicWidthBottomMargin
         Dim wM As Boolean = False
@@ -814,7 +814,7 @@ Partial Public Class Connect
         Next
     End Sub
 
-    Public Shared Sub _cMapTopicLength75_Click()
+    Public Shared Sub _cMapTopicLength75_Click() Handles cmd_MapTopicLength75.Click
         Dim tM As Single = My.Settings.settFixedTopicWidthTopMargin
         Dim bM As Single = My.Settings.settFixedTopicWidthBottomMargin
         Dim wM As Boolean = False
@@ -842,7 +842,7 @@ Partial Public Class Connect
 
     End Sub
 
-    Public Shared Sub _cMapTopicLength100_Click()
+    Public Shared Sub _cMapTopicLength100_Click() Handles cmd_MapTopicLength100.Click
         Dim tM As Single = My.Settings.settFixedTopicWidthTopMargin
         Dim bM As Single = My.Settings.settFixedTopicWidthBottomMargin
         Dim wM As Boolean = False
@@ -868,7 +868,7 @@ Partial Public Class Connect
         Next
     End Sub
 
-    Public Shared Sub _cMapTopicLength125_Click()
+    Public Shared Sub _cMapTopicLength125_Click() Handles cmd_MapTopicLength125.Click
         Dim tM As Single = My.Settings.settFixedTopicWidthTopMargin
         Dim bM As Single = My.Settings.settFixedTopicWidthBottomMargin
         Dim wM As Boolean = False
@@ -895,7 +895,7 @@ Partial Public Class Connect
 
     End Sub
 
-    Public Shared Sub _cMapTopicLength150_Click()
+    Public Shared Sub _cMapTopicLength150_Click() Handles cmd_MapTopicLength150.Click
         Dim tM As Single = My.Settings.settFixedTopicWidthTopMargin
         Dim bM As Single = My.Settings.settFixedTopicWidthBottomMargin
         Dim wM As Boolean = False

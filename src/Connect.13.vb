@@ -25,7 +25,7 @@ Partial Public Class Connect
     ''' routines differ only in the width passed to CMapTopicLengthApply, so a change to one needs
     ''' the same change in all nine.
     ''' </summary>
-    Public Shared Sub _cMapTopicLength175_Click()
+    Public Shared Sub _cMapTopicLength175_Click() Handles cmd_MapTopicLength175.Click
         'Top and Bottom margin adjust - default to user settings
         'Get user settings in case of repeat loop and variable reset
         Dim fTopMargin As Single = My.Settings.settFixedTopicWidthTopMargin
@@ -67,7 +67,7 @@ Partial Public Class Connect
         Next
     End Sub
 
-    Public Shared Sub _cMapTopicLength200_Click()
+    Public Shared Sub _cMapTopicLength200_Click() Handles cmd_MapTopicLength200.Click
         'Top and Bottom margin adjust - default to user settings
         'Get user settings in case of repeat loop and variable reset
         Dim fTopMargin As Single = My.Settings.settFixedTopicWidthTopMargin
@@ -99,7 +99,7 @@ Partial Public Class Connect
         Next
     End Sub
 
-    Public Shared Sub _cMapTopicLength225_Click()
+    Public Shared Sub _cMapTopicLength225_Click() Handles cmd_MapTopicLength225.Click
         'Top and Bottom margin adjust - default to user settings
         'Get user settings in case of repeat loop and variable reset
         Dim fTopMargin As Single = My.Settings.settFixedTopicWidthTopMargin
@@ -131,7 +131,7 @@ Partial Public Class Connect
         Next
     End Sub
 
-    Public Shared Sub _cMapTopicLength250_Click()
+    Public Shared Sub _cMapTopicLength250_Click() Handles cmd_MapTopicLength250.Click
         'Top and Bottom margin adjust - default to user settings
         'Get user settings in case of repeat loop and variable reset
         Dim fTopMargin As Single = My.Settings.settFixedTopicWidthTopMargin
@@ -163,7 +163,7 @@ Partial Public Class Connect
         Next
     End Sub
 
-    Public Shared Sub _cMapTopicLength275_Click()
+    Public Shared Sub _cMapTopicLength275_Click() Handles cmd_MapTopicLength275.Click
         'Top and Bottom margin adjust - default to user settings
         'Get user settings in case of repeat loop and variable reset
         Dim fTopMargin As Single = My.Settings.settFixedTopicWidthTopMargin
@@ -195,7 +195,7 @@ Partial Public Class Connect
         Next
     End Sub
 
-    Public Shared Sub _cMapTopicLength300_Click()
+    Public Shared Sub _cMapTopicLength300_Click() Handles cmd_MapTopicLength300.Click
         'Top and Bottom margin adjust - default to user settings
         'Get user settings in case of repeat loop and variable reset
         Dim fTopMargin As Single = My.Settings.settFixedTopicWidthTopMargin
@@ -227,7 +227,7 @@ Partial Public Class Connect
         Next
     End Sub
 
-    Public Shared Sub _cMapTopicLength325_Click()
+    Public Shared Sub _cMapTopicLength325_Click() Handles cmd_MapTopicLength325.Click
         'Top and Bottom margin adjust - default to user settings
         'Get user settings in case of repeat loop and variable reset
         Dim fTopMargin As Single = My.Settings.settFixedTopicWidthTopMargin
@@ -259,7 +259,7 @@ Partial Public Class Connect
         Next
     End Sub
 
-    Public Shared Sub _cMapTopicLength350_Click()
+    Public Shared Sub _cMapTopicLength350_Click() Handles cmd_MapTopicLength350.Click
         'Top and Bottom margin adjust - default to user settings
         'Get user settings in case of repeat loop and variable reset
         Dim fTopMargin As Single = My.Settings.settFixedTopicWidthTopMargin
@@ -291,7 +291,7 @@ Partial Public Class Connect
         Next
     End Sub
 
-    Public Shared Sub _cMapTopicLength375_Click()
+    Public Shared Sub _cMapTopicLength375_Click() Handles cmd_MapTopicLength375.Click
         'Top and Bottom margin adjust - default to user settings
         'Get user settings in case of repeat loop and variable reset
         Dim fTopMargin As Single = My.Settings.settFixedTopicWidthTopMargin
@@ -323,7 +323,7 @@ Partial Public Class Connect
         Next
     End Sub
 
-    Public Shared Sub _cMapTopicLength400_Click()
+    Public Shared Sub _cMapTopicLength400_Click() Handles cmd_MapTopicLength400.Click
         'Top and Bottom margin adjust - default to user settings
         'Get user settings in case of repeat loop and variable reset
         Dim fTopMargin As Single = My.Settings.settFixedTopicWidthTopMargin
@@ -362,7 +362,7 @@ Partial Public Class Connect
     ''' When the feature is off in settings, the button is hidden and pEnabled is not touched. With
     ''' no document or an empty selection, pEnabled also keeps whatever value it had.
     ''' </summary>
-    Public Shared Sub cMapTopicLengths_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTopicLengths_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTopicLengthMain.UpdateState, cmd_MapTopicLength50.UpdateState, cmd_MapTopicLength75.UpdateState, cmd_MapTopicLength100.UpdateState, cmd_MapTopicLength125.UpdateState, cmd_MapTopicLength150.UpdateState, cmd_MapTopicLength175.UpdateState, cmd_MapTopicLength200.UpdateState, cmd_MapTopicLength225.UpdateState, cmd_MapTopicLength250.UpdateState, cmd_MapTopicLength275.UpdateState, cmd_MapTopicLength300.UpdateState, cmd_MapTopicLength325.UpdateState, cmd_MapTopicLength350.UpdateState, cmd_MapTopicLength375.UpdateState, cmd_MapTopicLength400.UpdateState
         Try
             If My.Settings.FixedWidthTopicEnabled = True Then
                 cmd_MapTopicLengthMain.VisibleInRibbon = True
@@ -395,7 +395,7 @@ Partial Public Class Connect
     ''' Every selected item is used as a Topic here. The update state below checks only the primary
     ''' object's type and image.
     ''' </summary>
-    Public Shared Sub cMapDeleteFixedTopicWidthImage_Click()
+    Public Shared Sub cMapDeleteFixedTopicWidthImage_Click() Handles cmd_MapDeleteFixedTopicWidthImage.Click
         Dim sel As Selection
         sel = OMapMm.ActiveDocument.Selection
         Dim oTopic As Topic
@@ -412,7 +412,7 @@ Partial Public Class Connect
     ''' Every path sets pEnabled. It is true only for an open document whose primary selected object
     ''' is a topic that has an image.
     ''' </summary>
-    Public Shared Sub cMapDeleteFixedTopicWidthImage_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapDeleteFixedTopicWidthImage_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapDeleteFixedTopicWidthImage.UpdateState
         If OMapMm.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection IsNot Nothing Then
                 If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
@@ -438,7 +438,7 @@ Partial Public Class Connect
     ''' One button does two jobs. If a home topic is stored, it opens that map and selects the
     ''' topic. If not, it stores the current topic, the same way cMapHomeTopicSet_Click does.
     ''' </summary>
-    Public Shared Sub cMapHomeTopicMain_Click()
+    Public Shared Sub cMapHomeTopicMain_Click() Handles cmd_MapHomeTopicMain.Click
         Dim bTopicExists = True
         Dim oTopic As MindManager.Interop.Topic
 
@@ -505,7 +505,7 @@ Partial Public Class Connect
     ''' Unlike its neighbours this routine is an instance method. With no document or an empty
     ''' selection, pEnabled is left unchanged.
     ''' </summary>
-    Public Sub cMapHomeTopicSet_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapHomeTopicSet_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapHomeTopicSet.UpdateState
         pChecked = False
         If OMapMm.Documents.Count > 0 And OMapMm.ActiveDocument IsNot Nothing Then
             With OMapMm.ActiveDocument
@@ -524,7 +524,7 @@ Partial Public Class Connect
     ''' This is the same logic as the False branch of cMapHomeTopicMain_Click, so keep the two in
     ''' step.
     ''' </summary>
-    Public Shared Sub cMapHomeTopicSet_Click()
+    Public Shared Sub cMapHomeTopicSet_Click() Handles cmd_MapHomeTopicSet.Click
         If OMapMm.AllDocuments.Count > 0 Then
             With OMapMm.ActiveDocument
                 If .Path.Length >= 3 Then
@@ -552,7 +552,7 @@ Partial Public Class Connect
         End If
     End Sub
 
-    Public Shared Sub c_HomeTopic_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub c_HomeTopic_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapHomeTopicMain.UpdateState
         If My.Settings.HomeTopicEnabled = True Then
             cmd_MapHomeTopicMain.VisibleInRibbon = True
             ' A cleared home topic has an empty map name, so the default help text is shown
@@ -594,7 +594,7 @@ Partial Public Class Connect
     ''' All five home settings are reset together. With settTopicHomeSet False, the next main click
     ''' stores a new home topic instead of navigating.
     ''' </summary>
-    Public Shared Sub cMapHomeTopicClear_Click()
+    Public Shared Sub cMapHomeTopicClear_Click() Handles cmd_MapHomeTopicClear.Click
         My.Settings.settTopicHomeSet = False
         My.Settings.settTopicHomeMapPath = ""
         My.Settings.settTopicHomeTopicGUID = ""
@@ -607,7 +607,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' The clear command is enabled only while a home topic is stored.
     ''' </summary>
-    Public Sub cMapHomeTopicClear_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapHomeTopicClear_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapHomeTopicClear.UpdateState
         If My.Settings.settTopicHomeSet Then
             pChecked = True
             pEnabled = True
@@ -625,7 +625,7 @@ Partial Public Class Connect
     ''' remove the hyperlinks. The first web link or missing file stops the whole run. Attachments
     ''' already added to earlier topics stay in place.
     ''' </summary>
-    Public Shared Sub cMapHyperlinksToAttachments_Click()
+    Public Shared Sub cMapHyperlinksToAttachments_Click() Handles cmd_MapHyperlinksToAttachments.Click
 
         Dim oDoc As MindManager.Interop.Document
         Dim oTopic As MindManager.Interop.Topic
@@ -711,7 +711,7 @@ Partial Public Class Connect
     ''' The command is enabled only when the primary selected topic has a hyperlink. The hyperlinks
     ''' of other selected topics are not checked here.
     ''' </summary>
-    Public Shared Sub cMapHyperlinksToAttachments_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapHyperlinksToAttachments_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapHyperlinksToAttachments.UpdateState
         If My.Settings.Link2AttachmentEnabled Then
             cmd_MapHyperlinksToAttachments.VisibleInRibbon = True
             pChecked = False

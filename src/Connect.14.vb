@@ -8,7 +8,7 @@ Partial Public Class Connect
 
 #Region "Macro - Images Export - Folder"
 
-    Public Shared Sub cMapImageExport_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapImageExport_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapImageExport.UpdateState
 
         If My.Settings.SettImageExportEnabled = True Then
             cmd_MapImageExport.VisibleInRibbon = True
@@ -29,7 +29,7 @@ Partial Public Class Connect
         End If
     End Sub
 
-    Public Shared Sub cMapImageExport_Click()
+    Public Shared Sub cMapImageExport_Click() Handles cmd_MapImageExport.Click
 
         Try
 
@@ -74,11 +74,11 @@ Partial Public Class Connect
 
 #Region "Macro - Image Export - MS Word"
 
-    Sub cMapImageExportWord_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Shared Sub cMapImageExportWord_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapImageExportWord.UpdateState
         pEnabled = True
     End Sub
 
-    Public Shared Sub cMapImageExportWord_Click()
+    Public Shared Sub cMapImageExportWord_Click() Handles cmd_MapImageExportWord.Click
 
         If OMapMm.AllDocuments.Count > 0 Then
             If OMapMm.ActiveDocument.Slides.Count <= 0 Then
@@ -99,11 +99,11 @@ Partial Public Class Connect
 
 #Region "Macro - Image Export - MS PowerPoint"
 
-    Sub cmapImageExportPowerPoint_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Shared Sub cmapImageExportPowerPoint_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapImageExportPowerPoint.UpdateState
         pEnabled = True
     End Sub
 
-    Public Shared Sub cmapImageExportPowerPoint_Click()
+    Public Shared Sub cmapImageExportPowerPoint_Click() Handles cmd_MapImageExportPowerPoint.Click
 
         If OMapMm.AllDocuments.Count > 0 Then
             If OMapMm.ActiveDocument.Slides.Count <= 0 Then
@@ -301,11 +301,72 @@ Partial Public Class Connect
 
     End Sub
 
+    Public Shared Sub ImageExportIntoWord()
+
+        Dim WdDirectory As New System.IO.DirectoryInfo(str_ImageExportPath)
+
+        If MsgBox("Do you wish to export to an existing Word template?" & vbNewLine & vbNewLine & "Click Yes to select a template or No to export to the default template.", MsgBoxStyle.YesNo, "Image Export to Template") = MsgBoxResult.Yes Then
+            Dim OFD As OpenFileDialog = New OpenFileDialog
+            OFD.Title = "Select Word Template"
+            OFD.Filter = "Word Templates|*.dot;*.dotx"
+            If OFD.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                str_MsWordTemplate = OFD.FileName
+            Else
+                str_MsWordTemplate = ""
+                Exit Sub
+            End If
+        Else
+            str_MsWordTemplate = ""
+        End If
+
+        Dim officeAppWord As Microsoft.Office.Interop.Word.Application = New Microsoft.Office.Interop.Word.Application()
+        officeAppWord.Visible = True
+
+        Dim WordDocument As Microsoft.Office.Interop.Word.Document
+        If str_MsWordTemplate.Length > 0 Then
+            If File.Exists(str_MsWordTemplate) Then
+                WordDocument = officeAppWord.Documents.Add(str_MsWordTemplate)
+            Else
+                MsgBox("Image Export could not find the specified template!" & vbNewLine & vbNewLine & "The default template will be used.", MsgBoxStyle.Critical, "Image Export - Template Not Found")
+                WordDocument = officeAppWord.Documents.Add()
+            End If
+        Else
+            WordDocument = officeAppWord.Documents.Add()
+        End If
+
+        Try
+            System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
+            For int_IndexWd As Integer = 0 To ArrSlideExport.GetUpperBound(0) Step 1
+                ' Each slide is its caption paragraph followed by its picture, at the end of the document.
+                WordDocument.Content.InsertAfter(ArrSlideExport(int_IndexWd, 0))
+                WordDocument.Content.InsertParagraphAfter()
+
+                Dim WordImage As Microsoft.Office.Interop.Word.InlineShape = WordDocument.InlineShapes.AddPicture(ArrSlideExport(int_IndexWd, 1), False, True)
+                ' As in the PowerPoint export, pictures taller than 70% of the page are halved once.
+                If WordImage.Height > ((WordDocument.PageSetup.PageHeight / 100) * 70) Then
+                    WordImage.Height = WordImage.Height / 2
+                    WordImage.Width = WordImage.Width / 2
+                End If
+            Next
+            System.Windows.Forms.Cursor.Current = Cursors.Default
+        Catch ex As Exception
+            MsgBox(ex.ToString)
+        End Try
+
+        ' The pictures are embedded (SaveWithDocument), so the exported images can go.
+        For Each WdFile As FileInfo In WdDirectory.GetFiles
+            WdFile.Delete()
+        Next
+
+        officeAppWord.Activate()
+
+    End Sub
+
 #End Region
 
 #Region "Macro - Left Map"
 
-    Public Shared Sub cMapLeftMap_Click()
+    Public Shared Sub cMapLeftMap_Click() Handles cmd_MapLeftMap.Click
 
         Dim blnNoMap As Boolean = True
 
@@ -421,7 +482,7 @@ Partial Public Class Connect
         End If
     End Sub
 
-    Public Shared Sub cMapLeftMap_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapLeftMap_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapLeftMap.UpdateState
 
         If My.Settings.LeftAlignedMapEnabled = True Then
             cmd_MapLeftMap.VisibleInRibbon = True
@@ -441,7 +502,7 @@ Partial Public Class Connect
 
 #Region "Macro - Topic Text Lock"
 
-    Public Shared Sub cMapTopicLock_Click()
+    Public Shared Sub cMapTopicLock_Click() Handles cmd_MapTopicLock.Click
 
         If OMapMm.AllDocuments.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
@@ -487,7 +548,7 @@ Partial Public Class Connect
         End If
     End Sub
 
-    Public Shared Sub cMapTopicLock_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTopicLock_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTopicLock.UpdateState
 
         Try
             If My.Settings.TopicLockEnabled = True Then
@@ -517,27 +578,27 @@ Partial Public Class Connect
 
 #Region "Macro - Biggerplate"
 
-    Public Shared Sub _cmdBiggerplateWeb_Click()
+    Public Shared Sub _cmdBiggerplateWeb_Click() Handles cmd_BiggerplateWeb.Click
         OpenBpLink("http://www.biggerplate.com")
     End Sub
 
-    Public Shared Sub _cmdBiggerplateBusMaps_Click()
+    Public Shared Sub _cmdBiggerplateBusMaps_Click() Handles cmd_BiggerplateBusMaps.Click
         OpenBpLink("http://www.biggerplate.com/business-mindmaps")
     End Sub
 
-    Public Shared Sub _cmdBiggerplateEduMaps_Click()
+    Public Shared Sub _cmdBiggerplateEduMaps_Click() Handles cmd_BiggerplateEduMaps.Click
         OpenBpLink("http://www.biggerplate.com/education-mindmaps")
     End Sub
 
-    Public Shared Sub _cmdBiggerplateTwitter_Click()
+    Public Shared Sub _cmdBiggerplateTwitter_Click() Handles cmd_BiggerplateTwitter.Click
         OpenBpLink("https://twitter.com/Biggerplate")
     End Sub
 
-    Public Shared Sub _cmdBiggerplateFacebook_Click()
+    Public Shared Sub _cmdBiggerplateFacebook_Click() Handles cmd_BiggerplateFacebook.Click
         OpenBpLink("http://facebook.com/biggerplate")
     End Sub
 
-    Public Shared Sub _cmdBiggerplateUpload_Click()
+    Public Shared Sub _cmdBiggerplateUpload_Click() Handles cmd_BiggerplateUpload.Click
 
         Try
 
@@ -567,7 +628,7 @@ Partial Public Class Connect
                 ' shown.
                 My.Computer.Clipboard.SetText(URL)
 
-                Dim BiggerplateUploadForm As New frmBpUpload
+                Dim BiggerplateUploadForm As New frmMftUpload
                 If BiggerplateUploadForm.ShowDialog() = DialogResult.OK Then
                     BiggerplateUploadForm.Dispose()
                     OpenBpLink("http://www.biggerplate.com/members/upload.aspx")
@@ -588,27 +649,27 @@ Partial Public Class Connect
 
 #Region "Macro - Maps For That"
 
-    Public Shared Sub _cmdMapsForThatWeb_Click()
+    Public Shared Sub _cmdMapsForThatWeb_Click() Handles cmd_MapsForThatWeb.Click
         OpenBpLink("https://www.mapsforthat.com/")
     End Sub
 
-    Public Shared Sub _cmdMapsForThatBusMaps_Click()
+    Public Shared Sub _cmdMapsForThatBusMaps_Click() Handles cmd_MapsForThatBusMaps.Click
         OpenBpLink("https://www.mapsforthat.com/maps.php?s=logo&catID=1")
     End Sub
 
-    Public Shared Sub _cmdMapsForThatEduMaps_Click()
+    Public Shared Sub _cmdMapsForThatEduMaps_Click() Handles cmd_MapsForThatEduMaps.Click
         OpenBpLink("https://www.mapsforthat.com/maps.php?s=logo&catID=22")
     End Sub
 
-    Public Shared Sub _cmdMapsForThatTwitter_Click()
+    Public Shared Sub _cmdMapsForThatTwitter_Click() Handles cmd_MapsForThatTwitter.Click
         OpenBpLink("https://twitter.com/Mindjet")
     End Sub
 
-    Public Shared Sub _cmdMapsForThatFacebook_Click()
+    Public Shared Sub _cmdMapsForThatFacebook_Click() Handles cmd_MapsForThatFacebook.Click
         OpenBpLink("http://www.facebook.com/mindjet/")
     End Sub
 
-    Public Shared Sub _cmdMapsForThatUpload_Click()
+    Public Shared Sub _cmdMapsForThatUpload_Click() Handles cmd_MapsForThatUpload.Click
 
         Try
 
@@ -653,7 +714,7 @@ Partial Public Class Connect
 
 #Region "Macro - My Links"
 
-    Public Shared Sub _cmdMyLinksConfig_Click()
+    Public Shared Sub _cmdMyLinksConfig_Click() Handles cmd_MyLinksConfig.Click
 
         Try
 
@@ -675,7 +736,7 @@ Partial Public Class Connect
         End Try
     End Sub
 
-    Public Shared Sub _cmdMyLink1_Click()
+    Public Shared Sub _cmdMyLink1_Click() Handles cmd_MyLink1.Click
 
         Try
             ' For url, MyLink1External decides between the default handler and OpenBpLink. File

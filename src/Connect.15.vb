@@ -18,7 +18,7 @@ Partial Public Class Connect
 #End Region
 
 
-    Public Shared Sub _cmdMyLink2_Click()
+    Public Shared Sub _cmdMyLink2_Click() Handles cmd_MyLink2.Click
         Try
             ' Type values are matched exactly. Any other value, including an empty one, does
             ' nothing. A "url" link opens in the embedded browser window unless it is marked
@@ -42,7 +42,7 @@ Partial Public Class Connect
             MsgBox(ex.Message)
         End Try
     End Sub
-    Public Shared Sub _cmdMyLink3_Click()
+    Public Shared Sub _cmdMyLink3_Click() Handles cmd_MyLink3.Click
         Try
             Select Case My.Settings.myLink3Type
                 Case "url"
@@ -62,7 +62,7 @@ Partial Public Class Connect
             MsgBox(ex.Message)
         End Try
     End Sub
-    Public Shared Sub _cmdMyLink4_Click()
+    Public Shared Sub _cmdMyLink4_Click() Handles cmd_MyLink4.Click
         Try
             Select Case My.Settings.myLink4Type
                 Case "url"
@@ -82,7 +82,7 @@ Partial Public Class Connect
             MsgBox(ex.Message)
         End Try
     End Sub
-    Public Shared Sub _cmdMyLink5_Click()
+    Public Shared Sub _cmdMyLink5_Click() Handles cmd_MyLink5.Click
         Try
 
             Select Case My.Settings.myLink5Type
@@ -109,7 +109,7 @@ Partial Public Class Connect
     ''' is flagged, nothing happens. This handler has no Try, so errors from opening the link are
     ''' not caught here.
     ''' </summary>
-    Public Shared Sub _cmdMapFavsMain_Click()
+    Public Shared Sub _cmdMapFavsMain_Click() Handles cmd_MapFavsMain.Click
         If My.Settings.myLink1Default Then
             Select Case My.Settings.myLink1Type
                 Case "url"
@@ -196,11 +196,11 @@ Partial Public Class Connect
             End Select
         End If
     End Sub
-    Private Sub default_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Private Shared Sub default_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_BiggerplateWeb.UpdateState, cmd_BiggerplateBusMaps.UpdateState, cmd_BiggerplateEduMaps.UpdateState, cmd_BiggerplateTwitter.UpdateState, cmd_BiggerplateFacebook.UpdateState, cmd_BiggerplateUpload.UpdateState, cmd_MapsForThatWeb.UpdateState, cmd_MapsForThatBusMaps.UpdateState, cmd_MapsForThatEduMaps.UpdateState, cmd_MapsForThatTwitter.UpdateState, cmd_MapsForThatFacebook.UpdateState, cmd_MapsForThatUpload.UpdateState
         pEnabled = True
     End Sub
 
-    Public Shared Sub defaultMyLink_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub defaultMyLink_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MyLink1.UpdateState, cmd_MyLink2.UpdateState, cmd_MyLink3.UpdateState, cmd_MyLink4.UpdateState, cmd_MyLink5.UpdateState
         pEnabled = True
     End Sub
 
@@ -208,7 +208,7 @@ Partial Public Class Connect
     ''' When the feature setting is off, the command is only hidden from the ribbon and pEnabled is
     ''' left as passed in.
     ''' </summary>
-    Public Shared Sub _cmdMapFavsMain_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub _cmdMapFavsMain_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapFavsMain.UpdateState
         If My.Settings.MAPFavouritesEnabled Then
             cmd_MapFavsMain.VisibleInRibbon = True
             pEnabled = True
@@ -249,7 +249,7 @@ Partial Public Class Connect
         bool_MapWindowUsed = True
     End Sub
 #Region "Map Shader"
-    Public Shared Sub cMapMapShader_Click()
+    Public Shared Sub cMapMapShader_Click() Handles cmd_MapMapShader.Click
         Dim frm_TopicShader As New frmTopicShader
         ' The dialog is positioned before ShowDialog so it opens where NewFormScreenPosition
         ' places it.
@@ -292,7 +292,7 @@ Partial Public Class Connect
             frm_TopicShader.Dispose()
         End If
     End Sub
-    Public Shared Sub TSTF_TopicFound(ByVal topic As Mindjet.MindManager.Interop.Topic)
+    Public Shared Sub TSTF_TopicFound(ByVal topic As Mindjet.MindManager.Interop.Topic) Handles tf_TsTopicFinder.TopicFound
         Try
             ' Selected topics are skipped, so the topic the shader was started on keeps its own
             ' fill and only the topics the finder reaches are recoloured.
@@ -329,7 +329,7 @@ Partial Public Class Connect
             MsgBox(ex.Message)
         End Try
     End Sub
-    Public Shared Sub cMapMapShader_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapMapShader_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapMapShader.UpdateState
         If My.Settings.TopicShaderEnabled Then
             cmd_MapMapShader.VisibleInRibbon = True
             If OMapMm.Documents.Count > 0 Then
@@ -352,7 +352,7 @@ Partial Public Class Connect
     End Sub
 #End Region
 #Region "_MaspSweep"
-    Public Shared Sub cMaspSweepMain_Click()
+    Public Shared Sub cMaspSweepMain_Click() Handles cmd_MaspSweepMain.Click
         ' Each sweep runs its callback through a transaction wrapper on M_OutMap.oMap. The main
         ' sweep passes True where every other sweep passes False.
         Dim cTransactionWrapper As clsTransactionWrapper = New clsTransactionWrapper("SweepMap")
@@ -361,7 +361,7 @@ Partial Public Class Connect
         ' clicks.
         cTransactionWrapper.Destroy()
     End Sub
-    Public Shared Sub cMaspSweepMain_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMaspSweepMain_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MaspSweepMain.UpdateState
         If My.Settings.MapSweepEnabled Then
             cmd_MaspSweepMain.VisibleInRibbon = True
             ' Sweeping needs at least one open document but has no requirement on the selection.
@@ -377,7 +377,7 @@ Partial Public Class Connect
         End If
 
     End Sub
-    Public Shared Sub cMapSweepAttachments_Click()
+    Public Shared Sub cMapSweepAttachments_Click() Handles cmd_MapSweepAttachments.Click
         Dim cTransactionWrapper As clsTransactionWrapper = New clsTransactionWrapper("SweepAttachments")
         cTransactionWrapper.Execute(M_OutMap.oMap, New clsTransactionWrapper.TransactionHandler(AddressOf p_Callback_Attachments), False, "", "")
         cTransactionWrapper.Destroy()
@@ -396,11 +396,11 @@ Partial Public Class Connect
         End Try
 
     End Sub
-    Public Shared Sub cMapSweepAttachments_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapSweepAttachments_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSweepAttachments.UpdateState
         pEnabled = True
     End Sub
 
-    Public Shared Sub cMapSweepCallOuts_Click()
+    Public Shared Sub cMapSweepCallOuts_Click() Handles cmd_MapSweepCallOuts.Click
         Dim cTransactionWrapper As clsTransactionWrapper = New clsTransactionWrapper("SweepCallOuts")
         cTransactionWrapper.Execute(M_OutMap.oMap, New clsTransactionWrapper.TransactionHandler(AddressOf p_Callback_CallOuts), False, "", "")
         cTransactionWrapper.Destroy()
@@ -417,11 +417,11 @@ Partial Public Class Connect
             MsgBox(ex.Message)
         End Try
     End Sub
-    Public Shared Sub cMapSweepCallOuts_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapSweepCallOuts_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSweepCallOuts.UpdateState
         pEnabled = True
     End Sub
 
-    Public Shared Sub cMapSweepFormulas_Click()
+    Public Shared Sub cMapSweepFormulas_Click() Handles cmd_MapSweepFormulas.Click
         Dim cTransactionWrapper As clsTransactionWrapper = New clsTransactionWrapper("SweepFormulas")
         cTransactionWrapper.Execute(M_OutMap.oMap, New clsTransactionWrapper.TransactionHandler(AddressOf p_Callback_Formulas), False, "", "")
         cTransactionWrapper.Destroy()
@@ -438,10 +438,10 @@ Partial Public Class Connect
             MsgBox(ex.Message)
         End Try
     End Sub
-    Public Shared Sub cMapSweepFormulas_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapSweepFormulas_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSweepFormulas.UpdateState
         pEnabled = True
     End Sub
-    Public Shared Sub cMapSweepHyperlinks_Click()
+    Public Shared Sub cMapSweepHyperlinks_Click() Handles cmd_MapSweepHyperlinks.Click
         Dim cTransactionWrapper As clsTransactionWrapper = New clsTransactionWrapper("SweepHyperlinks")
         cTransactionWrapper.Execute(M_OutMap.oMap, New clsTransactionWrapper.TransactionHandler(AddressOf p_Callback_Hyperlinks), False, "", "")
         cTransactionWrapper.Destroy()
@@ -458,11 +458,11 @@ Partial Public Class Connect
             MsgBox(ex.Message)
         End Try
     End Sub
-    Public Shared Sub cMapSweepHyperlinks_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapSweepHyperlinks_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSweepHyperlinks.UpdateState
         pEnabled = True
     End Sub
 
-    Public Shared Sub cMapSweepIcons_click()
+    Public Shared Sub cMapSweepIcons_click() Handles cmd_MapSweepIcons.Click
         Dim cTransactionWrapper As clsTransactionWrapper = New clsTransactionWrapper("SweepIcons")
         cTransactionWrapper.Execute(M_OutMap.oMap, New clsTransactionWrapper.TransactionHandler(AddressOf p_Callback_Icons), False, "", "")
         cTransactionWrapper.Destroy()

@@ -27,13 +27,13 @@ Partial Public Class Connect
   ''' <summary>
   ''' The command is always enabled; pChecked is never set, so it keeps the caller's value.
   ''' </summary>
-  Public Shared Sub cMapSweepIcons_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+  Public Shared Sub cMapSweepIcons_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSweepIcons.UpdateState
 
     pEnabled = True
 
   End Sub
 
-  Public Shared Sub cMapSweepImages_Click()
+  Public Shared Sub cMapSweepImages_Click() Handles cmd_MapSweepImages.Click
 
     ' create an instance of the wrapper object
     Dim oTW As clsTransactionWrapper = New clsTransactionWrapper("SweepImages")
@@ -59,13 +59,13 @@ Partial Public Class Connect
 
   End Sub
 
-  Public Shared Sub cMapSweepImages_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+  Public Shared Sub cMapSweepImages_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSweepImages.UpdateState
 
     pEnabled = True
 
   End Sub
 
-  Public Shared Sub cMapSweepNotes_Click()
+  Public Shared Sub cMapSweepNotes_Click() Handles cmd_MapSweepNotes.Click
 
     ' create an instance of the wrapper object
     Dim oTW As clsTransactionWrapper = New clsTransactionWrapper("SweepNotes")
@@ -92,13 +92,13 @@ Partial Public Class Connect
 
   End Sub
 
-  Public Shared Sub cMapSweepNotes_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+  Public Shared Sub cMapSweepNotes_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSweepNotes.UpdateState
 
     pEnabled = True
 
   End Sub
 
-  Public Shared Sub cMapSweepProperties_Click()
+  Public Shared Sub cMapSweepProperties_Click() Handles cmd_MapSweepProperties.Click
 
     ' create an instance of the wrapper object
     Dim oTW As clsTransactionWrapper = New clsTransactionWrapper("SweepProperties")
@@ -124,13 +124,13 @@ Partial Public Class Connect
 
   End Sub
 
-  Public Shared Sub cMapSweepProperties_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+  Public Shared Sub cMapSweepProperties_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSweepProperties.UpdateState
 
     pEnabled = True
 
   End Sub
 
-  Public Shared Sub cMapSweepRelationships_Click()
+  Public Shared Sub cMapSweepRelationships_Click() Handles cmd_MapSweepRelationships.Click
 
     ' create an instance of the wrapper object
     Dim oTW As clsTransactionWrapper = New clsTransactionWrapper("SweepRelationships")
@@ -156,13 +156,13 @@ Partial Public Class Connect
 
   End Sub
 
-  Public Shared Sub cMapSweepRelationships_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+  Public Shared Sub cMapSweepRelationships_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSweepRelationships.UpdateState
 
     pEnabled = True
 
   End Sub
 
-  Public Shared Sub cMapSweepResources_Click()
+  Public Shared Sub cMapSweepResources_Click() Handles cmd_MapSweepResources.Click
 
     ' create an instance of the wrapper object
     Dim oTW As clsTransactionWrapper = New clsTransactionWrapper("SweepResources")
@@ -188,13 +188,13 @@ Partial Public Class Connect
 
   End Sub
 
-  Public Shared Sub cMapSweepResources_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+  Public Shared Sub cMapSweepResources_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSweepResources.UpdateState
 
     pEnabled = True
 
   End Sub
 
-  Public Shared Sub cMapSweepReviews_Click()
+  Public Shared Sub cMapSweepReviews_Click() Handles cmd_MapSweepReviews.Click
 
     ' create an instance of the wrapper object
     Dim oTW As clsTransactionWrapper = New clsTransactionWrapper("SweepReviews")
@@ -220,13 +220,13 @@ Partial Public Class Connect
 
   End Sub
 
-  Public Shared Sub cMapSweepReviews_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+  Public Shared Sub cMapSweepReviews_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSweepReviews.UpdateState
 
     pEnabled = True
 
   End Sub
 
-  Public Shared Sub cMapSweepTasks_Click()
+  Public Shared Sub cMapSweepTasks_Click() Handles cmd_MapSweepTasks.Click
 
     ' create an instance of the wrapper object
     Dim oTW As clsTransactionWrapper = New clsTransactionWrapper("SweepTasks")
@@ -252,13 +252,13 @@ Partial Public Class Connect
 
   End Sub
 
-  Public Shared Sub cMapSweepTasks_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+  Public Shared Sub cMapSweepTasks_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSweepTasks.UpdateState
 
     pEnabled = True
 
   End Sub
 
-  Public Shared Sub cMapSweepBoundary_Click()
+  Public Shared Sub cMapSweepBoundary_Click() Handles cmd_MapSweepBoundary.Click
 
     ' create an instance of the wrapper object
     Dim oTW As clsTransactionWrapper = New clsTransactionWrapper("SweepBoundary")
@@ -286,13 +286,13 @@ Partial Public Class Connect
 
   End Sub
 
-  Public Shared Sub cMapSweepBoundary_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+  Public Shared Sub cMapSweepBoundary_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSweepBoundary.UpdateState
 
     pEnabled = True
 
   End Sub
 
-  Public Shared Sub cMapSweepBullets_Click()
+  Public Shared Sub cMapSweepBullets_Click() Handles cmd_MapSweepBullets.Click
 
     ' create an instance of the wrapper object
     Dim oTW As clsTransactionWrapper = New clsTransactionWrapper("SweepBullets")
@@ -325,7 +325,7 @@ Partial Public Class Connect
 
   End Sub
 
-  Public Shared Sub cMapSweepBullets_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+  Public Shared Sub cMapSweepBullets_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSweepBullets.UpdateState
 
     pEnabled = True
 
@@ -710,7 +710,7 @@ Partial Public Class Connect
 
   ' --------------------------------------------
 
-  Public Shared Sub _cMtOpenCloseMapManager_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+  Public Shared Sub _cMtOpenCloseMapManager_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles CMtOpenCloseMapManager.UpdateState
 
     ' Ribbon visibility follows MapTrackerEnabled. pEnabled is only ever set to True, so when
     ' tracking is off it keeps the value passed in.

@@ -28,19 +28,13 @@ Partial Public Class Connect
 
 #Region "Module Level Variables"
 
-   Public Shared ReadOnly Property cmd_TaskDateShift As Command
-
-   Public Shared ReadOnly Property cmd_MultiFileLinker As Command
-
-   Public Shared ReadOnly Property cmd_MapPropertyPainterDefault As Command
-
 #End Region
    
    ''' <summary>
    ''' With automatic tracking on, the manual add button is only unchecked and pEnabled is left as
    ''' passed in. Otherwise it is enabled only while at least one map is open.
    ''' </summary>
-   Sub _cMtAddCurrentMapToMapManager_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+   Shared Sub _cMtAddCurrentMapToMapManager_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles _cMtAddCurrentMapToMapManager.UpdateState
       'this SUB examines MindManager for any open Maps and flags the Ribbon Button accordingly
       If My.Settings.mtMapManagerEnabled = True Then
          pChecked = False
@@ -56,7 +50,7 @@ Partial Public Class Connect
    ''' <summary>
    ''' The checked state mirrors the persisted tracking setting.
    ''' </summary>
-   Sub _cMtAutoToggle_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+   Shared Sub _cMtAutoToggle_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles _cMtAutoToggle.UpdateState
       ' Map Manager Auto Toggle 
       pEnabled = True
 
@@ -73,7 +67,7 @@ Partial Public Class Connect
    ''' A form that has been closed is no longer Visible, so it is replaced by a new instance rather
    ''' than reused.
    ''' </summary>
-   Shared Sub _cMtOpenMapManager_Click()
+   Shared Sub _cMtOpenMapManager_Click() Handles CMtOpenCloseMapManager.Click
       ' Map Manager Open Map Manager
       If WindowMapManager Is Nothing OrElse WindowMapManager.Visible = False Then
          WindowMapManager = New Forms.FrmMapManager
@@ -94,7 +88,7 @@ Partial Public Class Connect
       End If
    End Sub
 
-   Shared Sub _cMtAddCurrentMapToMapManager_click()
+   Shared Sub _cMtAddCurrentMapToMapManager_click() Handles _cMtAddCurrentMapToMapManager.Click
       ' Map Manager Add Current Map to Map List
 
       If OMapMm.Documents.Count > 0 Then
@@ -250,7 +244,7 @@ Partial Public Class Connect
    ''' The setting and the saved/opened document handlers are switched together, so automatic
    ''' tracking stays off until the setting is turned back on.
    ''' </summary>
-   Shared Sub _cMtAutoToggle_click()
+   Shared Sub _cMtAutoToggle_click() Handles _cMtAutoToggle.Click
       If My.Settings.mtMapManagerEnabled = True Then
          My.Settings.mtMapManagerEnabled = False
          My.Settings.Save()
@@ -275,7 +269,7 @@ Partial Public Class Connect
    ''' The button is hidden when the feature is off in settings. It is enabled only when the primary
    ''' selection is a topic that has a task start date.
    ''' </summary>
-   Shared Sub _cTaskDateShift_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+   Shared Sub _cTaskDateShift_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_TaskDateShift.UpdateState
       ' Date Shift Document/Map Topic Selection and Toggle Ribbon Button
       If My.Settings.SettMoveStartDateEnabled = True Then
 
@@ -310,7 +304,7 @@ Partial Public Class Connect
    ''' <summary>
    ''' The form does the shifting itself; every result closes and disposes it the same way.
    ''' </summary>
-   Shared Sub _cTaskDateShift_Click()
+   Shared Sub _cTaskDateShift_Click() Handles cmd_TaskDateShift.Click
       ' Date Shift Executed on Frm Shift Start Dates
       Dim ShiftStartDate As New Forms.FrmTaskStartDateShift
       Dim ShiftStartDateLocation As Point = NewFormScreenPosition(ShiftStartDate)
@@ -335,7 +329,7 @@ Partial Public Class Connect
    ''' <summary>
    ''' The button is enabled for any topic selection, but only while the feature is on in settings.
    ''' </summary>
-   Shared Sub _cMultiFileLinker_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+   Shared Sub _cMultiFileLinker_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MultiFileLinker.UpdateState
       If My.Settings.SettMultiFileLinkerEnabled = True Then
 
          cmd_MultiFileLinker.VisibleInRibbon = True
@@ -359,7 +353,7 @@ Partial Public Class Connect
       End If
    End Sub
 
-   Shared Sub _cMultiFileLinker_Click()
+   Shared Sub _cMultiFileLinker_Click() Handles cmd_MultiFileLinker.Click
 
       ' An unsaved map has an empty Path, so the linker is opened only for maps that have been
       ' saved.
@@ -392,7 +386,7 @@ Partial Public Class Connect
    ''' ("Paste Properties"). While something is held, the button stays enabled for any selection, so
    ''' a paste can go onto topics that have no properties.
    ''' </summary>
-   Shared Sub cMapPropertyPainterDefault_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+   Shared Sub cMapPropertyPainterDefault_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapPropertyPainterDefault.UpdateState
       If My.Settings.SettCopyPropertiesEnabled = True Then
          cmd_MapPropertyPainterDefault.VisibleInRibbon = True
 
@@ -440,7 +434,7 @@ Partial Public Class Connect
    ''' Copy mode reads from the primary topic only. Paste mode applies everything held to every
    ''' selected topic.
    ''' </summary>
-   Shared Sub cMapPropertyPainterDefault_Click() ' Map Property Painter Default Load 
+   Shared Sub cMapPropertyPainterDefault_Click() Handles cmd_MapPropertyPainterDefault.Click ' Map Property Painter Default Load 
 
       ' Always True. Each Select Case below works as "If flag = True", so every loaded kind is
       ' pasted in turn: default, formulas, properties, spreadsheet, table, conditional.
@@ -616,7 +610,7 @@ Partial Public Class Connect
    ''' <summary>
    ''' Enabled only when the primary selection is a topic with custom properties.
    ''' </summary>
-   Shared Sub cMapPropertyPainterCustom_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+   Shared Sub cMapPropertyPainterCustom_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapPropertyPainterCustom.UpdateState
 
       If OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing Then
          pEnabled = False
@@ -633,7 +627,7 @@ Partial Public Class Connect
    ''' <summary>
    ''' Items are appended to the shared list, which is emptied only after a paste.
    ''' </summary>
-   Shared Sub cMapPropertyPainterCustom_Click() ' Map Property Painter Custom Property Load
+   Shared Sub cMapPropertyPainterCustom_Click() Handles cmd_MapPropertyPainterCustom.Click ' Map Property Painter Custom Property Load
 
       Dim CurrentTopic As Topic = OMapMm.ActiveDocument.Selection.PrimaryTopic
 
@@ -659,7 +653,7 @@ Partial Public Class Connect
 
 #Region "Formula Painter"
 
-   Shared Sub cMapPropertyPainterFormula_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+   Shared Sub cMapPropertyPainterFormula_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapPropertyPainterFormula.UpdateState
       If OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing Then
          pEnabled = False
       Else
@@ -678,7 +672,7 @@ Partial Public Class Connect
       End If
    End Sub
 
-   Shared Sub cMapPropertyPainterFormula_Click()
+   Shared Sub cMapPropertyPainterFormula_Click() Handles cmd_MapPropertyPainterFormula.Click
       Dim CurrentTopic As Topic = OMapMm.ActiveDocument.Selection.PrimaryTopic
       Dim topicFormula As Formula
 
@@ -697,7 +691,7 @@ Partial Public Class Connect
 
 #Region "Excel Properties"
 
-   Shared Sub cMapPropertyPainterExcel_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+   Shared Sub cMapPropertyPainterExcel_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapPropertyPainterExcel.UpdateState
       If OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing Then
          pEnabled = False
       Else
@@ -718,7 +712,7 @@ Partial Public Class Connect
       
    End Sub
 
-   Shared Sub cMapPropertyPainterExcel_Click()
+   Shared Sub cMapPropertyPainterExcel_Click() Handles cmd_MapPropertyPainterExcel.Click
       Dim CurrentTopic As Topic = OMapMm.ActiveDocument.Selection.PrimaryTopic
 
 

@@ -10,7 +10,7 @@ Partial Public Class Connect
     ''' The settings flag hides the whole painter button. When it is off, pEnabled and pChecked are
     ''' left as passed in.
     ''' </summary>
-    Public Shared Sub cMapPropertyPainterAll_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapPropertyPainterAll_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapPropertyPainterAll.UpdateState
         If My.Settings.SettCopyPropertiesEnabled = True Then
             cmd_MapPropertyPainterDefault.VisibleInRibbon = True
 
@@ -44,7 +44,7 @@ Partial Public Class Connect
         End If
     End Sub
 
-    Public Shared Sub cMapPropertyPainterAll_Click()
+    Public Shared Sub cMapPropertyPainterAll_Click() Handles cmd_MapPropertyPainterAll.Click
         ' Assumes a primary topic exists. The UpdateState handlers enable the button only when a
         ' primary object is present.
         Dim oTopic As Mindjet.MindManager.Interop.Topic = OMapMm.ActiveDocument.Selection.PrimaryTopic
@@ -86,7 +86,7 @@ Partial Public Class Connect
     ''' Enabled only for a topic whose data container holds custom properties. pChecked is never
     ''' assigned here.
     ''' </summary>
-    Public Shared Sub cmd_CondFormatCopy_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_CondFormatCopy_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_CondFormatCopy.UpdateState
 
         ' Pas natürlichen State an
         If OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing Then
@@ -105,7 +105,7 @@ Partial Public Class Connect
         End If
     End Sub
 
-    Public Shared Sub cmd_CondFormatCopy_Click()
+    Public Shared Sub cmd_CondFormatCopy_Click() Handles cmd_CondFormatCopy.Click
         Dim oTopic As Mindjet.MindManager.Interop.Topic = OMapMm.ActiveDocument.Selection.PrimaryTopic
         If oTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
             'Custom Properites hinzufügen
@@ -134,7 +134,7 @@ Partial Public Class Connect
             bool_ConditionalLoaded = True
         End If
     End Sub
-    Public Shared Sub cMapPropertyPainterTable_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapPropertyPainterTable_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapPropertyPainterTable.UpdateState
         ' Pas natürlichen State an
         If OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing Then
             pEnabled = False
@@ -155,7 +155,7 @@ Partial Public Class Connect
     ''' Runs the same steps as cMapPropertyPainterAll_Click, so a topic with custom properties loads
     ''' the default painter here as well.
     ''' </summary>
-    Public Shared Sub cMapPropertyPainterTable_Click()
+    Public Shared Sub cMapPropertyPainterTable_Click() Handles cmd_MapPropertyPainterTable.Click
         Dim oTopic As Mindjet.MindManager.Interop.Topic = OMapMm.ActiveDocument.Selection.PrimaryTopic
 
         If oTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -185,7 +185,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' The clear button stays enabled while any copy flag is set.
     ''' </summary>
-    Public Shared Sub cMapClearProperties_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapClearProperties_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapClearProperties.UpdateState
 
         If bool_DefaultPainterLoaded = True Then
             pEnabled = True
@@ -206,7 +206,7 @@ Partial Public Class Connect
     ''' Only the flags and lists are reset. str_TableXml and conditionlNode keep their contents, so
     ''' readers must go by the flags.
     ''' </summary>
-    Public Shared Sub cMapClearProperties_Click()
+    Public Shared Sub cMapClearProperties_Click() Handles cmd_MapClearProperties.Click
         bool_DefaultPainterLoaded = False
         bool_FormulaPainterLoaded = False
         bool_PropertyPainterLoaded = False
@@ -225,7 +225,7 @@ Partial Public Class Connect
     ''' The first true setting wins, and the sort handlers keep exactly one Qs flag true. If none is
     ''' set, as before any sort has run, the click does nothing.
     ''' </summary>
-    Public Shared Sub _cMapQuickSortMain_Click()
+    Public Shared Sub _cMapQuickSortMain_Click() Handles cmd_MapQuickSortMain.Click
         If My.Settings.QsTopicText = True Then
             _cMapQuickSortTopicText_click()
         ElseIf My.Settings.QsPriority = True Then
@@ -246,7 +246,7 @@ Partial Public Class Connect
     ''' Sorts the selected topic's subtopics by effort and records effort as the remembered sort.
     ''' The other six sort handlers follow the same steps with their own flag and caption.
     ''' </summary>
-    Public Shared Sub _cMapQuickSortEffort_click()
+    Public Shared Sub _cMapQuickSortEffort_click() Handles cmd_MapQuickSortEffort.Click
         Dim selTopic As Mindjet.MindManager.Interop.Topic = OMapMm.ActiveDocument.Selection.PrimaryTopic
 
         ' Is and = share precedence and run left to right, so this is (selTopic Is Nothing) =
@@ -270,7 +270,7 @@ Partial Public Class Connect
             cmd_MapQuickSortMain.Caption = "Quick Sort Effort"
         End If
     End Sub
-    Public Shared Sub _cMapQuickSortTopicText_click()
+    Public Shared Sub _cMapQuickSortTopicText_click() Handles cmd_MapQuickSortTopicText.Click
         Dim selTopic As Mindjet.MindManager.Interop.Topic = OMapMm.ActiveDocument.Selection.PrimaryTopic
 
         If selTopic Is Nothing = False Then
@@ -288,7 +288,7 @@ Partial Public Class Connect
             cmd_MapQuickSortMain.Caption = "Quick Sort Topic Text"
         End If
     End Sub
-    Public Shared Sub _cMapQuickSortProgress_click()
+    Public Shared Sub _cMapQuickSortProgress_click() Handles cmd_MapQuickSortProgress.Click
         Dim selTopic As Mindjet.MindManager.Interop.Topic = OMapMm.ActiveDocument.Selection.PrimaryTopic
 
         If selTopic Is Nothing = False Then
@@ -306,7 +306,7 @@ Partial Public Class Connect
             cmd_MapQuickSortMain.Caption = "Quick Sort Progress"
         End If
     End Sub
-    Public Shared Sub _cMapQuickSortDuration_Click()
+    Public Shared Sub _cMapQuickSortDuration_Click() Handles cmd_MapQuickSortDuration.Click
         Dim selTopic As Mindjet.MindManager.Interop.Topic = OMapMm.ActiveDocument.Selection.PrimaryTopic
 
         If selTopic Is Nothing = False Then
@@ -324,7 +324,7 @@ Partial Public Class Connect
             cmd_MapQuickSortMain.Caption = "Quick Sort Duration"
         End If
     End Sub
-    Public Shared Sub _cMapQuickSortPriority_Click()
+    Public Shared Sub _cMapQuickSortPriority_Click() Handles cmd_MapQuickSortPriority.Click
         Dim selTopic As Mindjet.MindManager.Interop.Topic = OMapMm.ActiveDocument.Selection.PrimaryTopic
 
         If selTopic Is Nothing = False Then
@@ -342,7 +342,7 @@ Partial Public Class Connect
             cmd_MapQuickSortMain.Caption = "Quick Sort Priority"
         End If
     End Sub
-    Public Shared Sub _cMapQuickSortStartDate_Click()
+    Public Shared Sub _cMapQuickSortStartDate_Click() Handles cmd_MapQuickSortStartDate.Click
         Dim selTopic As Mindjet.MindManager.Interop.Topic = OMapMm.ActiveDocument.Selection.PrimaryTopic
 
         If selTopic Is Nothing = False Then
@@ -360,7 +360,7 @@ Partial Public Class Connect
             cmd_MapQuickSortMain.Caption = "Quick Sort Start Date"
         End If
     End Sub
-    Public Shared Sub _cMapQuickSortDueDate_Click()
+    Public Shared Sub _cMapQuickSortDueDate_Click() Handles cmd_MapQuickSortDueDate.Click
         Dim selTopic As Mindjet.MindManager.Interop.Topic = OMapMm.ActiveDocument.Selection.PrimaryTopic
 
         If selTopic Is Nothing = False Then
@@ -378,7 +378,7 @@ Partial Public Class Connect
             cmd_MapQuickSortMain.Caption = "Quick Sort Due Date"
         End If
     End Sub
-    Public Shared Sub _cMapQuickSortMain_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub _cMapQuickSortMain_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapQuickSortMain.UpdateState
         If My.Settings.QuickSortEnabled = True Then
             cmd_MapQuickSortMain.VisibleInRibbon = True
             ' This is checked first so ActiveDocument is only read while a document is open.
@@ -401,7 +401,7 @@ Partial Public Class Connect
         End If
 
     End Sub
-    Public Shared Sub _cMapQuickSortPriority_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub _cMapQuickSortPriority_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapQuickSortPriority.UpdateState
         ' With no open document pEnabled is left as the host passed it in.
         If OMapMm.AllDocuments.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
@@ -420,7 +420,7 @@ Partial Public Class Connect
         End If
 
     End Sub
-    Public Shared Sub _cMapQuickSortStartDate_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub _cMapQuickSortStartDate_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapQuickSortStartDate.UpdateState
 
         If OMapMm.AllDocuments.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
@@ -437,7 +437,7 @@ Partial Public Class Connect
         End If
 
     End Sub
-    Public Shared Sub _cMapQuickSortDueDate_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub _cMapQuickSortDueDate_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapQuickSortDueDate.UpdateState
         If OMapMm.AllDocuments.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
                 pEnabled = True
@@ -454,7 +454,7 @@ Partial Public Class Connect
 
 
     End Sub
-    Public Shared Sub _cMapQuickSortDuration_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub _cMapQuickSortDuration_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapQuickSortDuration.UpdateState
         If OMapMm.AllDocuments.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
                 pEnabled = True
@@ -470,7 +470,7 @@ Partial Public Class Connect
         End If
 
     End Sub
-    Public Shared Sub _cMapQuickSortProgress_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub _cMapQuickSortProgress_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapQuickSortProgress.UpdateState
         If OMapMm.AllDocuments.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
                 pEnabled = True
@@ -486,7 +486,7 @@ Partial Public Class Connect
         End If
 
     End Sub
-    Public Shared Sub _cMapQuickSortEffort_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub _cMapQuickSortEffort_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapQuickSortEffort.UpdateState
         If OMapMm.AllDocuments.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
                 pEnabled = True
@@ -502,7 +502,7 @@ Partial Public Class Connect
         End If
 
     End Sub
-    Public Shared Sub _cMapQuickSortTopicText_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub _cMapQuickSortTopicText_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapQuickSortTopicText.UpdateState
         If OMapMm.AllDocuments.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
                 pEnabled = True

@@ -1,7 +1,6 @@
 Imports System.Windows.Forms
 Imports Mindjet.MindManager
 
-<Runtime.InteropServices.ProgIdAttribute("MAPforMindManager.Connect"), Runtime.InteropServices.GuidAttribute("0E1D9128-5A7A-469B-A71C-B20CF1F8563A")> _
 Partial Public Class Connect
     Implements Extensibility.IDTExtensibility2
 
@@ -10,7 +9,7 @@ Partial Public Class Connect
     ''' Quick Task Settings
     ''' </summary>
     ''' <remarks></remarks>
-    Public Shared Sub cMapQuickTaskMain_Click()
+    Public Shared Sub cMapQuickTaskMain_Click() Handles cmd_MapQuickTaskMain.Click, cmd_MapQuickTaskHome.Click
         ' Applies the saved quick-task defaults to every selected topic. Settings are read again
         ' for each topic but do not change during the loop, so every topic gets the same values.
         Dim cCurrentDoc As Mindjet.MindManager.Interop.Document

@@ -131,21 +131,21 @@ Partial Public Class Connect
     ''' Nothing in this class creates this folder, so code that writes here must make sure it exists
     ''' first.
     ''' </summary>
-    Public Shared str_ImageExportPath As String = GetFolderPath(SpecialFolder.MyDocuments) & "\SampleSoft\MAP\TempFolderImageExport"
+    Public Shared str_ImageExportPath As String = GetFolderPath(SpecialFolder.MyDocuments) & "\Contoso\MAP\TempFolderImageExport"
     Public Shared int_FileCount As Integer = 100
     Public Shared ary_Index As Integer = 0
     Public Shared str_MsPowerPointTemplate As String = ""
     Public Shared str_MsWordTemplate As String = ""
 
     'Extract Resources
-    Public Shared str_GeneralTempFolder As String = GetFolderPath(SpecialFolder.MyDocuments) & "\SampleSoft\MAP\GeneralTempFolder"
+    Public Shared str_GeneralTempFolder As String = GetFolderPath(SpecialFolder.MyDocuments) & "\Contoso\MAP\GeneralTempFolder"
     ''' <summary>
     ''' Like the image export path, these folders carry no trailing backslash because GetFolderPath
     ''' returns none, so callers must add a separator before a file name. str_MapAppPath, by
     ''' contrast, already ends with one.
     ''' </summary>
-    Public Shared str_QuickPDFTempFolder As String = GetFolderPath(SpecialFolder.MyDocuments) & "\SampleSoft\MAP\QuickPDFTempFolder"
-    Public Shared str_AudioTempFolder As String = GetFolderPath(SpecialFolder.MyDocuments) & "\SampleSoft\MAP\AudioTempFolder"
+    Public Shared str_QuickPDFTempFolder As String = GetFolderPath(SpecialFolder.MyDocuments) & "\Contoso\MAP\QuickPDFTempFolder"
+    Public Shared str_AudioTempFolder As String = GetFolderPath(SpecialFolder.MyDocuments) & "\Contoso\MAP\AudioTempFolder"
 
 
     'Outlook email sender
@@ -165,103 +165,15 @@ Partial Public Class Connect
 
 #Region " Properties "
 
-
-
     ''' <summary>
     ''' Because this field is WithEvents, assigning a new Control moves every Handles-clause handler
     ''' to it. Assigning Nothing detaches those handlers.
     ''' </summary>
     Public WithEvents ctrl_LinkManager As Mindjet.MindManager.Interop.Control
 
-    ''' <summary>
-    ''' ReadOnly auto-property: only Connect can assign it, so other code can read the handle but
-    ''' never replace it. It is instance-level, so each Connect object holds its own copy.
-    ''' </summary>
-    Public ReadOnly Property cmd_LinkManager As Mindjet.MindManager.Interop.Command
-
-    Public ReadOnly Property cmd_LinkRollUp As Mindjet.MindManager.Interop.Command
-
-    Public ReadOnly Property cmd_LinkSplitter As Mindjet.MindManager.Interop.Command
-
-    ''' <summary>
-    ''' Shared handle: one value common to every Connect instance, unlike the instance-level link
-    ''' commands above it.
-    ''' </summary>
-    Public Shared ReadOnly Property cmd_TopicAudioNote As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_PropertyManager As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_TopicPrefix As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_SelectTopicByLevel As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MultiTopicCopy As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_CondFormatCopy As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_OutMap As Mindjet.MindManager.Interop.Command
-
     Public WithEvents ctrl_MediaPlayer As Mindjet.MindManager.Interop.Control
 
-    Public Shared ReadOnly Property cmd_MediaPlayerTopic As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MediaPlayerAutoViewEnabled As Mindjet.MindManager.Interop.Command
-
-    Public ReadOnly Property cmd_MediaPlayerInsertReaderTopic As Mindjet.MindManager.Interop.Command
-
-    Public ReadOnly Property cmd_ExtractMapPackResources As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MultiDependency As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_ImageExtractor As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_TopicCount As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_LinkedMapRollUp As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_GoogleSearchPlus As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_PdfLinkToPage As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_FilterProperty As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_SortProperty As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_QuickPDF As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_TopicTrackerLEMain As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_TopicTrackerLEUpdateMap As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MapSnap As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MapSnapEdit As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MapSnapEnabled As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MapSnapOpenSnapFolder As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_TopicSplit As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_TaskDateShift As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MultiFileLinker As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MapExcelProperty As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MapSyncExcelProperties As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MapSyncMapProperties As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MapInsertExcelProperty As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MapEditExcelProperty As Mindjet.MindManager.Interop.Command
-
     Public WithEvents cs_ExcelTopic As Mindjet.MindManager.Interop.ControlStripType
-
-    Public ReadOnly Property cmd_MapSyncExcelTopic As Mindjet.MindManager.Interop.Command
-
-    Public ReadOnly Property cmd_MapSyncTopicExcel As Mindjet.MindManager.Interop.Command
 
     ''' <summary>
     ''' Private WithEvents: this control and the commands grouped under it are reachable only inside
@@ -269,129 +181,21 @@ Partial Public Class Connect
     ''' </summary>
     Private WithEvents ctrl_ExtendedProperties As Mindjet.MindManager.Interop.Control
 
-    Public Shared ReadOnly Property cmd_MapExtendedProperties As Mindjet.MindManager.Interop.Command
-
     Private WithEvents ctrl_TaskPopMenuExtendedProperties As Mindjet.MindManager.Interop.Control
-
-    Private ReadOnly Property cmd_MapTaskPriority As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapTaskProgress As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapTaskStartDate As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapTaskDueDate As Mindjet.MindManager.Interop.Command
 
     Private WithEvents ctrl_DurationPopMenuExtendedProperties As Mindjet.MindManager.Interop.Control
 
-    Private ReadOnly Property cmd_MapTaskDuration As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapTaskDurationHours As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapTaskDurationDays As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapTaskDurationWeeks As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapTaskDurationMonths As Mindjet.MindManager.Interop.Command
-
     Private WithEvents ctrl_EffortPopMenuExtendedProperties As Mindjet.MindManager.Interop.Control
-
-    Private ReadOnly Property cmd_MapTaskEffort As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapTaskEffortHours As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapTaskEffortDays As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapTaskEffortWeeks As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapTaskEffortMonths As Mindjet.MindManager.Interop.Command
 
     Private WithEvents ctrl_TimingPopMenuExtendedProperties As Mindjet.MindManager.Interop.Control
 
-    Private ReadOnly Property cmd_MapDaysToTaskStart As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapDaysToTaskDue As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapDaysToTaskDueInclusive As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapTaskDaysElapsed As Mindjet.MindManager.Interop.Command
-
     Private WithEvents ctrl_StatusPopMenuExtendedProperties As Mindjet.MindManager.Interop.Control
-
-    Private ReadOnly Property cmd_TaskOnTrack As Mindjet.MindManager.Interop.Command
 
     Private WithEvents ctrl_TopicsPopMenuExtendedProperties As Mindjet.MindManager.Interop.Control
 
-    Private ReadOnly Property cmd_MapNumberOfSubTopics As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapNumberOfDescendants As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapTopiclevel As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapRevisionNumber As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapFileSize As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapModifedTime As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapCreatedBy As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapCreatedTime As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapAuthorName As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapCompanyName As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapCreatedEmail As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_TopicChangeDateAndTime As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MindManagerUserName As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MindManagerUserEmail As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapAutoRemoveExtendedProperties As Mindjet.MindManager.Interop.Command
-
-    Private ReadOnly Property cmd_MapExtendedPropertiesReadOnly As Mindjet.MindManager.Interop.Command
-
     Private WithEvents ctrl_PropertyPainter As Mindjet.MindManager.Interop.Control
 
-    Public Shared ReadOnly Property cmd_MapPropertyPainterDefault As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MapPropertyPainterCustom As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MapPropertyPainterFormula As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MapPropertyPainterExcel As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MapPropertyPainterAll As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MapPropertyPainterTable As Mindjet.MindManager.Interop.Command
-
-
-    Public Shared ReadOnly Property cmd_MapClearProperties As Mindjet.MindManager.Interop.Command
-
-
-    Public Shared ReadOnly Property cmd_CharacterMap As Mindjet.MindManager.Interop.Command
-
-
     Private WithEvents ctrl_ImageExport As Mindjet.MindManager.Interop.Control
-
-    Public Shared ReadOnly Property cmd_MapImageExport As Mindjet.MindManager.Interop.Command
-
-
-    Private ReadOnly Property cmd_MapImageExportWord As Mindjet.MindManager.Interop.Command
-
-
-    Private ReadOnly Property cmd_MapImageExportPowerPoint As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MapCollectionAccess As Mindjet.MindManager.Interop.Command
-
-
-    Public Shared ReadOnly Property cmd_MapNotesFontChangerMain As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MapQuickSortMain As Mindjet.MindManager.Interop.Command
-
-    Public Shared ReadOnly Property cmd_MapQuickSortStartDate As Mindjet.MindManager.Interop.Command
 
 #End Region
 

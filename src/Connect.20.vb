@@ -11,7 +11,7 @@ Partial Public Class Connect
 
 
 #Region "Quick Task"
-    Public Shared Sub cMapQuickTaskSubTopicMain_Click()
+    Public Shared Sub cMapQuickTaskSubTopicMain_Click() Handles cmd_MapQuickTaskSubTopicMain.Click, cmd_MapQuickTaskSubTopicHome.Click
 
 
         Dim bChecked As Boolean = True
@@ -183,7 +183,7 @@ Partial Public Class Connect
 
     End Sub
 
-    Public Shared Sub cMapQuickTaskMain_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapQuickTaskMain_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapQuickTaskMain.UpdateState
 
         If My.Settings.QuickTask = True Then
 
@@ -217,7 +217,7 @@ Partial Public Class Connect
     ''' Unlike the main handler, this one never changes ribbon visibility and leaves pEnabled and
     ''' pChecked untouched when QuickTask is off.
     ''' </summary>
-    Public Shared Sub cMapQuickTaskSubTopicMain_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapQuickTaskSubTopicMain_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapQuickTaskSubTopicMain.UpdateState
 
         If My.Settings.QuickTask = True Then
 
@@ -240,7 +240,7 @@ Partial Public Class Connect
 
     End Sub
 
-    Public Shared Sub CMapQuickTaskHome_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub CMapQuickTaskHome_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapQuickTaskHome.UpdateState
 
         If My.Settings.QuickTask = True Then
 
@@ -272,7 +272,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Enabled whenever any document is open; the selection is not inspected.
     ''' </summary>
-    Public Shared Sub CMapQuickTaskSubTopicHome_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub CMapQuickTaskSubTopicHome_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapQuickTaskSubTopicHome.UpdateState
 
         If My.Settings.QuickTask = True Then
 
@@ -292,7 +292,7 @@ Partial Public Class Connect
     End Sub
 #End Region
 
-    Public Shared Sub cMapResizeImages_Click()
+    Public Shared Sub cMapResizeImages_Click() Handles cmd_MapResizeImages.Click
 
         Try
 
@@ -359,7 +359,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' When the selection is empty, pEnabled keeps whatever value it came in with.
     ''' </summary>
-    Public Shared Sub cMapResizeImages_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapResizeImages_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapResizeImages.UpdateState
 
         If My.Settings.ResizeImage Then
 

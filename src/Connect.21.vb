@@ -15,7 +15,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Click event handler for Topic To Map Marker Menu option
     ''' </summary>
-    Public Shared Sub cMapTopicsToMapMarkers_Click()
+    Public Shared Sub cMapTopicsToMapMarkers_Click() Handles cmd_MapTopicsToMapMarkers.Click
         Try
             Dim Output As String
             Dim ws As MsgBoxResult
@@ -98,7 +98,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Tell user whether to enable or disable Topic To Map Marker option
     ''' </summary>
-    Public Shared Sub cMapTopicsToMapMarkers_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTopicsToMapMarkers_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTopicsToMapMarkers.UpdateState
         ' When no map is open or nothing is selected, pEnabled is not assigned and keeps the value
         ' the caller passed in; the other UpdateState handlers below behave the same way.
         If My.Settings.Topic2MarkerEnabled Then
@@ -130,7 +130,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Click event handler for Sub Topics to Notes Menu option
     ''' </summary>
-    Public Shared Sub cMapSubTopicsToNotes_Click()
+    Public Shared Sub cMapSubTopicsToNotes_Click() Handles cmd_MapSubTopicsToNotes.Click
         Try
             Dim Output As String
             Dim ws As MsgBoxResult
@@ -197,7 +197,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Tell user whether to enable or disable Sub Topics to Notes menu option
     ''' </summary>
-    Public Shared Sub cMapSubTopicsToNotes_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapSubTopicsToNotes_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSubTopicsToNotes.UpdateState
 
 
         If My.Settings.Topic2NotesEnabled Then
@@ -230,7 +230,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Click event handler for Topic Sum Menu option
     ''' </summary>
-    Public Shared Sub optiAddinsTopicSum_Click()
+    Public Shared Sub optiAddinsTopicSum_Click() Handles cmd_MapSumOfTopics.Click
         Try
             Dim OMapMmDoc As Mindjet.MindManager.Interop.Document
 
@@ -288,7 +288,7 @@ Partial Public Class Connect
                 trFrmTopicsTot.Label2.Text = CtrRs1.ToString("N2")
 
 
-                If trFrmTopicsTot.ShowDialog = Windows.Forms.DialogResult.OK Then
+                If trFrmTopicsTot.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                     If trFrmTopicsTot.RadioButton2.Checked = True Then
                         OMapMmDoc.FloatingTopics.Add("").Text = "The total for all selected Topics is:" & CtrRs1.ToString("N2")
                     End If
@@ -314,7 +314,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Tell user whether to enable or disable Topic Sum menu option
     ''' </summary>
-    Public Shared Sub cMapSumOfTopics_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapSumOfTopics_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSumOfTopics.UpdateState
         If My.Settings.TopicSumEnabled Then
             cmd_MapSumOfTopics.VisibleInRibbon = True
             pChecked = False
@@ -343,7 +343,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Click event handler for Sub-Topic to Call-out Menu option
     ''' </summary>
-    Public Shared Sub cMapSwitchTopicToCallOut_Click()
+    Public Shared Sub cMapSwitchTopicToCallOut_Click() Handles cmd_MapSwitchTopicToCallOut.Click
         Try
 
             Dim OMapMmDoc As Mindjet.MindManager.Interop.Document
@@ -436,7 +436,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Tell user whether to enable or disable Sub-Topic to Call-Out menu option
     ''' </summary>
-    Public Shared Sub cMapSwitchTopicToCallOut_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapSwitchTopicToCallOut_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSwitchTopicToCallOut.UpdateState
         If My.Settings.Topic2CallOutEnabled Then
             cmd_MapSwitchTopicToCallOut.VisibleInRibbon = True
             pChecked = False
@@ -467,7 +467,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Click event handler for Send Selected Topics to Linked Map menu option
     ''' </summary>
-    Public Shared Sub cMapSendToLinkedMaps_Click()
+    Public Shared Sub cMapSendToLinkedMaps_Click() Handles cmd_MapSendToLinkedMaps.Click
         Try
             Dim OMapMmDoc As Mindjet.MindManager.Interop.Document = OMapMm.ActiveDocument
             Dim omapmmTopicMarked As Mindjet.MindManager.Interop.Topic
@@ -533,7 +533,7 @@ Partial Public Class Connect
             trFrm.Label1.Text = "The marked topics (" & int_TopicCnt & ") will be used to create a new map."
             trFrm.Location = NewFormScreenPosition(trFrm)
 
-            If trFrm.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If trFrm.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                 If trFrm.rbCentralTopic.Checked = True Then
                     bool_CentralTopic = True
                 ElseIf trFrm.rbMainTopic.Checked = True Then
@@ -689,7 +689,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Tell user whether to enable or disable Send Selected Topics to Linked Map menu option
     ''' </summary>
-    Public Shared Sub cMapSendToLinkedMaps_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapSendToLinkedMaps_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSendToLinkedMaps.UpdateState
 
         If My.Settings.Send2LinkedMapsEnabled Then
             cmd_MapSendToLinkedMaps.VisibleInRibbon = True
@@ -710,13 +710,13 @@ Partial Public Class Connect
     ''' <summary>
     ''' Click event handler for Show/Hide TaskPanes menu option
     ''' </summary>
-    Public Shared Sub cMapShowHideTaskPanes_Click()
+    Public Shared Sub cMapShowHideTaskPanes_Click() Handles cmd_MapShowHideTaskPanes.Click
 
         Dim trFrmTpChooser As New frmTaskPaneChooser
 
         trFrmTpChooser.Location = NewFormScreenPosition(trFrmTpChooser)
 
-        If trFrmTpChooser.ShowDialog = Windows.Forms.DialogResult.OK Then
+        If trFrmTpChooser.ShowDialog = System.Windows.Forms.DialogResult.OK Then
 
             trFrmTpChooser.Close()
             trFrmTpChooser.Dispose()
@@ -730,7 +730,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' tell user whether to enable or disable TaskPanes menu option
     ''' </summary>
-    Public Shared Sub cMapShowHideTaskPanes_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapShowHideTaskPanes_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapShowHideTaskPanes.UpdateState
 
         Dim hostVersionStr As String = f_GetRunningHostVersionMajor()
         ' Host major versions above 19 never show this command, whatever the setting; CInt throws
@@ -754,7 +754,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Click event handler for Show/Hide Custom Properties menu option
     ''' </summary>
-    Public Shared Sub cMapShowHideTopicProperties_Click()
+    Public Shared Sub cMapShowHideTopicProperties_Click() Handles cmd_MapShowHideTopicProperties.Click
 
         ' The stored flag flips on each click: False closes the pane, stores True and highlights
         ' the button; True opens it, stores False and restores the default colour.
@@ -776,7 +776,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Tell user whether to enable or disable Show/Hide Custom Properties menu option
     ''' </summary>
-    Public Shared Sub cMapShowHideTopicProperties_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapShowHideTopicProperties_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapShowHideTopicProperties.UpdateState
 
         If My.Settings.settToggleCustomPropertiesEnabled Then
             cmd_MapShowHideTopicProperties.VisibleInRibbon = True

@@ -28,7 +28,7 @@ Partial Public Class Connect
 
 
     ''' <summary>For the specified document, uses Task Painter to extract, resources, dates, priority, progress and stock markers.</summary>
-    Public Shared Sub cMapTaskPainter_Click()
+    Public Shared Sub cMapTaskPainter_Click() Handles cmd_MapTaskPainter.Click
 
         ' This is compared against the saved flag in the Select Case below.
         Dim b_Set As Boolean = True
@@ -68,7 +68,7 @@ Partial Public Class Connect
                 My.Settings.settMarkersLoaded = False
 
                 'Ensure button colour is reset
-                FrmTaskPaneMap2.btnTaskPainter.BackColor = Color.FromName("ControlLightLight")
+                Modules.MTaskPaneMap2.FrmTaskPaneMap2.btnTaskPainter.BackColor = Color.FromName("ControlLightLight")
                 'Save the setting
 
                 My.Settings.Save()
@@ -142,7 +142,7 @@ Partial Public Class Connect
 
 
                     'Set button colour to highlighted
-                    FrmTaskPaneMap2.btnTaskPainter.BackColor = Color.Khaki
+                    Modules.MTaskPaneMap2.FrmTaskPaneMap2.btnTaskPainter.BackColor = Color.Khaki
 
                     'Save the Setting
                     My.Settings.Save()
@@ -157,7 +157,7 @@ Partial Public Class Connect
 
     End Sub
     ''' <summary>updates the ICommand state and caption</summary>
-    Public Shared Sub cMapTaskPainter_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTaskPainter_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTaskPainter.UpdateState
 
         'Hide the Task Painter button if this feature is not wanted..
         If My.Settings.TaskPainterEnabled = True Then
@@ -170,10 +170,10 @@ Partial Public Class Connect
                 ' the saved flag.
                 pChecked = True
                 'Set button colour to highlighted
-                FrmTaskPaneMap2.btnTaskPainter.BackColor = Color.Khaki
+                Modules.MTaskPaneMap2.FrmTaskPaneMap2.btnTaskPainter.BackColor = Color.Khaki
             ElseIf My.Settings.settMarkersLoaded = False Then     'Ensure button colour is reset
                 pChecked = False
-                FrmTaskPaneMap2.btnTaskPainter.BackColor = Color.FromName("ControlLightLight")
+                Modules.MTaskPaneMap2.FrmTaskPaneMap2.btnTaskPainter.BackColor = Color.FromName("ControlLightLight")
             End If
 
             ' "And" evaluates both operands, so ActiveDocument is read even when no document is
@@ -199,7 +199,7 @@ Partial Public Class Connect
 
 #Region "Topic Calculator Sub-Routines"
     ''' <summary>Shows the Topic Calculator form with the selected Topic value populating.</summary>
-    Public Shared Sub optiAddinsTopicCalculator_Click()
+    Public Shared Sub optiAddinsTopicCalculator_Click() Handles cmd_MapTopicCalculator.Click
         ' This matches a whole or decimal number anywhere in the text, e.g. "12" or "3.75". It
         ' does not require the text to be only a number.
         Dim MyRegexChecker As New Regex("\b\d+(\.\d+)?\b")
@@ -256,7 +256,7 @@ Partial Public Class Connect
         End Try
     End Sub
     ''' <summary>updates the ICommand state and caption</summary>
-    Public Shared Sub cMapTopicCalculator_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTopicCalculator_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTopicCalculator.UpdateState
         If My.Settings.TopicCalculatorEnabled = True Then
             cmd_MapTopicCalculator.VisibleInRibbon = True
             pChecked = False
@@ -282,7 +282,7 @@ Partial Public Class Connect
 #Region "Topic 2 Date"
 
     ''' <summary>Completely adds text to a topic. Based off the users selection input date range date input range. </summary>
-    Public Shared Sub cMapTopicToDate_Click()
+    Public Shared Sub cMapTopicToDate_Click() Handles cmd_MapTopicToDate.Click
         Try
             ' An empty selection stops here, before the form is shown.
             If (OMapMm.ActiveDocument.Selection.IsEmpty = True) Then
@@ -371,7 +371,7 @@ Partial Public Class Connect
         End Try
     End Sub
     ''' <summary>updates the ICommand state and caption</summary>
-    Public Shared Sub cMapTopicToDate_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTopicToDate_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTopicToDate.UpdateState
 
         If My.Settings.Topic2DateEnabled = True Then
             cmd_MapTopicToDate.VisibleInRibbon = True
@@ -399,7 +399,7 @@ Partial Public Class Connect
 
 
     ''' <summary>Links selected topics</summary>
-    Public Shared Sub cMapTopicLinker_Click()
+    Public Shared Sub cMapTopicLinker_Click() Handles cmd_MapTopicLinker.Click
         Dim myTopic, myNewTopic As Topic
         Dim myDocument As Document = OMapMm.ActiveDocument
         Try
@@ -420,7 +420,7 @@ Partial Public Class Connect
 
 
     ''' <summary>updates the ICommand state and caption</summary>
-    Public Shared Sub cMapTopicLinker_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTopicLinker_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTopicLinker.UpdateState
         If My.Settings.Topic2TopicEnabled = True Then
             cmd_MapTopicLinker.VisibleInRibbon = True
             pChecked = False
@@ -444,7 +444,7 @@ Partial Public Class Connect
 
 #Region "Vertical Topic Text"
 
-    Public Shared Sub cMapVerticalTopicText_Click()
+    Public Shared Sub cMapVerticalTopicText_Click() Handles cmd_MapVerticalTopicText.Click
 
         Dim pDocument As Document
         Dim pTopic As Topic
@@ -569,7 +569,7 @@ Partial Public Class Connect
         End Try
     End Sub
     ''' <summary>updates the ICommand state and caption</summary>
-    Public Shared Sub cMapVerticalTopicText_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapVerticalTopicText_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapVerticalTopicText.UpdateState
 
         If My.Settings.Topic2VerticalEnabled = True Then
             cmd_MapVerticalTopicText.VisibleInRibbon = True
@@ -594,7 +594,7 @@ Partial Public Class Connect
 
 #Region "User & Website Commands"
     ''' <summary>About Splash Screen shown (modally)</summary>
-    Public Sub cMapAbout_Click()
+    Public Sub cMapAbout_Click() Handles cmd_MapAbout.Click
         Try
             Commons.p_ModalSplash(True, False)
         Catch ex As Exception
@@ -602,13 +602,13 @@ Partial Public Class Connect
         End Try
     End Sub
     ''' <summary>Shows About dialogue</summary>
-    Public Sub cMapAbout_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Sub cMapAbout_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapAbout.UpdateState
         pEnabled = True
 
     End Sub
 
     ''' <summary>Opens the .MMAP version of the MAP for MindManager User Guide in Mindmanager.</summary>
-    Public Sub cMapUserGuide_Click()
+    Public Sub cMapUserGuide_Click() Handles cmd_MapUserGuide.Click
         Try
             ' The guide file is opened through its registered file association.
             System.Diagnostics.Process.Start(str_MapAppPath & "\Resources\MAP for MindManager.mmap")
@@ -618,12 +618,12 @@ Partial Public Class Connect
     End Sub
 
     ''' <summary>Makes the MAP It User Guide available.</summary>
-    Public Sub cMapUserGuide_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Sub cMapUserGuide_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapUserGuide.UpdateState
         pEnabled = True
     End Sub
 
     ''' <summary>Extracts specified resources (images, templates, Maps etc.) from an ancillary .DAT file(s) to ensure that the installation package does not unfeasibly large.</summary>
-    Public Sub cmdExtractMapPackResources_Click()
+    Public Sub cmdExtractMapPackResources_Click() Handles cmd_ExtractMapPackResources.Click
 
         'Ensuring that, if done via the Menu, the resources will now be unpacked and this option will then disappear.
         My.Settings.settResourcesUnpackedDate = Date.Today
@@ -649,7 +649,7 @@ Partial Public Class Connect
         End Try
     End Sub
     ''' <summary>Hides the "Extract Map Package Resources" menu item if the resources have already been unpacked.</summary>
-    Public Sub cmdExtractMapPackResources_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Sub cmdExtractMapPackResources_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_ExtractMapPackResources.UpdateState
 
         Dim strImageDirectory As String
         strImageDirectory = f_GetMMLocalLibraryDirectory()
@@ -679,7 +679,7 @@ Partial Public Class Connect
 
 #Region "Open Settings User Form Setup"
 
-    Public Sub cMapSettings_Click()
+    Public Sub cMapSettings_Click() Handles cmd_MapSettings.Click
         Try
             'dim form and set the start location for it
             Dim frmMap As New FrmMapOptions
@@ -702,7 +702,7 @@ Partial Public Class Connect
     End Sub
 
     ''' <summary>updates the ICommand state and caption to show the settings for the add-in</summary>
-    Public Sub cMapSettings_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Sub cMapSettings_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSettings.UpdateState
         pEnabled = True
 
     End Sub
@@ -711,27 +711,27 @@ Partial Public Class Connect
 
 #Region "Website and Email Links"
     ''' <summary>Link to website. Clicking menu command opens the MAP for MindManager Website URL.</summary>
-    Public Sub cMapWebsiteLink_Click()
+    Public Sub cMapWebsiteLink_Click() Handles cmd_MapWebsiteLink.Click
         Try
             System.Diagnostics.Process.Start(My.Resources.Web_URL)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
     End Sub
-    Public Sub cMapWebsiteLink_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Sub cMapWebsiteLink_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapWebsiteLink.UpdateState
         pEnabled = True
     End Sub
 
 
     ''' <summary>Link to download site. Clicking the menu command opens the MAP for MindManager Download URL.</summary>
-    Public Sub cMapUpdateAvailable_Click()
+    Public Sub cMapUpdateAvailable_Click() Handles cmd_MapCheckForUpdates.Click
         Try
             System.Diagnostics.Process.Start(My.Resources.Download_URL)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
     End Sub
-    Public Sub cMapUpdateAvailable_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Sub cMapUpdateAvailable_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapCheckForUpdates.UpdateState
         ' The caption and visibility of the update command both follow the saved flag.
         If My.Settings.settUpdateAvailable Then
             'Turn icon on and label text

@@ -101,13 +101,6 @@ Partial Public Class Connect
 #Region "Application GetWindowRect"
     'http://www.vbforums.com/archive/index.php/t-261115.html
     'Capture Screen Position of Map Tracker so we can work out where to display, depending on the maps location we can work out where to open
-    Public Declare Function GetWindowRect Lib "user32" (ByVal hWnd As IntPtr, ByRef lpRect As RECT) As Boolean
-    Public Structure RECT
-        Public Left As Int32
-        Public Top As Int32
-        Public Right As Int32
-        Public Bottom As Int32
-    End Structure
 
 
 

@@ -20,14 +20,14 @@ Partial Public Class Connect
 
 #Region "A_Link Manager"
 
-    Public Shared Sub cmd_LinkManager_Click()
+    Public Shared Sub cmd_LinkManager_Click() Handles cmd_LinkManager.Click
 
     End Sub
     ''' <summary>
     ''' The link manager needs only an open map; no selection is required. pChecked is left
     ''' unchanged.
     ''' </summary>
-    Public Shared Sub cmd_LinkManager_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_LinkManager_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_LinkManager.UpdateState
 
         If Not M_PritaRa.F_MapOpen Then
             pEnabled = False
@@ -46,10 +46,10 @@ Partial Public Class Connect
     ''' The split runs only when the dialog returns OK, using the three checkbox states as they were
     ''' when it closed.
     ''' </summary>
-    Public Shared Sub cmd_LinkSplitter_Click()
+    Public Shared Sub cmd_LinkSplitter_Click() Handles cmd_LinkSplitter.Click
         Dim F As New F_LinkSplitter
         F.Location = NewFormScreenPosition(F)
-        If F.ShowDialog = Windows.Forms.DialogResult.OK Then
+        If F.ShowDialog = System.Windows.Forms.DialogResult.OK Then
             Split_Hyperlinks_Attachments(F.cbxHyperlinks.Checked, F.cbxAttachments.Checked, F.cbxRemoveOriginals.Checked)
 
         End If
@@ -150,7 +150,7 @@ Partial Public Class Connect
     ''' The splitter is enabled only when a map is open, the primary selection is a topic, and that
     ''' topic has at least one hyperlink or attachment. pChecked is never set.
     ''' </summary>
-    Public Shared Sub cmd_LinkSplitter_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_LinkSplitter_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_LinkSplitter.UpdateState
 
         ' This check must come first because the later checks read ActiveDocument.
         If Not M_PritaRa.F_MapOpen Then
@@ -189,10 +189,10 @@ Partial Public Class Connect
     ''' The roll-up runs only when the dialog returns OK and receives the three checkbox states, the
     ''' same as the splitter.
     ''' </summary>
-    Public Shared Sub cmd_LinkRollUp_Click()
+    Public Shared Sub cmd_LinkRollUp_Click() Handles cmd_LinkRollUp.Click
         Dim F As New F_LinkRollUp
         F.Location = NewFormScreenPosition(F)
-        If F.ShowDialog = Windows.Forms.DialogResult.OK Then
+        If F.ShowDialog = System.Windows.Forms.DialogResult.OK Then
             RollUp_Hyperlinks_Attachments(F.cbxHyperlinks.Checked, F.cbxAttachments.Checked, F.cbxRemoveOriginals.Checked)
 
         End If
@@ -359,8 +359,8 @@ Partial Public Class Connect
 #Region "MAP HOMETOPIC"
 
 #Region "S_MapHomeTopic"
-    Private WithEvents cmd_MapHomeTopicSet As Command
-    Private WithEvents cmd_MapHomeTopicClear As Command
+    Private Shared WithEvents cmd_MapHomeTopicSet As Command
+    Private Shared WithEvents cmd_MapHomeTopicClear As Command
 #End Region
 
 #End Region
@@ -404,8 +404,8 @@ Partial Public Class Connect
 #Region "CMD_MapCombineTopics"
 
 
-    Private WithEvents cmd_MapCombineTopicsStacked As Command
-    Private WithEvents cmd_MapCombineSubTopicsRollUp As Command
+    Private Shared WithEvents cmd_MapCombineTopicsStacked As Command
+    Private Shared WithEvents cmd_MapCombineSubTopicsRollUp As Command
 
 #End Region
 

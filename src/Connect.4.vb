@@ -138,7 +138,7 @@ Partial Public Class Connect
 
 
     '******************************************* Link Roll-Up Attachments / Hyperlinks
-    Public Shared Sub cmd_LinkRollUp_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_LinkRollUp_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_LinkRollUp.UpdateState
         ' The command is enabled when at least one sub-topic has a link or an attachment. pChecked
         ' is never set here.
         Dim b_Attachments As Boolean = False
@@ -174,13 +174,13 @@ Partial Public Class Connect
     End Sub
 
 
-    Public Shared Sub cmd_TopicAudioNote_Click()
+    Public Shared Sub cmd_TopicAudioNote_Click() Handles cmd_TopicAudioNote.Click
         Dim f_TopicAudioNote As New F_TopicAudioNote1
         f_TopicAudioNote.Location = NewFormScreenPosition(f_TopicAudioNote)
         f_TopicAudioNote.Show()
     End Sub
 
-    Public Shared Sub cmd_TopicAudioNote_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_TopicAudioNote_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_TopicAudioNote.UpdateState
         If M_PritaRa.F_MapOpen = True Then
             If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 pEnabled = True
@@ -194,7 +194,7 @@ Partial Public Class Connect
 
 
     '******************************* My Map Properties Commands *******************************
-    Public Shared Sub cmd_PropertyManager_Click()
+    Public Shared Sub cmd_PropertyManager_Click() Handles cmd_PropertyManager.Click
         If M_PritaRa.F_MapOpen Then
             If M_PritaRa.F_PropertyMapOpen Then
                 Dim f_PropertyManager_1 As New F_PropertyManager
@@ -209,7 +209,7 @@ Partial Public Class Connect
     End Sub
 
 
-    Public Shared Sub cmd_PropertyManager_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_PropertyManager_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_PropertyManager.UpdateState
         ' pEnabled is set to True only when some topic carries custom properties, so a map without
         ' any leaves the value as the caller passed it.
         If OMapMm.Documents(False).Count > 0 Then
@@ -228,7 +228,7 @@ Partial Public Class Connect
 
     '******************************************* My Map Properties Commands ends here
 
-    Public Shared Sub cmd_TopicPrefix_Click()
+    Public Shared Sub cmd_TopicPrefix_Click() Handles cmd_TopicPrefix.Click
         If M_PritaRa.F_MapOpen = True Then
             Dim f_TopicPrefix As New F_TopicPrefix
             f_TopicPrefix.Location = NewFormScreenPosition(f_TopicPrefix)
@@ -246,7 +246,7 @@ Partial Public Class Connect
     End Sub
 
 
-    Public Shared Sub cmd_TopicPrefix_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_TopicPrefix_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_TopicPrefix.UpdateState
         If OMapMm.Documents(False).Count > 0 Then
             ' With a map open but a non-topic selection, pEnabled is left unchanged.
             If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
@@ -259,7 +259,7 @@ Partial Public Class Connect
 
 
     '********************************************* Multi-Dependency Start ******************************************************
-    Public Shared Sub cmd_SelectTopicByLevel_Click()
+    Public Shared Sub cmd_SelectTopicByLevel_Click() Handles cmd_SelectTopicByLevel.Click
         'Start the Topic Level Selector form
         If M_PritaRa.F_MapOpen = True Then
             Dim f_TopicLevel As New F_SelectTopicByLevel
@@ -279,7 +279,7 @@ Partial Public Class Connect
     End Sub
 
 
-    Public Shared Sub cmd_SelectTopicByLevel_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_SelectTopicByLevel_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_SelectTopicByLevel.UpdateState
         If OMapMm.Documents(False).Count > 0 Then
             pEnabled = True
         Else
@@ -288,7 +288,7 @@ Partial Public Class Connect
     End Sub
 
 
-    Public Shared Sub cmd_MultiTopicCopy_Click()
+    Public Shared Sub cmd_MultiTopicCopy_Click() Handles cmd_MultiTopicCopy.Click
         Dim f_TopicCopy As New Capabilities.TopicDuplicator.f_TopicDuplicator
         f_TopicCopy.Location = NewFormScreenPosition(f_TopicCopy)
         ' The number of copies comes from the dialog's numeric control and is used only on OK.
@@ -301,7 +301,7 @@ Partial Public Class Connect
     End Sub
 
 
-    Public Shared Sub cmd_MultiTopicCopy_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_MultiTopicCopy_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MultiTopicCopy.UpdateState
         ' This command is always enabled, whether or not a map is open.
         pEnabled = True
     End Sub
@@ -311,7 +311,7 @@ Partial Public Class Connect
     '* Output Emails to MindManager begins
     '**************************************
 
-    Public Shared Sub cmd_OutMap_Click()
+    Public Shared Sub cmd_OutMap_Click() Handles cmd_OutMap.Click
         Dim f_This As New MAPforMindManager.Capabilities.OutMap.F_OutMap
         f_This.Location = NewFormScreenPosition(f_This)
         If f_This.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
@@ -334,7 +334,7 @@ Partial Public Class Connect
 
     End Sub
 
-    Public Shared Sub cmd_OutMap_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_OutMap_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_OutMap.UpdateState
         ' Ribbon visibility follows the setting on every state refresh. When the command is
         ' hidden, pEnabled is not touched.
         If My.Settings.settOutMapIsEnabledInRibbon Then
@@ -362,7 +362,7 @@ Partial Public Class Connect
     End Sub
 
 
-    Public Shared Sub cmd_MediaPlayerTopic_Click()
+    Public Shared Sub cmd_MediaPlayerTopic_Click() Handles cmd_MediaPlayerTopic.Click
         If F_TopicIsSelected() = True Then
             Dim f_MediaPlayerNewTopic As New Capabilities.MediaPlayer.F_MediaPlayerNewTopic
             f_MediaPlayerNewTopic.Location = NewFormScreenPosition(f_MediaPlayerNewTopic)
@@ -379,7 +379,7 @@ Partial Public Class Connect
     End Sub
 
 
-    Public Shared Sub cmd_MediaPlayerTopic_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_MediaPlayerTopic_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MediaPlayerTopic.UpdateState
         If My.Settings.settMediaPlayerIsEnabledInRibbon Then
             cmd_MediaPlayerTopic.VisibleInRibbon = True
             If OMapMm.Documents(False).Count > 0 Then
@@ -408,7 +408,7 @@ Partial Public Class Connect
     End Sub
 
 
-    Public Shared Sub cmd_MediaPlayerInsertReaderTopic_Click()
+    Public Shared Sub cmd_MediaPlayerInsertReaderTopic_Click() Handles cmd_MediaPlayerInsertReaderTopic.Click
         If F_TopicIsSelected() = True Then
             Dim tpc As Mindjet.MindManager.Interop.Topic
             ' vbLf splits the topic text over two lines.
@@ -433,7 +433,7 @@ Partial Public Class Connect
         End If
     End Sub
 
-    Public Shared Sub cmd_MediaPlayerInsertReaderTopic_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_MediaPlayerInsertReaderTopic_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MediaPlayerInsertReaderTopic.UpdateState
         If OMapMm.Documents(False).Count > 0 Then
             If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 pEnabled = True
@@ -446,7 +446,7 @@ Partial Public Class Connect
     End Sub
 
 
-    Public Shared Sub cmd_MediaPlayerAutoViewEnabled_Click()
+    Public Shared Sub cmd_MediaPlayerAutoViewEnabled_Click() Handles cmd_MediaPlayerAutoViewEnabled.Click
         If My.Settings.settMediaPlayerEnabled = True Then
             My.Settings.settMediaPlayerEnabled = False
             MAPforMindManager.Modules.MTaskPaneMap2.FrmTaskPaneMap2.btnMediaPlayer.BackColor = System.Drawing.Color.FromName("ControlLightLight")
@@ -459,7 +459,7 @@ Partial Public Class Connect
     End Sub
 
 
-    Public Shared Sub cmd_MediaPlayerAutoViewEnabled_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_MediaPlayerAutoViewEnabled_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MediaPlayerAutoViewEnabled.UpdateState
         ' This toggle is always enabled, whether or not a map is open.
         pEnabled = True
         If My.Settings.settMediaPlayerEnabled Then
@@ -474,12 +474,12 @@ Partial Public Class Connect
     End Sub
 
 
-    Public Shared Sub cMultiDependency_Click()
+    Public Shared Sub cMultiDependency_Click() Handles cmd_MultiDependency.Click
         Capabilities.MultiDependency.MultiDependency.sub_MultiDependencyStart()
     End Sub
 
 
-    Public Shared Sub cMultiDependency_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMultiDependency_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MultiDependency.UpdateState
         If OMapMm.Documents(False).Count > 0 Then
             ' The command is enabled only when more than one object is selected.
             If OMapMm.ActiveDocument.Selection.IsMultiple = True Then
@@ -494,11 +494,11 @@ Partial Public Class Connect
 
     '********************************************* Multi-Dependency End ******************************************************
 
-    Public Shared Sub cImageExtractor_Click()
+    Public Shared Sub cImageExtractor_Click() Handles cmd_ImageExtractor.Click
         Capabilities.ImageExtractor.M_ImageExtractor.sub_StartExtraction()
     End Sub
 
-    Public Shared Sub cImageExtractor_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cImageExtractor_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_ImageExtractor.UpdateState
         If OMapMm.Documents(False).Count > 0 Then
             pEnabled = True
         Else
@@ -507,7 +507,7 @@ Partial Public Class Connect
     End Sub
 
 
-    Public Shared Sub cTopicCount_Click()
+    Public Shared Sub cTopicCount_Click() Handles cmd_TopicCount.Click
         'Execute command to Topic count
         If OMapMm.Documents(False).Count > 0 Then
             ' The count uses the primary topic's sub-topics, and the command does nothing but show
@@ -537,7 +537,7 @@ Partial Public Class Connect
     End Sub
 
 
-    Public Shared Sub cTopicCount_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cTopicCount_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_TopicCount.UpdateState
         If OMapMm.Documents(False).Count > 0 Then
             If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 0 Then
                 pEnabled = True
@@ -550,7 +550,7 @@ Partial Public Class Connect
     End Sub
 
 
-    Public Shared Sub cHtml5ExportPrep_Click()
+    Public Shared Sub cHtml5ExportPrep_Click() Handles cmd_LinkedMapRollUp.Click
         'Get the number of linked Maps in the Map structure
         Dim LinkedMapCount As Integer = 0
         If OMapMm.Documents(False).Count > 0 Then
@@ -586,7 +586,7 @@ Partial Public Class Connect
     End Sub
 
 
-    Public Shared Sub cHtml5ExportPrep_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cHtml5ExportPrep_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_LinkedMapRollUp.UpdateState
         Dim LinkedMapCount As Integer = 0
         If OMapMm.Documents(False).Count > 0 Then
             Dim CurrentDoc As Mindjet.MindManager.Interop.Document = OMapMm.ActiveDocument

@@ -33,7 +33,7 @@ Partial Public Class Connect
     ''' sure the "GSP" marker group exists, and opens either the search form or, first, the settings
     ''' form.
     ''' </summary>
-    Public Shared Sub cGoogleSearchPlus_Click()
+    Public Shared Sub cGoogleSearchPlus_Click() Handles cmd_GoogleSearchPlus.Click
 
 Dim bolExist As Boolean = False
 Dim OMapDoc As Mindjet.MindManager.Interop.Document
@@ -115,7 +115,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
     ''' Called by the host to refresh the ribbon button. Only pEnabled is set, and only when a topic
     ''' is the primary selection of the active map.
     ''' </summary>
-    Public Shared Sub cGoogleSearchPlus_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cGoogleSearchPlus_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_GoogleSearchPlus.UpdateState
         If OMapMm.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 pEnabled = True
@@ -134,7 +134,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
     ''' Links the selected topic to a PDF page. The same open map and selected topic checks are made
     ''' before the module is called.
     ''' </summary>
-    Public Shared Sub cPdfLinkToPage_Click()
+    Public Shared Sub cPdfLinkToPage_Click() Handles cmd_PdfLinkToPage.Click
 
 Dim OMapDoc As Mindjet.MindManager.Interop.Document
 
@@ -158,7 +158,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
 
     End Sub
 
-    Public Shared Sub cPdfLinkToPage_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cPdfLinkToPage_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_PdfLinkToPage.UpdateState
         If OMapMm.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 pEnabled = True
@@ -178,7 +178,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
     ''' Filters the map by one custom property and value chosen in the form. The values are handed
     ''' to the module through its shared fields before FilterByProperty runs.
     ''' </summary>
-    Public Shared Sub cFilterProperty_Click()
+    Public Shared Sub cFilterProperty_Click() Handles cmd_FilterProperty.Click
 
         Dim OMapDoc As Mindjet.MindManager.Interop.Document
 
@@ -231,7 +231,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
         End If
     End Sub
 
-    Public Shared Sub cFilterProperty_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cFilterProperty_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_FilterProperty.UpdateState
 
         ' When the feature is turned off in settings, only the ribbon visibility changes. pEnabled
         ' and pChecked are left as the caller passed them.
@@ -273,7 +273,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
     ''' <summary>
     ''' Sorts the subtopics of the selected topic by the property chosen in the form.
     ''' </summary>
-    Public Shared Sub cSortProperty_Click()
+    Public Shared Sub cSortProperty_Click() Handles cmd_SortProperty.Click
 
         Dim OMapDoc As Mindjet.MindManager.Interop.Document
 
@@ -334,7 +334,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
 
     End Sub
 
-    Public Shared Sub cSortProperty_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cSortProperty_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_SortProperty.UpdateState
 
         If My.Settings.SP_Enabled = True Then
             cmd_SortProperty.VisibleInRibbon = True
@@ -375,12 +375,12 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
 
 #Region "cQuickPDF_Click: "
 
-    Public Shared Sub cQuickPDF_Click()
+    Public Shared Sub cQuickPDF_Click() Handles cmd_QuickPDF.Click
 
         M_QuickPDF.SaveAsQuickPDF()
 
     End Sub
-    Public Shared Sub cQuickPDF_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cQuickPDF_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_QuickPDF.UpdateState
 
         ' As with the other feature switches, a disabled Quick PDF hides the button and does not
         ' touch pEnabled.
@@ -400,7 +400,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
 
 #Region " cTopicTrackerLE_Main_Click: "
 
-    Public Shared Sub CTopicTrackerLEMain_Click()
+    Public Shared Sub CTopicTrackerLEMain_Click() Handles cmd_TopicTrackerLEMain.Click
 
         ' A topic that already carries the TopicTrackerLE attribute namespace is refused, so
         ' tracking is never applied twice to the same topic.
@@ -422,7 +422,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
 
     End Sub
 
-    Public Shared Sub CTopicTrackerLEMain_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub CTopicTrackerLEMain_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_TopicTrackerLEMain.UpdateState
 
         pEnabled = True
 
@@ -431,7 +431,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
 
 #Region " CTopicTrackerLEUpdateMap_Click: "
 
-    Public Shared Sub CTopicTrackerLEUpdateMap_Click()
+    Public Shared Sub CTopicTrackerLEUpdateMap_Click() Handles cmd_TopicTrackerLEUpdateMap.Click
 
         If OMapMm.Documents.Count > 0 Then
             ' A path shorter than five characters is treated as a map that has never been saved.
@@ -449,7 +449,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
 
     End Sub
 
-    Public Shared Sub CTopicTrackerLETrackTopic_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub CTopicTrackerLETrackTopic_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_TopicTrackerLEUpdateMap.UpdateState
 
         pEnabled = True
 
@@ -458,7 +458,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
 
 #Region "cMapSnap_Click: "
 
-    Public Shared Sub cMapSnap_Click()
+    Public Shared Sub cMapSnap_Click() Handles cmd_MapSnap.Click
 
         M_MapSnap.sub_MapSnap()
 
@@ -467,7 +467,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
     ''' <summary>
     ''' The checked state mirrors the saved auto-snap setting, and the command is always enabled.
     ''' </summary>
-    Public Shared Sub cMapSnap_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapSnap_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSnap.UpdateState
 
         pEnabled = True
         If My.Settings.MS_AutoSnapEnabled = True Then
@@ -482,13 +482,13 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
 
 #Region "cMapSnapEdit_Click: "
 
-    Public Shared Sub cMapSnapEdit_Click()
+    Public Shared Sub cMapSnapEdit_Click() Handles cmd_MapSnapEdit.Click
 
         M_MapSnap.sub_MapSnapEdit()
 
     End Sub
 
-    Public Shared Sub cMapSnapEdit_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapSnapEdit_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSnapEdit.UpdateState
 
         ' Editing a snapshot is possible only when the central topic carries the MapSnap attribute
         ' namespace. The task pane menu item is enabled or disabled to match the ribbon.
@@ -505,7 +505,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
 #End Region
 
 #Region "cMapSnapOpenSnapFolder_Click: "
-    Public Shared Sub cMapSnapOpenSnapFolder_Click()
+    Public Shared Sub cMapSnapOpenSnapFolder_Click() Handles cmd_MapSnapOpenSnapFolder.Click
 
         Try
             ' Opening the folder goes through the shell. Any failure, such as a missing directory,
@@ -517,7 +517,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
 
     End Sub
 
-    Public Shared Sub cMapSnapOpenSnapFolder_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapSnapOpenSnapFolder_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSnapOpenSnapFolder.UpdateState
 
         pEnabled = True
 
@@ -526,7 +526,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
 
 #Region "cMapSnapEnabled_Click: "
 
-    Public Shared Sub cMapSnapEnabled_Click()
+    Public Shared Sub cMapSnapEnabled_Click() Handles cmd_MapSnapEnabled.Click
 
         ' The setting is flipped and the snap timer is started or stopped in the same step. The
         ' setting is then saved, so the choice persists across sessions.
@@ -545,7 +545,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
     ''' Keeps the ribbon icon, caption and task pane controls in step with the saved setting on
     ''' every refresh. Images are loaded relative to str_MapAppPath.
     ''' </summary>
-    Public Shared Sub cMapSnapEnabled_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapSnapEnabled_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSnapEnabled.UpdateState
 
         If My.Settings.MS_AutoSnapEnabled = True Then
             pEnabled = True
@@ -565,7 +565,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
 #End Region
 
 #Region "cTopicSplit_Click: "
-    Public Shared Sub _cTopicSplit_Click()
+    Public Shared Sub _cTopicSplit_Click() Handles cmd_TopicSplit.Click
         Dim cTopic As Topic = OMapMm.ActiveDocument.Selection.PrimaryTopic
         ' The parent is captured before the loop because cTopic is reassigned while splitting. "^"
         ' siblings are always added under this original parent.
@@ -634,7 +634,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
         frmrtfControl1.Dispose()
     End Sub
 
-    Public Shared Sub cTopicSplit_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cTopicSplit_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_TopicSplit.UpdateState
         If OMapMm.Documents.Count > 0 Then
             Dim currDoc As Document = OMapMm.ActiveDocument
             If currDoc.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
@@ -657,7 +657,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
 
 #Region "MapAutoRelatedTopics: "
 
-    Public Shared Sub _cMapAutoRelatedTopics_Click()
+    Public Shared Sub _cMapAutoRelatedTopics_Click() Handles cmd_MapAutoRelatedTopics.Click
 
         ' Toggles the saved auto-relationship setting. The task pane button colour mirrors the new
         ' state, and the setting is saved at once.
@@ -672,7 +672,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
 
     End Sub
 
-    Public Shared Sub cMapAutoRelatedTopics_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapAutoRelatedTopics_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapAutoRelatedTopics.UpdateState
 
         If My.Settings.AutoViewRelationshipsEnabled = True Then
             cmd_MapAutoRelatedTopics.VisibleInRibbon = True
@@ -695,7 +695,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
 #End Region
 
 #Region "cMapAutoTask_Click: "
-    Public Shared Sub cMapAutoTask_Click()
+    Public Shared Sub cMapAutoTask_Click() Handles cmd_MapAutoTask.Click
 
         ' Toggles the saved auto-task setting and mirrors it in the task pane button colour before
         ' saving.

@@ -22,7 +22,7 @@ Partial Public Class Connect
     ''' When the feature is off, the command is only hidden, and pEnabled and pChecked keep the
     ''' values passed in.
     ''' </summary>
-    Public Shared Sub cMapAutoTask_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapAutoTask_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapAutoTask.UpdateState
         If My.Settings.AutoViewTaskInfoEnabled = True Then
             cmd_MapAutoTask.VisibleInRibbon = True
             If My.Settings.AutoTask = True Then
@@ -43,7 +43,7 @@ Partial Public Class Connect
 
 
 #Region "Character Map"
-    Public Shared Sub cCharacterMap_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cCharacterMap_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_CharacterMap.UpdateState
         If My.Settings.SettSymbolsEnabled = True Then
             cmd_CharacterMap.VisibleInRibbon = True
             ' With no map open, the command stays visible but is disabled.
@@ -63,7 +63,7 @@ Partial Public Class Connect
             cmd_CharacterMap.VisibleInRibbon = False
         End If
     End Sub
-    Public Shared Sub cCharacterMap_Click()
+    Public Shared Sub cCharacterMap_Click() Handles cmd_CharacterMap.Click
         'Open Character Map
         Dim bIsRunning As Boolean = False
 
@@ -104,7 +104,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' When the feature is off, the command is only hidden, and pEnabled keeps the value passed in.
     ''' </summary>
-    Public Shared Sub cMapCollectionAccess_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapCollectionAccess_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapCollectionAccess.UpdateState
         If My.Settings.CollectionAccessEnabled = True Then
             cmd_MapCollectionAccess.VisibleInRibbon = True
             pEnabled = True
@@ -113,7 +113,7 @@ Partial Public Class Connect
         End If
     End Sub
 
-    Public Shared Sub cMapCollectionAccess_Click()
+    Public Shared Sub cMapCollectionAccess_Click() Handles cmd_MapCollectionAccess.Click
         Try
             Dim frmMapCollections As New Forms.FrmMapCollections
             ' The position is set before Show. Show is not modal, so this handler returns while
@@ -131,7 +131,7 @@ Partial Public Class Connect
     ''' Merges every direct subtopic of the selected topic into it, joining texts with spaces. The
     ''' subtopics are then removed, and their own subtopics move up under the selected topic.
     ''' </summary>
-    Public Shared Sub _cMapCombineTopicsMain_Click()
+    Public Shared Sub _cMapCombineTopicsMain_Click() Handles cmd_MapCombineTopicsMain.Click
         Try
             'Temporary strings and names
             Dim strTempText As String = ""
@@ -350,7 +350,7 @@ Partial Public Class Connect
             MsgBox(ex.Message)
         End Try
     End Sub
-    Public Shared Sub _cMapCombineTopicsMain_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub _cMapCombineTopicsMain_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapCombineTopicsMain.UpdateState
         If My.Settings.CombineSubTopicsEnabled = True Then
             cmd_MapCombineTopicsMain.VisibleInRibbon = True
             pChecked = False
@@ -383,7 +383,7 @@ Partial Public Class Connect
     ''' Same merge as above, except that subtopic texts become separate lines and notes are
     ''' separated by blank lines rather than "--&gt;" lines.
     ''' </summary>
-    Public Shared Sub _cMapCombineTopicsStacked_Click()
+    Public Shared Sub _cMapCombineTopicsStacked_Click() Handles cmd_MapCombineTopicsStacked.Click
         Try
             'Temporary strings and names
             Dim strTempText As String = ""

@@ -17,7 +17,7 @@ Partial Public Class Connect
     ''' primary object, that topic is not central, and it has at least one subtopic. pChecked is
     ''' never set.
     ''' </summary>
-    Public Shared Sub _cMapCombineTopicsStacked_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub _cMapCombineTopicsStacked_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapCombineTopicsStacked.UpdateState
         If OMapMm(False).Count > 0 And Not OMapMm.ActiveDocument Is Nothing Then
             Dim MyDocument As Mindjet.MindManager.Interop.Document = OMapMm.ActiveDocument
             If Not MyDocument.Selection.IsEmpty Then
@@ -50,7 +50,7 @@ Partial Public Class Connect
     ''' attachments, resources, review comments, notes, icons, labels and callouts are combined into
     ''' it, and then the other subtopics are removed.
     ''' </summary>
-    Public Shared Sub cMapCombineSubTopicsRollUp_Click()
+    Public Shared Sub cMapCombineSubTopicsRollUp_Click() Handles cmd_MapCombineSubTopicsRollUp.Click
         Try
             Dim sTextPosition, sTextSub As String
             sTextPosition = ""
@@ -250,7 +250,7 @@ Partial Public Class Connect
     ''' These are the same conditions as the stacked-combine command. The click handler relies on
     ''' them: with no subtopics, the selected topic's text would be cleared.
     ''' </summary>
-    Public Shared Sub cMapCombineSubTopicsRollUp_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapCombineSubTopicsRollUp_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapCombineSubTopicsRollUp.UpdateState
         If OMapMm(False).Count > 0 And Not OMapMm.ActiveDocument Is Nothing Then
             Dim MyDocument As Mindjet.MindManager.Interop.Document = OMapMm.ActiveDocument
             If Not MyDocument.Selection.IsEmpty Then
@@ -280,7 +280,7 @@ Partial Public Class Connect
 
 #Region "Set description font for all selected topics"
 
-    Public Shared Sub _cMapNotesFontChangerMain_Click()
+    Public Shared Sub _cMapNotesFontChangerMain_Click() Handles cmd_MapNotesFontChangerMain.Click
 
         Dim sNewFontName As String = ""
         Dim sNewFontSize As String = ""
@@ -351,7 +351,7 @@ Partial Public Class Connect
         oDocument = Nothing
     End Sub
 
-    Public Shared Sub _cMapNotesFontChangerMain_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub _cMapNotesFontChangerMain_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapNotesFontChangerMain.UpdateState
         ' When the setting is off the command is hidden, and pEnabled and pChecked are left as
         ' they were.
         If My.Settings.EditNotesFontEnabled Then
@@ -378,7 +378,7 @@ Partial Public Class Connect
 #End Region
 
 #Region "Excel Property Generator"
-    Public Shared Sub cMapExcelProperty_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapExcelProperty_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapExcelProperty.UpdateState
         Dim bState As Boolean
         bState = True
         If OMapMm.ActiveDocument.Selection.Count > 0 Then
@@ -397,7 +397,7 @@ Partial Public Class Connect
 
     End Sub
 
-    Public Shared Sub cMapExcelProperty_Click()
+    Public Shared Sub cMapExcelProperty_Click() Handles cmd_MapExcelProperty.Click
 
         Dim dlgFrmExcelProperty As New Forms.FrmExcelProperty
         dlgFrmExcelProperty.Location = NewFormScreenPosition(dlgFrmExcelProperty)
@@ -413,7 +413,7 @@ Partial Public Class Connect
 
 
 #Region "Insert Excel Property Generator"
-    Public Shared Sub cMapInsertExcelProperty_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapInsertExcelProperty_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapInsertExcelProperty.UpdateState
         Dim bState As Boolean
         bState = True
         If OMapMm.ActiveDocument.Selection.Count > 0 Then
@@ -430,7 +430,7 @@ Partial Public Class Connect
 
     End Sub
 
-    Public Shared Sub cmd_MapInsertExcelProperty_Click()
+    Public Shared Sub cmd_MapInsertExcelProperty_Click() Handles cmd_MapInsertExcelProperty.Click
 
         Dim dlgFrmExcelProperty As New Forms.FrmExcelProperty
         dlgFrmExcelProperty.Location = NewFormScreenPosition(dlgFrmExcelProperty)
@@ -448,7 +448,7 @@ Partial Public Class Connect
 #End Region
 
 #Region "Sync Topic With Excel Property"
-    Public Shared Sub cMapSyncExcelTopic_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapSyncExcelTopic_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSyncExcelTopic.UpdateState
         Dim bState As Boolean
         bState = False
         ' AndAlso keeps PrimaryTopic from being read when no document is open.
@@ -466,7 +466,7 @@ Partial Public Class Connect
 
     End Sub
 
-    Public Shared Sub cMapSyncExcelTopic_Click()
+    Public Shared Sub cMapSyncExcelTopic_Click() Handles cmd_MapSyncExcelTopic.Click
 
         Dim dlgFrmExcelSync As New Forms.FrmExcelSyncProgress
         ' The three sync handlers differ only in the flag pair they set before the modal dialog
@@ -489,7 +489,7 @@ Partial Public Class Connect
 #End Region
 
 #Region "Sync Excel with Topic Property"
-    Public Shared Sub cMapSyncTopicExcel_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapSyncTopicExcel_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSyncTopicExcel.UpdateState
         Dim bState As Boolean = False
         If OMapMm(False).Count > 0 AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.ContainsControlStripType("cs_ExcelTopic") = True Then
             bState = True
@@ -504,7 +504,7 @@ Partial Public Class Connect
         End If
 
     End Sub
-    Public Shared Sub cMapSyncTopicExcel_Click()
+    Public Shared Sub cMapSyncTopicExcel_Click() Handles cmd_MapSyncTopicExcel.Click
 
         Dim dlgFrmExcelSync As New Forms.FrmExcelSyncProgress
         Connect.bool_UpdateMap = False
@@ -526,17 +526,29 @@ Partial Public Class Connect
 #End Region
 
 #Region "Sync Map Properties for all topics"
-    Public Shared Sub cMapSyncExcelProperties_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapSyncExcelProperties_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSyncExcelProperties.UpdateState
         Dim bState As Boolean = True
         pEnabled = bState
     End Sub
-    Public Shared Sub cMapSyncExcelProperties_Click()
+    Public Shared Sub cMapSyncExcelProperties_Click() Handles cmd_MapSyncExcelProperties.Click
+        Dim dlgFrmExcelSync As New Forms.FrmExcelSyncProgress
+        Connect.bool_UpdateMap = True
+        Connect.bool_UpdateMapFromExcel = True
+        If dlgFrmExcelSync.ShowDialog = Windows.Forms.DialogResult.OK Then
+            dlgFrmExcelSync.Close()
+            dlgFrmExcelSync.Dispose()
+        Else
+            dlgFrmExcelSync.Close()
+            dlgFrmExcelSync.Dispose()
+        End If
+        Connect.bool_UpdateMap = True
+        Connect.bool_UpdateMapFromExcel = True
     End Sub
 #End Region
 
 
 #Region "Sync Map with Excel Property"
-    Public Shared Sub cMapSyncMapProperties_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapSyncMapProperties_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSyncMapProperties.UpdateState
         Dim bState As Boolean = True
         Dim bTopicFlag As Boolean = False
         If OMapMm(False).Count > 0 Then
@@ -565,7 +577,7 @@ Partial Public Class Connect
         End If
     End Sub
 
-    Public Shared Sub cMapSyncMapProperties_Click()
+    Public Shared Sub cMapSyncMapProperties_Click() Handles cmd_MapSyncMapProperties.Click
         Dim dlgFrmExcelSync As New Forms.FrmExcelSyncProgress
         Connect.bool_UpdateMap = True
         Connect.bool_UpdateMapFromExcel = False
@@ -584,7 +596,7 @@ Partial Public Class Connect
 #End Region
 
 #Region "Edit Excel Property"
-    Public Shared Sub cMapEditExcelProperty_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapEditExcelProperty_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapEditExcelProperty.UpdateState
         If OMapMm(False).Count > 0 Then
             ' The command is enabled only for a topic carrying a cs_ExcelTopic control strip. With
             ' no document open, pEnabled is left unchanged.
@@ -595,7 +607,7 @@ Partial Public Class Connect
             End If
         End If
     End Sub
-    Public Shared Sub cMapEditExcelProperty_Click()
+    Public Shared Sub cMapEditExcelProperty_Click() Handles cmd_MapEditExcelProperty.Click
         Dim uiFrmUpdateExcelProperty As New Forms.FrmUpdateExcelProperty
         If OMapMm.Options.LeftHandedUserInterface = False Then
             ' X is TpMap2's width minus the form's width, measured from FrmTaskPaneMap2's origin.
@@ -616,7 +628,7 @@ Partial Public Class Connect
 #End Region
 
 #Region "ExtendedProperties"
-    Public Shared Sub cMapExtendedProperties_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapExtendedProperties_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapExtendedProperties.UpdateState
         If My.Settings.SettExtendedPropertiesCommandEnabled Then
             cmd_MapExtendedProperties.VisibleInRibbon = True
             ' The task pane button mirrors the setting: gold when extended properties are on,
@@ -638,7 +650,7 @@ Partial Public Class Connect
     ''' The setting is flipped first, and then UpdateExtendedProperties is called, so it runs with
     ''' the new value.
     ''' </summary>
-    Public Shared Sub cMapExtendedProperties_Click()
+    Public Shared Sub cMapExtendedProperties_Click() Handles cmd_MapExtendedProperties.Click
         If My.Settings.SettExtendedPropertiesEnabled Then
             My.Settings.SettExtendedPropertiesEnabled = False
         ElseIf Not My.Settings.SettExtendedPropertiesEnabled Then
@@ -650,7 +662,7 @@ Partial Public Class Connect
 
 #Region "Calculate the number of days from Taskstart from the Date in Map to Current Date"
 
-    Public Sub cMapDaysToTaskStart_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapDaysToTaskStart_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapDaysToTaskStart.UpdateState
         Dim bState As Boolean = True
         If OMapMm(False).Count > 0 AndAlso OMapMm.ActiveDocument.Selection.Count > 0 Then
             ' The command is enabled when at least one selected topic has a task start date. With

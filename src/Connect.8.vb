@@ -18,7 +18,7 @@ Partial Public Class Connect
     ''' Adds a Days to Task Start column to each selected topic that has a start date, at most one
     ''' per topic.
     ''' </summary>
-    Public Shared Sub cMapDaysToTaskStart_Click()
+    Public Shared Sub cMapDaysToTaskStart_Click() Handles cmd_MapDaysToTaskStart.Click
 
         ' Reads ActiveDocument without checking that a document is open, so it relies on the
         ' command being disabled when none is. Only topics with a start date get a column.
@@ -60,7 +60,7 @@ Partial Public Class Connect
             End If
         Next
     End Sub ' Days To Task Start Add Custom Property
-    Public Sub cMapDaysToTaskDue_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapDaysToTaskDue_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapDaysToTaskDue.UpdateState
         Dim pDisableState As Boolean = True
 
         ' AndAlso keeps ActiveDocument from being read when no document is open. With no document
@@ -86,7 +86,7 @@ Partial Public Class Connect
     ''' Adds a Days to Task Due column to each selected topic with a due date, with the same
     ''' container rules as the start-date handler.
     ''' </summary>
-    Public Shared Sub cMapDaysToTaskDue_Click()
+    Public Shared Sub cMapDaysToTaskDue_Click() Handles cmd_MapDaysToTaskDue.Click
 
         For Each oTopic As Topic In OMapMm.ActiveDocument.Selection
             If oTopic.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
@@ -111,7 +111,7 @@ Partial Public Class Connect
             End If
         Next
     End Sub ' Days To Task Due - Add Data Container
-    Public Sub cmd_MapDaysToTaskDueInclusive_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cmd_MapDaysToTaskDueInclusive_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapDaysToTaskDueInclusive.UpdateState
         Dim pDisableState As Boolean = True
 
         If OMapMm.Documents.Count > 0 AndAlso OMapMm.ActiveDocument.Selection.Count > 0 Then
@@ -129,7 +129,7 @@ Partial Public Class Connect
         End If
 
     End Sub
-    Public Shared Sub cmd_MapDaysToTaskDueInclusive_Click()
+    Public Shared Sub cmd_MapDaysToTaskDueInclusive_Click() Handles cmd_MapDaysToTaskDueInclusive.Click
 
         For Each oTopic As Topic In OMapMm.ActiveDocument.Selection
             If oTopic.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
@@ -157,7 +157,7 @@ Partial Public Class Connect
             End If
         Next
     End Sub ' Total Days To Task Due - Add Data Container
-    Public Sub cMapTaskDaysElapsed_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTaskDaysElapsed_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTaskDaysElapsed.UpdateState
         Dim pDisableState As Boolean = True
 
         If OMapMm.Documents.Count > 0 AndAlso OMapMm.ActiveDocument.Selection.Count > 0 Then
@@ -176,7 +176,7 @@ Partial Public Class Connect
         End If
 
     End Sub
-    Public Shared Sub cMapTaskDaysElapsed_Click()
+    Public Shared Sub cMapTaskDaysElapsed_Click() Handles cmd_MapTaskDaysElapsed.Click
 
         For Each oTopic As Topic In OMapMm.ActiveDocument.Selection
             If oTopic.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
@@ -202,7 +202,7 @@ Partial Public Class Connect
             End If
         Next
     End Sub ' Difference between start and end date
-    Public Shared Sub cTaskOnTrack_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cTaskOnTrack_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_TaskOnTrack.UpdateState
         Dim pDisableState As Boolean = True
 
         If OMapMm.Documents.Count > 0 AndAlso OMapMm.ActiveDocument.Selection.Count > 0 Then
@@ -221,7 +221,7 @@ Partial Public Class Connect
         End If
 
     End Sub
-    Public Shared Sub cTaskOnTrack_Click()
+    Public Shared Sub cTaskOnTrack_Click() Handles cmd_TaskOnTrack.Click
 
         For Each oTopic As Topic In OMapMm.ActiveDocument.Selection
             If oTopic.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
@@ -264,7 +264,7 @@ Partial Public Class Connect
             End If
         Next
     End Sub ' On track status
-    Public Sub cMapTaskPriority_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTaskPriority_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTaskPriority.UpdateState
         Dim pDisableState As Boolean = True
 
         If OMapMm.Documents.Count > 0 AndAlso OMapMm.ActiveDocument.Selection.Count > 0 Then
@@ -282,7 +282,7 @@ Partial Public Class Connect
         End If
 
     End Sub
-    Public Shared Sub cMapTaskPriority_Click()
+    Public Shared Sub cMapTaskPriority_Click() Handles cmd_MapTaskPriority.Click
 
         For Each oTopic As Topic In OMapMm.ActiveDocument.Selection
             If oTopic.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
@@ -310,7 +310,7 @@ Partial Public Class Connect
             End If
         Next
     End Sub ' Priority
-    Public Sub cMapTaskProgress_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTaskProgress_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTaskProgress.UpdateState
         Dim pDisableState As Boolean = True
 
         If OMapMm.Documents.Count > 0 AndAlso OMapMm.ActiveDocument.Selection.Count > 0 Then
@@ -329,7 +329,7 @@ Partial Public Class Connect
         End If
 
     End Sub
-    Public Shared Sub cMapTaskProgress_Click()
+    Public Shared Sub cMapTaskProgress_Click() Handles cmd_MapTaskProgress.Click
 
         For Each oTopic As Topic In OMapMm.ActiveDocument.Selection
             If oTopic.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
@@ -358,7 +358,7 @@ Partial Public Class Connect
             End If
         Next
     End Sub ' Progress
-    Public Sub cMapTaskStaretDate_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTaskStaretDate_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTaskStartDate.UpdateState
         Dim pDisableState As Boolean = True
 
         If OMapMm.Documents.Count > 0 AndAlso OMapMm.ActiveDocument.Selection.Count > 0 Then
@@ -375,7 +375,7 @@ Partial Public Class Connect
         End If
 
     End Sub
-    Public Shared Sub cMapTaskStaretDate_Click()
+    Public Shared Sub cMapTaskStaretDate_Click() Handles cmd_MapTaskStartDate.Click
 
         For Each oTopic As Topic In OMapMm.ActiveDocument.Selection
             If oTopic.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
@@ -401,7 +401,7 @@ Partial Public Class Connect
             End If
         Next
     End Sub ' Add start task 
-    Public Sub cMapTaskDueDate_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTaskDueDate_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTaskDueDate.UpdateState
         Dim pDisableState As Boolean = True
 
         If OMapMm.Documents.Count > 0 AndAlso OMapMm.ActiveDocument.Selection.Count > 0 Then

@@ -9,7 +9,7 @@ Partial Public Class Connect
 
 
     ' TASK DUE DATE
-    Public Shared Sub cMapTaskDueDate_Click()
+    Public Shared Sub cMapTaskDueDate_Click() Handles cmd_MapTaskDueDate.Click
         ' Adds a "Due Date (#TDD)" date column to each selected topic whose task has a due date.
         ' Topics without a due date are skipped silently. There is no active-document check here,
         ' so this relies on a document being open when the command runs.
@@ -59,7 +59,7 @@ Partial Public Class Connect
 
 
     ' TASK DURATION MINUTES
-    Public Sub cMapTaskDuration_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTaskDuration_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTaskDuration.UpdateState
         ' Starts True and flips to False on a match, so it holds the inverse of the enabled state
         ' it feeds. If no document is active or the selection is empty, pEnabled is never assigned
         ' and keeps whatever the caller passed in. pChecked is never set.
@@ -91,7 +91,7 @@ Partial Public Class Connect
     ''' Adds a "Duration Minutes (#TDmins)" Real column. It has the same shape as the due date
     ''' handler but is gated on a duration above zero instead of HasDueDate.
     ''' </summary>
-    Public Shared Sub cMapTaskDuration_Click()
+    Public Shared Sub cMapTaskDuration_Click() Handles cmd_MapTaskDuration.Click
         Dim oTopic As Topic
         Dim oTopicTaskDuration As Boolean
         For Each oTopic In OMapMm.ActiveDocument.Selection
@@ -126,7 +126,7 @@ Partial Public Class Connect
     End Sub
 
     ' TASK DURATION HOURS
-    Public Sub cMapTaskDurationHours_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTaskDurationHours_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTaskDurationHours.UpdateState
         Dim cEnabledState As Boolean = True
         If OMapMm.IsDocumentActive() Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
@@ -147,7 +147,7 @@ Partial Public Class Connect
     ''' Hours column. Only the name and tag differ from the minutes handler. This only adds the
     ''' column and sets no value, so nothing is converted from minutes to hours here.
     ''' </summary>
-    Public Shared Sub cMapTaskDurationHours_Click()
+    Public Shared Sub cMapTaskDurationHours_Click() Handles cmd_MapTaskDurationHours.Click
         Dim oTopic As Topic
         Dim oTopicTaskDuration As Boolean
         For Each oTopic In OMapMm.ActiveDocument.Selection
@@ -178,7 +178,7 @@ Partial Public Class Connect
 
 
     ' TASK DURATION DAYS
-    Public Sub cMapMapTaskDurationDays_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapMapTaskDurationDays_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTaskDurationDays.UpdateState
         Dim cEnabledState As Boolean = True
         If OMapMm.IsDocumentActive() Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
@@ -198,7 +198,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Days column, built the same way as the hours column.
     ''' </summary>
-    Public Shared Sub cMapTaskDurationDays_Click()
+    Public Shared Sub cMapTaskDurationDays_Click() Handles cmd_MapTaskDurationDays.Click
         Dim oTopic As Topic
         Dim oTopicTaskDuration As Boolean
         For Each oTopic In OMapMm.ActiveDocument.Selection
@@ -228,7 +228,7 @@ Partial Public Class Connect
     End Sub
 
     ' TASK DURATION WEEKS
-    Public Sub cMapTaskDurationWeeks_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTaskDurationWeeks_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTaskDurationWeeks.UpdateState
         Dim cEnabledState As Boolean = True
         If OMapMm.IsDocumentActive() Then
 
@@ -249,7 +249,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Weeks column, built the same way as the hours column.
     ''' </summary>
-    Public Shared Sub cMapTaskDurationWeeks_Click()
+    Public Shared Sub cMapTaskDurationWeeks_Click() Handles cmd_MapTaskDurationWeeks.Click
         Dim oTopic As Topic
         Dim oTopicTaskDuration As Boolean
         For Each oTopic In OMapMm.ActiveDocument.Selection
@@ -277,7 +277,7 @@ Partial Public Class Connect
     End Sub
 
     ' TASK DURATION MONTHS
-    Public Sub cMapTaskDurationMonths_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTaskDurationMonths_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTaskDurationMonths.UpdateState
         Dim cEnabledState As Boolean = True
         If OMapMm.IsDocumentActive() Then
 
@@ -298,7 +298,7 @@ Partial Public Class Connect
     ''' <summary>
     ''' Months column, built the same way as the hours column.
     ''' </summary>
-    Public Shared Sub cMapTaskDurationMonths_Click()
+    Public Shared Sub cMapTaskDurationMonths_Click() Handles cmd_MapTaskDurationMonths.Click
         Dim oTopic As Topic
         Dim oTopicTaskDuration As Boolean
         For Each oTopic In OMapMm.ActiveDocument.Selection
@@ -326,7 +326,7 @@ Partial Public Class Connect
     End Sub
 
     ' TASK EFFORT MINUTES
-    Public Sub cMapTaskEffort_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTaskEffort_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTaskEffort.UpdateState
         ' Same inverted flag as the duration commands, but the test reads effort instead of
         ' duration.
         Dim cEnabledState As Boolean = True
@@ -352,7 +352,7 @@ Partial Public Class Connect
     ''' Adds an "Effort in Minutes (#TEmins)" Real column. The click is gated on HasEffort, not on
     ''' the minute count that cMapTaskEffort_UpdateState tests.
     ''' </summary>
-    Public Shared Sub cMapTaskEffort_Click()
+    Public Shared Sub cMapTaskEffort_Click() Handles cmd_MapTaskEffort.Click
         Dim oTopic As Topic
         Dim oTopicTaskEffort As Boolean
         For Each oTopic In OMapMm.ActiveDocument.Selection
@@ -385,7 +385,7 @@ Partial Public Class Connect
     End Sub
 
     ' TASK EFFORT HOURS
-    Public Sub cMapTaskEffortHours_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTaskEffortHours_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTaskEffortHours.UpdateState
         Dim cEnabledState As Boolean = True
         If OMapMm.IsDocumentActive() Then
 
@@ -407,7 +407,7 @@ Partial Public Class Connect
     ''' Hours effort column. Like the minutes version, it adds the column without a value and checks
     ''' HasEffort for each topic.
     ''' </summary>
-    Public Shared Sub cMapTaskEffortHours_Click()
+    Public Shared Sub cMapTaskEffortHours_Click() Handles cmd_MapTaskEffortHours.Click
         Dim oTopic As Topic
         Dim oTopicTaskEffort As Boolean
         For Each oTopic In OMapMm.ActiveDocument.Selection
@@ -434,7 +434,7 @@ Partial Public Class Connect
         Next
     End Sub
     ' TASK EFFORT DAYS
-    Public Sub cMapTaskEffortDays_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean)
+    Public Shared Sub cMapTaskEffortDays_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapTaskEffortDays.UpdateState
         ' Enabled on the same effort-in-minutes test as the other effort commands. If there is no
         ' active document or no selection, pEnabled is left as passed in.
         Dim cEnabledState As Boolean = True

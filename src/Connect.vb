@@ -77,9 +77,9 @@ Partial Public Class Connect
     ''' These WithEvents fields are per instance, unlike the Shared ones below. Handlers bound to
     ''' them only fire for commands created by the same Connect instance.
     ''' </summary>
-    Friend WithEvents cmd_LinkManager As Command
-    Friend WithEvents cmd_LinkRollUp As Command
-    Friend WithEvents cmd_LinkSplitter As Command
+    Friend Shared WithEvents cmd_LinkManager As Command
+    Friend Shared WithEvents cmd_LinkRollUp As Command
+    Friend Shared WithEvents cmd_LinkSplitter As Command
 
     Public Shared int_SelectedTopicChanged As Integer
 
@@ -119,7 +119,7 @@ Partial Public Class Connect
     Friend Shared WithEvents cmd_OutMap As Command
     Friend Shared WithEvents cmd_MediaPlayerTopic As Command
     Friend Shared WithEvents cmd_MediaPlayerAutoViewEnabled As Command
-    Friend WithEvents cmd_MediaPlayerInsertReaderTopic As Command
+    Friend Shared WithEvents cmd_MediaPlayerInsertReaderTopic As Command
 
     ''' <summary>
     ''' Dim at class level makes this a private instance field that starts as False.
@@ -185,50 +185,50 @@ Partial Public Class Connect
     Public Shared WithEvents cmd_MapSyncMapProperties As Command
     Public Shared WithEvents cmd_MapInsertExcelProperty As Command
     Public Shared WithEvents cmd_MapEditExcelProperty As Command
-    Friend WithEvents cmd_MapSyncExcelTopic As Command
-    Friend WithEvents cmd_MapSyncTopicExcel As Command
+    Friend Shared WithEvents cmd_MapSyncExcelTopic As Command
+    Friend Shared WithEvents cmd_MapSyncTopicExcel As Command
 
     'Extended Properties
     Public Shared WithEvents cmd_MapExtendedProperties As Command
-    Friend WithEvents cmd_MapTaskPriority As Command
-    Friend WithEvents cmd_MapTaskProgress As Command
-    Friend WithEvents cmd_MapTaskStartDate As Command
-    Friend WithEvents cmd_MapTaskDueDate As Command
-    Friend WithEvents cmd_MapTaskDuration As Command
-    Friend WithEvents cmd_MapTaskDurationHours As Command
-    Friend WithEvents cmd_MapTaskDurationDays As Command
-    Friend WithEvents cmd_MapTaskDurationWeeks As Command
-    Friend WithEvents cmd_MapTaskDurationMonths As Command
-    Friend WithEvents cmd_MapTaskEffort As Command
-    Friend WithEvents cmd_MapTaskEffortHours As Command
-    Friend WithEvents cmd_MapTaskEffortDays As Command
-    Friend WithEvents cmd_MapTaskEffortWeeks As Command
-    Friend WithEvents cmd_MapTaskEffortMonths As Command
-    Friend WithEvents cmd_MapDaysToTaskStart As Command
-    Friend WithEvents cmd_MapDaysToTaskDue As Command
-    Friend WithEvents cmd_MapDaysToTaskDueInclusive As Command
-    Friend WithEvents cmd_MapTaskDaysElapsed As Command
+    Friend Shared WithEvents cmd_MapTaskPriority As Command
+    Friend Shared WithEvents cmd_MapTaskProgress As Command
+    Friend Shared WithEvents cmd_MapTaskStartDate As Command
+    Friend Shared WithEvents cmd_MapTaskDueDate As Command
+    Friend Shared WithEvents cmd_MapTaskDuration As Command
+    Friend Shared WithEvents cmd_MapTaskDurationHours As Command
+    Friend Shared WithEvents cmd_MapTaskDurationDays As Command
+    Friend Shared WithEvents cmd_MapTaskDurationWeeks As Command
+    Friend Shared WithEvents cmd_MapTaskDurationMonths As Command
+    Friend Shared WithEvents cmd_MapTaskEffort As Command
+    Friend Shared WithEvents cmd_MapTaskEffortHours As Command
+    Friend Shared WithEvents cmd_MapTaskEffortDays As Command
+    Friend Shared WithEvents cmd_MapTaskEffortWeeks As Command
+    Friend Shared WithEvents cmd_MapTaskEffortMonths As Command
+    Friend Shared WithEvents cmd_MapDaysToTaskStart As Command
+    Friend Shared WithEvents cmd_MapDaysToTaskDue As Command
+    Friend Shared WithEvents cmd_MapDaysToTaskDueInclusive As Command
+    Friend Shared WithEvents cmd_MapTaskDaysElapsed As Command
 
-    Friend WithEvents cmd_TaskOnTrack As Command
+    Friend Shared WithEvents cmd_TaskOnTrack As Command
 
-    Friend WithEvents cmd_MapNumberOfSubTopics As Command
-    Friend WithEvents cmd_MapNumberOfDescendants As Command
-    Friend WithEvents cmd_MapTopiclevel As Command
+    Friend Shared WithEvents cmd_MapNumberOfSubTopics As Command
+    Friend Shared WithEvents cmd_MapNumberOfDescendants As Command
+    Friend Shared WithEvents cmd_MapTopiclevel As Command
 
-    Friend WithEvents cmd_MapRevisionNumber As Command
-    Friend WithEvents cmd_MapFileSize As Command
-    Friend WithEvents cmd_MapModifedTime As Command
-    Friend WithEvents cmd_MapCreatedBy As Command
-    Friend WithEvents cmd_MapCreatedTime As Command
-    Friend WithEvents cmd_MapAuthorName As Command
-    Friend WithEvents cmd_MapCompanyName As Command
-    Friend WithEvents cmd_MapCreatedEmail As Command
+    Friend Shared WithEvents cmd_MapRevisionNumber As Command
+    Friend Shared WithEvents cmd_MapFileSize As Command
+    Friend Shared WithEvents cmd_MapModifedTime As Command
+    Friend Shared WithEvents cmd_MapCreatedBy As Command
+    Friend Shared WithEvents cmd_MapCreatedTime As Command
+    Friend Shared WithEvents cmd_MapAuthorName As Command
+    Friend Shared WithEvents cmd_MapCompanyName As Command
+    Friend Shared WithEvents cmd_MapCreatedEmail As Command
 
 
-    Friend WithEvents cmd_TopicChangeDateAndTime As Command
+    Friend Shared WithEvents cmd_TopicChangeDateAndTime As Command
 
-    Friend WithEvents cmd_MindManagerUserName As Command
-    Friend WithEvents cmd_MindManagerUserEmail As Command
+    Friend Shared WithEvents cmd_MindManagerUserName As Command
+    Friend Shared WithEvents cmd_MindManagerUserEmail As Command
 
     'Property Painter
     Public Shared WithEvents cmd_MapPropertyPainterDefault As Command
@@ -243,8 +243,8 @@ Partial Public Class Connect
     'ImageExporter
     Public Shared ArrSlideExport(,) As String
     Public Shared WithEvents cmd_MapImageExport As Command
-    Friend WithEvents cmd_MapImageExportWord As Command
-    Friend WithEvents cmd_MapImageExportPowerPoint As Command
+    Friend Shared WithEvents cmd_MapImageExportWord As Command
+    Friend Shared WithEvents cmd_MapImageExportPowerPoint As Command
     Public Shared WithEvents cmd_MapCollectionAccess As Command
     Public Shared WithEvents cmd_MapNotesFontChangerMain As Command
 
@@ -259,9 +259,9 @@ Partial Public Class Connect
     Public Shared WithEvents cmd_MapQuickSortTopicText As Command
 
     Public Shared WithEvents CMtOpenCloseMapManager As Command
-    Public WithEvents _cMtAddCurrentMapToMapManager As Command
+    Public Shared WithEvents _cMtAddCurrentMapToMapManager As Command
     Public WithEvents _ctrlAddCurrentMapToMapMAnager As Control
-    Public WithEvents _cMtAutoToggle As Command
+    Public Shared WithEvents _cMtAutoToggle As Command
 #End Region ' Ribbon commands
 
 #Region " Ribbonbar "
@@ -372,21 +372,21 @@ Partial Public Class Connect
 
     'Bigger plate menu 
     Dim ctrl_BiggerPlateMenu As Control
-    Public WithEvents cmd_BiggerplateWeb As Command
-    Public WithEvents cmd_BiggerplateBusMaps As Command
-    Public WithEvents cmd_BiggerplateEduMaps As Command
-    Public WithEvents cmd_BiggerplateUpload As Command
-    Public WithEvents cmd_BiggerplateTwitter As Command
-    Public WithEvents cmd_BiggerplateFacebook As Command
+    Public Shared WithEvents cmd_BiggerplateWeb As Command
+    Public Shared WithEvents cmd_BiggerplateBusMaps As Command
+    Public Shared WithEvents cmd_BiggerplateEduMaps As Command
+    Public Shared WithEvents cmd_BiggerplateUpload As Command
+    Public Shared WithEvents cmd_BiggerplateTwitter As Command
+    Public Shared WithEvents cmd_BiggerplateFacebook As Command
 
     'Maps for that
     Dim ctrl_MapsForThatMenu As Control
-    Public WithEvents cmd_MapsForThatWeb As Command
-    Public WithEvents cmd_MapsForThatBusMaps As Command
-    Public WithEvents cmd_MapsForThatEduMaps As Command
-    Public WithEvents cmd_MapsForThatUpload As Command
-    Public WithEvents cmd_MapsForThatTwitter As Command
-    Public WithEvents cmd_MapsForThatFacebook As Command
+    Public Shared WithEvents cmd_MapsForThatWeb As Command
+    Public Shared WithEvents cmd_MapsForThatBusMaps As Command
+    Public Shared WithEvents cmd_MapsForThatEduMaps As Command
+    Public Shared WithEvents cmd_MapsForThatUpload As Command
+    Public Shared WithEvents cmd_MapsForThatTwitter As Command
+    Public Shared WithEvents cmd_MapsForThatFacebook As Command
 
     Public Shared WithEvents cmd_MyLink1 As Command
     Public Shared WithEvents cmd_MyLink2 As Command
@@ -394,7 +394,7 @@ Partial Public Class Connect
     Public Shared WithEvents cmd_MyLink4 As Command
     Public Shared WithEvents cmd_MyLink5 As Command
 
-    Public WithEvents cmd_MyLinksConfig As Command
+    Public Shared WithEvents cmd_MyLinksConfig As Command
 
 #End Region ' Ribbonbar
 

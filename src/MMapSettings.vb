@@ -11,8 +11,8 @@ Module MMapSettings
 
     Sub New()
 
-        oKeyTaskPanes = Registry.CurrentUser.OpenSubKey("Software\Norritro Limited\MAPforMindManager\Settings\TaskPaneDisplay", True)
-        oKeyExcelFileList = Registry.CurrentUser.OpenSubKey("Software\Norritro Limited\MAPforMindManager\Settings\ExcelFileList", True)
+        oKeyTaskPanes = Registry.CurrentUser.OpenSubKey("Software\Olympic Limited\MAPforMindManager\Settings\TaskPaneDisplay", True)
+        oKeyExcelFileList = Registry.CurrentUser.OpenSubKey("Software\Olympic Limited\MAPforMindManager\Settings\ExcelFileList", True)
 
     End Sub
 

@@ -21,7 +21,7 @@ Module M_InitiateMapTracker
     Private fi_MapTrackerDataBaseFileNew As FileInfo = _
     New FileInfo(Environment.GetFolderPath( _
         Environment.SpecialFolder.MyDocuments) _
-                 & "\Northwind\MAP\Map Tracker\MMDB\defaultMmDbase.s3db")
+                 & "\Contoso\MAP\Map Tracker\MMDB\defaultMmDbase.s3db")
 
     Public Sub S_InitiateSettings() 'This is used during the add-in load routine
         'Just check if key settings have been initiated yet and init if necessary
@@ -37,7 +37,7 @@ Module M_InitiateMapTracker
             ' Use the personal folder for Windows7
             dbPath = Environment.GetFolderPath( _
                 Environment.SpecialFolder.MyDocuments) _
-                    & "\Northwind\MAP\Map Tracker\MMDB\defaultMmDbase.s3db"
+                    & "\Contoso\MAP\Map Tracker\MMDB\defaultMmDbase.s3db"
 
             My.Settings.mtDefaultDatabasePath = dbPath
             My.Settings.mtDefaultDatabasePathStatic = dbPath

@@ -673,8 +673,8 @@ Public Class F_MyMapsPlusTaskPane2
                                 If MsgBox("MyMapsPlus is in enhanced mode. You have chosen to open a time stamped copy of the selected Map. Do you wish to continue? Selecting No will open the Map normally.", vbYesNo, "MyMapsplus Enhanced Mode Notification") = MsgBoxResult.Yes Then
                                     Dim SelectedFilePath, SelectedFileNameWithoutExtension, TimeStampDateTime As String
                                     Dim MindManagerMap As Document
-                                    SelectedFilePath = Path.GetDirectoryName(ci.Path)
-                                    SelectedFileNameWithoutExtension = Path.GetFileNameWithoutExtension(ci.Path)
+                                    SelectedFilePath = IO.Path.GetDirectoryName(ci.Path)
+                                    SelectedFileNameWithoutExtension = IO.Path.GetFileNameWithoutExtension(ci.Path)
                                     ' The stamp is 8 date digits, an underscore and 6 time digits,
                                     ' 15 characters in all. It is read from Now twice, so the date
                                     ' and time parts come from separate calls.
@@ -862,7 +862,7 @@ Public Class F_MyMapsPlusTaskPane2
 #Region "Context Menu code"
     Private ReadOnly m_WindowsContextMenu As New WindowsContextMenu
 
-    Private Function IsWithin(ByVal Ctl As Control, ByVal e As MouseEventArgs) As Boolean
+    Private Function IsWithin(ByVal Ctl As System.Windows.Forms.Control, ByVal e As MouseEventArgs) As Boolean
         Dim rslt As Boolean = False
         If e.X >= 0 AndAlso e.Y >= 0 Then
             Dim clRect As Rectangle = Ctl.ClientRectangle
@@ -914,7 +914,7 @@ Public Class F_MyMapsPlusTaskPane2
             ' instead of an item menu.
             If IsNothing(SelectedListViewItem) OrElse lv1.SelectedItems.Count < 1 Then
                 'Get the folder context menu
-                GetFolderMenu(Control.MousePosition)
+                GetFolderMenu(System.Windows.Forms.Control.MousePosition)
             Else
                 'Get the selected Item(s) context menu
                 Dim CSIlist(lv1.SelectedItems.Count - 1) As CShItem
@@ -929,7 +929,7 @@ Public Class F_MyMapsPlusTaskPane2
                 bMultiMenu = True
 
                 If lv1.SelectedItems.Count > 1 Then bMultiMenu = False
-                If m_WindowsContextMenu.ShowMenu(Me.Handle, CSIlist, Control.MousePosition, bMultiMenu, cmii) Then
+                If m_WindowsContextMenu.ShowMenu(Me.Handle, CSIlist, System.Windows.Forms.Control.MousePosition, bMultiMenu, cmii) Then
                     ' capture the rename request before passing on the command
                     ' to the file system
 

@@ -22,7 +22,7 @@ Imports System.Drawing.Imaging
 Namespace Capabilities.QuickPDF
 Module M_QuickPDF
 
-    Private myImage As Image
+    Private myImage As System.Drawing.Image
     Private ReadOnly s_ApplicationPath As String = System.Environment.GetFolderPath(Environment.SpecialFolder.ProgramFiles) & "\Northwind Software\QuickPDF"
     Private s_PDFSavePath As String = String.Empty
     Public s_FooterText As String = String.Empty
@@ -69,7 +69,7 @@ Module M_QuickPDF
         '' and apply an orientation for the pdf created. Then sync image to landscape orientation of page
         ''---------------------------------------------------------------------------------------------------
 
-        myImage = Image.FromFile(str_CopyMmOriginal) 'load the image in memory as an object
+        myImage = System.Drawing.Image.FromFile(str_CopyMmOriginal) 'load the image in memory as an object
 
         ' determine the orientation of the Mindmap
 
