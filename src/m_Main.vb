@@ -2325,13 +2325,6 @@ Module m_Main
     End Sub
 
     ''' <summary>
-    ''' The #TCD stamp of the document-modified handler, kept where GetNorritroTopicChangeDateAndTime reads it.
-    ''' </summary>
-    Public Sub AddOrUpdateOlympicTopicChangedDateAndTime(ByRef t_Topic As Topic, ByVal str_DateTime As Date)
-        AddOrUpdateNorritroTopicChangedDateAndTime(t_Topic, str_DateTime)
-    End Sub
-
-    ''' <summary>
     ''' Returns the Date default value, Nothing, when the namespace is missing. The same default is
     ''' returned when the namespace exists but the attribute is empty, because the function result
     ''' is then never assigned.

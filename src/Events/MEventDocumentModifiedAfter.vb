@@ -68,7 +68,7 @@ Namespace Events
                                         ' equals Connect.int_SelectedTopicChanged.
                                         If mDocumentObject.Xml.GetHashCode <> Connect.int_SelectedTopicChanged Then
                                             'Log that the topic was changed
-                                            m_Main.AddOrUpdateOlympicTopicChangedDateAndTime(mDocumentObject, Date.Now)
+                                            m_Main.AddOrUpdateNorritroTopicChangedDateAndTime(mDocumentObject, Date.Now)
 
                                             'Log the change of priority
                                             If My.Settings.settLogTopicChnageToReview Then

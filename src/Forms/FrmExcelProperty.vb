@@ -158,7 +158,7 @@ Public Class FrmExcelProperty
         InitializeComponent()
 
         'Retrieve key of registry to check excel file list
-        Me.oKeyExcelFileList = Registry.CurrentUser.OpenSubKey("Software\BrimeVia\MAPforMindManager\Settings\ExcelFileList", True)
+        Me.oKeyExcelFileList = Registry.CurrentUser.OpenSubKey("Software\Olympic Limited\MAPforMindManager\Settings\ExcelFileList", True)
 
         ' The ExcelFileList key must already exist; OpenSubKey returns Nothing when it does not.
         Dim arrayFileNames() As String = oKeyExcelFileList.GetValueNames
@@ -192,7 +192,7 @@ Public Class FrmExcelProperty
         Dim status = True
         Dim selectedFileName = cboSpreadsheetFile.Text
         Dim excelFileValid = False
-        Dim fileListKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\BrimeVia\MAPforMindManager\Settings\ExcelFileList", True)
+        Dim fileListKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Olympic Limited\MAPforMindManager\Settings\ExcelFileList", True)
         For Each plan In fileListKey.GetValueNames
             If plan = selectedFileName Then
                 Me.strExcelFilePath = fileListKey.GetValue(plan).ToString 'Populate the variable with the associate path to the spreadsheet

@@ -340,7 +340,7 @@ Public Class FrmUpdateExcelProperty
         Dim MachineRegKey As RegistryKey = Registry.CurrentUser
         ' Value names in this key are the file names shown in the list, and each value's data is
         ' the full path.
-        Dim fileListKey As RegistryKey = MachineRegKey.OpenSubKey("Software\BrimeVia\MAPforMindManager\Settings\ExcelFileList", True)
+        Dim fileListKey As RegistryKey = MachineRegKey.OpenSubKey("Software\Olympic Limited\MAPforMindManager\Settings\ExcelFileList", True)
 
         For Each strProperty In fileListKey.GetValueNames
 
@@ -381,7 +381,7 @@ Public Class FrmUpdateExcelProperty
             Dim blnFind As Boolean = False
 
             Dim MachineRegKey As RegistryKey = Registry.CurrentUser
-            Dim fileListKey As RegistryKey = MachineRegKey.OpenSubKey("Software\BrimeVia\MAPforMindManager\Settings\ExcelFileList", True)
+            Dim fileListKey As RegistryKey = MachineRegKey.OpenSubKey("Software\Olympic Limited\MAPforMindManager\Settings\ExcelFileList", True)
             Dim strProperty As String
 
             For Each strProperty In fileListKey.GetValueNames

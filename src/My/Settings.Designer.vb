@@ -1118,6 +1118,26 @@ Namespace My
             End Set
         End Property
 
+        <UserScopedSetting(), Global.System.Diagnostics.DebuggerNonUserCode(), DefaultSettingValue("https://www.googleapis.com/customsearch/v1?")>
+        Public Property settCustomSearchUrl() As String
+            Get
+                Return CType(Me("settCustomSearchUrl"), String)
+            End Get
+            Set
+                Me("settCustomSearchUrl") = value
+            End Set
+        End Property
+
+        <UserScopedSetting(), Global.System.Diagnostics.DebuggerNonUserCode(), DefaultSettingValue("http://www.addin-updates.example")>
+        Public Property settUpdateSiteUrl() As String
+            Get
+                Return CType(Me("settUpdateSiteUrl"), String)
+            End Get
+            Set
+                Me("settUpdateSiteUrl") = value
+            End Set
+        End Property
+
         <UserScopedSetting(), Global.System.Diagnostics.DebuggerNonUserCode(), DefaultSettingValue("True")>
         Public Property settDisplayFormsCenterScreen() As Boolean
             Get

@@ -16,10 +16,11 @@ Module ExampleHost
         Dim maps As New ListBox With {.Dock = DockStyle.Fill}
         win.Controls.Add(maps)
         app.hWnd = win.Handle.ToInt32()
-        AddHandler win.Activated, Sub()
-                                      maps.Items.Clear()
-                                      For Each d In app.Documents : maps.Items.Add(d.FullName) : Next
-                                  End Sub
+        Dim listMaps = Sub()
+                           maps.Items.Clear()
+                           For Each d In app.Documents : maps.Items.Add(d.FullName) : Next
+                       End Sub
+        AddHandler win.Activated, Sub() listMaps()
 
         Dim custom As Array = New Object() {}
         Dim addin As New MAPforMindManager.Connect()
@@ -29,6 +30,7 @@ Module ExampleHost
                                        addin.OnBeginShutdown(custom)
                                        addin.OnDisconnection(ext_DisconnectMode.ext_dm_HostShutdown, custom)
                                    End Sub
+        listMaps()
         System.Windows.Forms.Application.Run(win)
     End Sub
 End Module
