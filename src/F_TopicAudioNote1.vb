@@ -64,7 +64,7 @@ Public Class F_TopicAudioNote1
                 Label1.Text = "00:00:00"
 
                 ' The alias recsound is shared by the record, save and close commands.
-                mciSendString("open new Type waveaudio Alias recsound", "", 0, 0)
+                Try : mciSendString("open new Type waveaudio Alias recsound", "", 0, 0) : Catch ex As DllNotFoundException : Return : End Try
                 ' 11025 samples per second × 2 channels × 2 bytes (16 bits) gives an alignment of
                 ' 4 bytes per frame and 11025 × 4 = 44100 bytes per second; change these values
                 ' together.

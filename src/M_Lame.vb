@@ -7,8 +7,8 @@ Module M_Lame
         Try
             Dim P As New ProcessStartInfo
             ' Fixed 128 kbit/s bitrate. Both paths are quoted so that spaces survive.
-            P.Arguments = " -b128 --silent """ & inFile & """ """ & outFile & """"
-            P.FileName = Connect.str_MapAppPath + "lame.exe"
+            P.Arguments = (" -b128 --silent """ & inFile & """ """ & outFile & """").Replace("\", IO.Path.DirectorySeparatorChar)
+            P.FileName = (Connect.str_MapAppPath + "lame.exe").Replace("\", IO.Path.DirectorySeparatorChar)
             Dim U As New Process
             U.StartInfo = P
             U.Start()

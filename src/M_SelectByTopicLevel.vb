@@ -32,7 +32,7 @@ Module M_SelectByTopicLevel
 
     End Sub
 
-    Public Sub TSTF_TopicFound(ByVal topic As Mindjet.MindManager.Interop.Topic)
+    Public Sub TSTF_TopicFound(ByVal topic As Mindjet.MindManager.Interop.Topic) Handles tf_SelectByLevel.TopicFound
 
         Try
 
