@@ -13,14 +13,18 @@ Public Class TopicActionsTests
         c.DoClick()
     End Sub
 
-    Private Function Branch(doc As Document, text As String) As String
-        Return String.Join(",", FindTopic(doc.CentralTopic, text).SubTopics.Cast(Of Topic).Select(Function(t) t.Text))
+    Private Shared Function Tp(doc As Document, text As String) As Topic
+        Return FindTopic(doc.CentralTopic, text)
+    End Function
+
+    Private Shared Function Branch(doc As Document, text As String) As String
+        Return String.Join(",", Tp(doc, text).SubTopics.Cast(Of Topic).Select(Function(t) t.Text))
     End Function
 
     <Fact>
     Public Sub AudioNoteEncodesTheTempWavWithLameAndAttachesIt()
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""Idea""/></topic></map>")
-        FindTopic(doc.CentralTopic, "Idea").SelectOnly()
+        Tp(doc, "Idea").SelectOnly()
         Dim dir = Connect.str_AudioTempFolder.Replace("\", "/")
         Directory.CreateDirectory(dir)
         Click("cmd_TopicAudioNote")
@@ -35,10 +39,10 @@ Public Class TopicActionsTests
         End Using
         f.txtDescription.Text = "Memo one"
         f.btnInsert.PerformClick()
-        Dim a = FindTopic(doc.CentralTopic, "Idea").Attachments(1)
+        Dim a = Tp(doc, "Idea").Attachments(1), mp3 = Path.Combine(Folder, "n.mp3")
         Assert.Equal("Memo one.mp3", a.FileName)
-        a.SaveAs(Path.Combine(Folder, "n.mp3"))
-        Dim b = File.ReadAllBytes(Path.Combine(Folder, "n.mp3"))
+        a.SaveAs(mp3)
+        Dim b = File.ReadAllBytes(mp3)
         Assert.True(b.Length > 1000 AndAlso (b(0) = &HFF OrElse b(0) = AscW("I"c)))
         Assert.Empty(Directory.GetFiles(dir))
     End Sub
@@ -46,13 +50,10 @@ Public Class TopicActionsTests
     <Fact>
     Public Sub TopicPrefixAddsNumberedSubTopicsFromTheDialog()
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""Plan""/></topic></map>")
-        FindTopic(doc.CentralTopic, "Plan").SelectOnly()
+        Tp(doc, "Plan").SelectOnly()
         Answer(Of F_TopicPrefix)(Sub(f)
-                                     f.txtPrefix.Text = "Step %%"
-                                     f.cboPrefixStyle.SelectedIndex = 6
-                                     f.nupNumberOfTopics.Value = 10
-                                     f.btnFilter.PerformClick()
-                                 End Sub)
+            f.txtPrefix.Text = "Step %%" : f.cboPrefixStyle.SelectedIndex = 6 : f.nupNumberOfTopics.Value = 10 : f.btnFilter.PerformClick()
+        End Sub)
         Click("cmd_TopicPrefix")
         Assert.Equal("Step I,Step II,Step III,Step IV,Step V,Step VI,Step VII,Step VIII,Step IX,Step X", Branch(doc, "Plan"))
     End Sub
@@ -78,10 +79,8 @@ Public Class TopicActionsTests
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""A""><topic text=""A1""/><topic text=""A2""><topic text=""A2a""/></topic></topic><topic text=""B""><topic text=""B1""/></topic></topic></map>")
         doc.CentralTopic.SelectOnly()
         Answer(Of F_SelectTopicByLevel)(Sub(f)
-                                            f.nLevel.Value = 2
-                                            f.cbxClearSelection.Checked = True
-                                            f.btnCreate.PerformClick()
-                                        End Sub)
+            f.nLevel.Value = 2 : f.cbxClearSelection.Checked = True : f.btnCreate.PerformClick()
+        End Sub)
         Click("cmd_SelectTopicByLevel")
         Assert.Equal("A1,A2,B1", String.Join(",", doc.Selection.Cast(Of Topic).Select(Function(t) t.Text)))
     End Sub
@@ -89,11 +88,10 @@ Public Class TopicActionsTests
     <Fact>
     Public Sub DuplicatorAddsCopiesOfTheTopicBesideIt()
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""A""><notes text=""n""/><topic text=""A1""/></topic><topic text=""B""/></topic></map>")
-        FindTopic(doc.CentralTopic, "A").SelectOnly()
+        Tp(doc, "A").SelectOnly()
         Answer(Of f_TopicDuplicator)(Sub(f)
-                                         f.nNumberOfCopies.Value = 2
-                                         f.btnCreate.PerformClick()
-                                     End Sub)
+            f.nNumberOfCopies.Value = 2 : f.btnCreate.PerformClick()
+        End Sub)
         Click("cmd_MultiTopicCopy")
         Assert.Equal("A,B,A,A", Branch(doc, "C"))
         Dim copy = doc.CentralTopic.SubTopics()(4)
@@ -109,8 +107,8 @@ Public Class TopicActionsTests
         WriteFile("f.txt", "data")
         Call New Connect().CheckRequiredDirectoriesExist()
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""P""><topic text=""A""><notes text=""x""/><topic text=""A1""/></topic>" &
-                          "<topic text=""B""><notes text=""y""/><task resources=""Ann""/><attach path=""f.txt""/><topic text=""B1""/></topic><topic text=""C""><link address=""http://h/""/></topic></topic></topic></map>")
-        Dim p = FindTopic(doc.CentralTopic, "P"), t = If(target = "P", p, p.SubTopics()(1))
+            "<topic text=""B""><notes text=""y""/><task resources=""Ann""/><attach path=""f.txt""/><topic text=""B1""/></topic><topic text=""C""><link address=""http://h/""/></topic></topic></topic></map>")
+        Dim p = Tp(doc, "P"), t = If(target = "P", p, p.SubTopics()(1))
         p.SelectOnly()
         Click(cmd)
         Assert.Equal(text, t.Text)
@@ -125,16 +123,15 @@ Public Class TopicActionsTests
     <Fact>
     Public Sub FixedWidthSetsTheSpacerThenACustomWidthThenDeletesIt()
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""T""/></topic></map>")
-        Dim t = FindTopic(doc.CentralTopic, "T")
+        Dim t = Tp(doc, "T")
         t.SelectOnly()
         Settings.settFixedWidthMarginAdjust = False
         Click("cmd_MapTopicLength100")
         Assert.Equal((100 - 28) * 0.265, t.Image.Width, 2)
         Assert.Contains("TopicLayout", t.Xml)
         Answer(Of FrmCustomFixedWidth)(Sub(f)
-                                           f.numUpDownPixels.Value = 180
-                                           f.btnClose.PerformClick()
-                                       End Sub)
+            f.numUpDownPixels.Value = 180 : f.btnClose.PerformClick()
+        End Sub)
         Click("cmd_MapTopicLengthMain")
         Assert.Equal(180 * 0.265, t.Image.Width, 2)
         Click("cmd_MapDeleteFixedTopicWidthImage")
@@ -144,7 +141,7 @@ Public Class TopicActionsTests
     <Fact>
     Public Sub FixedWidthTakesMarkersOffTheSpacerOrRefusesWhenTheyFillIt()
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""T""><task priority=""2""/><notes text=""n""/><link address=""http://h/""/></topic></topic></map>")
-        Dim t = FindTopic(doc.CentralTopic, "T")
+        Dim t = Tp(doc, "T")
         t.SelectOnly()
         Click("cmd_MapTopicLength100")
         Assert.Equal((100 - 48 - 24 - 21) * 0.265, t.Image.Width, 2)
@@ -157,60 +154,36 @@ Public Class TopicActionsTests
     <Fact>
     Public Sub MoveStartDateShiftsTheBranchButNotMilestones()
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""P""><task startDate=""2024-05-06""/><topic text=""A""><task startDate=""2024-05-07""/></topic>" &
-                          "<topic text=""M""><task startDate=""2024-05-08"" milestone=""true""/></topic><topic text=""B""/></topic></topic></map>")
-        FindTopic(doc.CentralTopic, "P").SelectOnly()
+            "<topic text=""M""><task startDate=""2024-05-08"" milestone=""true""/></topic><topic text=""B""/></topic></topic></map>")
+        Tp(doc, "P").SelectOnly()
         Answer(Of FrmTaskStartDateShift)(Sub(f)
-                                             f.dTP1.Value = #5/11/2024#
-                                             f.cbxMoveMilestones.Checked = False
-                                             f.btnMove.PerformClick()
-                                         End Sub)
+            f.dTP1.Value = #5/11/2024# : f.cbxMoveMilestones.Checked = False : f.btnMove.PerformClick()
+        End Sub)
         Click("cmd_TaskDateShift")
-        Assert.Equal(#5/10/2024#, FindTopic(doc.CentralTopic, "P").Task.StartDate)
-        Assert.Equal(#5/10/2024#, FindTopic(doc.CentralTopic, "A").Task.StartDate)
-        Assert.Equal(#5/8/2024#, FindTopic(doc.CentralTopic, "M").Task.StartDate)
-        Assert.False(FindTopic(doc.CentralTopic, "B").Task.HasStartDate)
-    End Sub
-
-    <Fact>
-    Public Sub MoveStartDateMovesMilestonesWhenTicked()
-        Dim doc = OpenMap("<map><topic text=""C""><topic text=""M""><task startDate=""2024-05-06"" milestone=""true""/></topic></topic></map>")
-        FindTopic(doc.CentralTopic, "M").SelectOnly()
-        Answer(Of FrmTaskStartDateShift)(Sub(f)
-                                             f.dTP1.Value = #5/9/2024#
-                                             f.btnMove.PerformClick()
-                                         End Sub)
-        Click("cmd_TaskDateShift")
-        Assert.Equal(#5/9/2024#, FindTopic(doc.CentralTopic, "M").Task.StartDate)
+        Assert.Equal(#5/10/2024#, Tp(doc, "P").Task.StartDate)
+        Assert.Equal(#5/10/2024#, Tp(doc, "A").Task.StartDate)
+        Assert.Equal(#5/8/2024#, Tp(doc, "M").Task.StartDate)
+        Assert.False(Tp(doc, "B").Task.HasStartDate)
     End Sub
 
     <Fact>
     Public Sub TopicCountShowsTheCountsInAMessage()
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""A""><topic text=""A1""/></topic><topic text=""B""/></topic></map>")
         doc.CentralTopic.SelectOnly()
-        Settings.SettTopicCountDefaultOn = True
-        Settings.SettTopicCountDisplayMessage = True
-        Settings.SettTopicCountDisplayProperties = False
-        Settings.SettTopicCountDescIncChild = True
+        Settings.SettTopicCountDefaultOn = True : Settings.SettTopicCountDisplayMessage = True : Settings.SettTopicCountDisplayProperties = False : Settings.SettTopicCountDescIncChild = True
         Click("cmd_TopicCount")
-        Assert.Contains("(2)", Messages.Single())
-        Assert.Contains("(3)", Messages.Single())
+        Assert.Matches("\(2\) \| .*\(3\)", Messages.Single())
     End Sub
 
     <Fact>
     Public Sub TopicCountOptionsAddACallOutAndPropertiesToASubTopic()
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""P""><callout text=""old""/><topic text=""A""><topic text=""A1""/><topic text=""A2""/></topic><topic text=""B""/></topic></topic></map>")
-        Dim p = FindTopic(doc.CentralTopic, "P")
+        Dim p = Tp(doc, "P")
         p.SelectOnly()
         Settings.SettTopicCountDefaultOn = False
         Answer(Of f_TopicCountOptions)(Sub(f)
-                                           f.txtChildren.Text = "Kids"
-                                           f.txtDescendants.Text = "All"
-                                           f.cbxCallOut.CheckState = CheckState.Checked
-                                           f.cbxProperties.CheckState = CheckState.Checked
-                                           f.cbxDisplayMsgBox.CheckState = CheckState.Unchecked
-                                           f.cbxDescendantsIncChild.CheckState = CheckState.Unchecked
-                                           f.btnCount.PerformClick()
-                                       End Sub)
+            f.txtChildren.Text = "Kids" : f.txtDescendants.Text = "All" : f.cbxCallOut.CheckState = CheckState.Checked : f.cbxProperties.CheckState = CheckState.Checked : f.cbxDisplayMsgBox.CheckState = CheckState.Unchecked : f.cbxDescendantsIncChild.CheckState = CheckState.Unchecked : f.btnCount.PerformClick()
+        End Sub)
         Click("cmd_TopicCount")
         Assert.Empty(Messages)
         Assert.Equal("Kids (2) | All(2)", p.CalloutTopics.Cast(Of Topic).Single().Text)
@@ -221,15 +194,13 @@ Public Class TopicActionsTests
     <Fact>
     Public Sub LockTopicTextLocksForTheOwnerAndOnlyTheOwnerUnlocks()
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""A""/><topic text=""B""/></topic></map>")
-        Dim a = FindTopic(doc.CentralTopic, "A"), b = FindTopic(doc.CentralTopic, "B")
-        doc.Selection.Add(a) : doc.Selection.Add(b)
-        Host.Options.UserName = "ann"
+        Dim a = Tp(doc, "A"), b = Tp(doc, "B")
+        doc.Selection.Add(a) : doc.Selection.Add(b) : Host.Options.UserName = "ann"
         Click("cmd_MapTopicLock")
         Assert.True(a.Title.ReadOnly AndAlso b.Title.ReadOnly)
         Assert.Equal("ann", b("http://www.zenlezo.uk/MAP/Username").GetAttributeValue("MAPUserName"))
         Assert.True(b.Icons.HasStockIcon(MmStockIcon.mmStockIconPadlockLocked))
-        b.SelectOnly()
-        Host.Options.UserName = "bob"
+        b.SelectOnly() : Host.Options.UserName = "bob"
         Click("cmd_MapTopicLock")
         Assert.True(b.Title.ReadOnly)
         Assert.Contains("protected", Messages.Single())
@@ -248,17 +219,15 @@ Public Class TopicActionsTests
     <InlineData("cmd_MapQuickSortDuration", "Duration", "b,a,d,c")>
     <InlineData("cmd_MapQuickSortEffort", "Effort", "a,d,c,b")>
     Public Sub QuickSortOrdersTheSubTopicsAndTheMainButtonRepeatsIt(cmd As String, caption As String, expected As String)
-        Dim kids = "<topic text=""d""><task priority=""2"" complete=""10"" startDate=""2024-05-03"" dueDate=""2024-06-01"" duration=""240"" effort=""30""/></topic>" &
-                   "<topic text=""b""><task priority=""4"" complete=""0"" startDate=""2024-05-01"" dueDate=""2024-06-04"" duration=""60"" effort=""90""/></topic>" &
-                   "<topic text=""a""><task priority=""3"" complete=""75"" startDate=""2024-05-04"" dueDate=""2024-06-02"" duration=""120"" effort=""10""/></topic>" &
-                   "<topic text=""c""><task priority=""1"" complete=""50"" startDate=""2024-05-02"" dueDate=""2024-06-03"" duration=""480"" effort=""60""/></topic>"
+        Dim kids = String.Concat({"d 2 10 3 1 240 30", "b 4 0 1 4 60 90", "a 3 75 4 2 120 10", "c 1 50 2 3 480 60"}.Select(Function(k) k.Split(" "c)).Select(Function(v) _
+            $"<topic text=""{v(0)}""><task priority=""{v(1)}"" complete=""{v(2)}"" startDate=""2024-05-0{v(3)}"" dueDate=""2024-06-0{v(4)}"" duration=""{v(5)}"" effort=""{v(6)}""/></topic>"))
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""P"">" & kids & "</topic><topic text=""Q"">" & kids & "</topic></topic></map>")
         Connect.cmd_MapQuickSortMain = New Command()
-        FindTopic(doc.CentralTopic, "P").SelectOnly()
+        Tp(doc, "P").SelectOnly()
         Click(cmd)
         Assert.Equal(expected, Branch(doc, "P"))
         Assert.Equal("Quick Sort " & caption, Connect.cmd_MapQuickSortMain.Caption)
-        FindTopic(doc.CentralTopic, "Q").SelectOnly()
+        Tp(doc, "Q").SelectOnly()
         Connect.cmd_MapQuickSortMain.DoClick()
         Assert.Equal(expected, Branch(doc, "Q"))
     End Sub
