@@ -23,7 +23,7 @@ Module MTaskPaneMap2
     Sub DeinitMap2TaskPane()
         TpMap2.Visible = False
         TpMap2.TabVisible = False
-        System.Runtime.InteropServices.Marshal.ReleaseComObject(TpMap2)
+        If System.Runtime.InteropServices.Marshal.IsComObject(TpMap2) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(TpMap2)
     End Sub
 
 End Module

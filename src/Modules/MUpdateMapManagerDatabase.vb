@@ -335,7 +335,7 @@ Public Module MUpdateMapManagerDatabase
                 End If
             End If
             ' This removes every file in the folder, not only this call's preview.
-            Dim di As New IO.DirectoryInfo(MtMVariables.mMUserAppPath & "\Temp\")
+            Dim di As New IO.DirectoryInfo(MtMVariables.mMUserDocsPath & "\TEMP\")
             Dim aryFi As IO.FileInfo() = di.GetFiles()
             For Each fi As IO.FileInfo In aryFi
                 fi.Delete()

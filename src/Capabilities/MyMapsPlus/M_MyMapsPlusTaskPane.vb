@@ -25,7 +25,7 @@ Namespace Capabilities.MyMapsPlus
             tp_MyMapsPlusTaskPane.TabVisible = False
             ' Hide the pane before releasing it; afterwards this variable is unusable until
             ' InitialiseMyMapsPlusTaskPane runs again.
-            System.Runtime.InteropServices.Marshal.ReleaseComObject(tp_MyMapsPlusTaskPane)
+            If System.Runtime.InteropServices.Marshal.IsComObject(tp_MyMapsPlusTaskPane) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(tp_MyMapsPlusTaskPane)
 
         End Sub
 

@@ -155,15 +155,15 @@ Module M_TopicTrackeLEControlStrips
     ''' </summary>
     Public Sub DeInintialiseTopicTrackerLEControlStrips()
         OMapMm.ControlStripTypeRegistry.UnRegisterControlStripType("cs_RefreshTrackedTopic")
-        Runtime.InteropServices.Marshal.ReleaseComObject(cs_RefreshTrackedTopic)
-        Runtime.InteropServices.Marshal.ReleaseComObject(cmd_RefreshTrackedTopic)
+        If Runtime.InteropServices.Marshal.IsComObject(cs_RefreshTrackedTopic) Then Runtime.InteropServices.Marshal.ReleaseComObject(cs_RefreshTrackedTopic)
+        If Runtime.InteropServices.Marshal.IsComObject(cmd_RefreshTrackedTopic) Then Runtime.InteropServices.Marshal.ReleaseComObject(cmd_RefreshTrackedTopic)
         OMapMm.ControlStripTypeRegistry.UnRegisterControlStripType("cs_RefreshTrackedTopicDisconnected")
-        Runtime.InteropServices.Marshal.ReleaseComObject(cs_RefreshTrackedTopicDisconnected)
-        Runtime.InteropServices.Marshal.ReleaseComObject(cmd_RefreshTrackedTopicDisconnected)
-        Runtime.InteropServices.Marshal.ReleaseComObject(cmd_OpenSourceMap)
-        Runtime.InteropServices.Marshal.ReleaseComObject(cmd_ClearTrackedTopic)
-        Runtime.InteropServices.Marshal.ReleaseComObject(cmd_UpdateContext)
-        Runtime.InteropServices.Marshal.ReleaseComObject(cmd_UpdateMap)
+        If Runtime.InteropServices.Marshal.IsComObject(cs_RefreshTrackedTopicDisconnected) Then Runtime.InteropServices.Marshal.ReleaseComObject(cs_RefreshTrackedTopicDisconnected)
+        If Runtime.InteropServices.Marshal.IsComObject(cmd_RefreshTrackedTopicDisconnected) Then Runtime.InteropServices.Marshal.ReleaseComObject(cmd_RefreshTrackedTopicDisconnected)
+        If Runtime.InteropServices.Marshal.IsComObject(cmd_OpenSourceMap) Then Runtime.InteropServices.Marshal.ReleaseComObject(cmd_OpenSourceMap)
+        If Runtime.InteropServices.Marshal.IsComObject(cmd_ClearTrackedTopic) Then Runtime.InteropServices.Marshal.ReleaseComObject(cmd_ClearTrackedTopic)
+        If Runtime.InteropServices.Marshal.IsComObject(cmd_UpdateContext) Then Runtime.InteropServices.Marshal.ReleaseComObject(cmd_UpdateContext)
+        If Runtime.InteropServices.Marshal.IsComObject(cmd_UpdateMap) Then Runtime.InteropServices.Marshal.ReleaseComObject(cmd_UpdateMap)
     End Sub
 
 End Module
