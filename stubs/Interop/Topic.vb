@@ -229,8 +229,8 @@ Namespace Mindjet.MindManager.Interop
             Get
                 If Not withAutomatic Then Return UserIcons
                 Dim i As New Icons With {.L = UserIcons.L, .Auto = New List(Of Icon)}
-                If Task.Complete > 0 Then i.Auto.Add(New Icon With {.Type = MmIconType.mmIconTypeAutomaticTaskComplete, .Name = "Complete " & Task.Complete})
-                If Task.Priority > 0 Then i.Auto.Add(New Icon With {.Type = MmIconType.mmIconTypeAutomaticTaskPriority, .Name = "Priority " & CInt(Task.Priority)})
+                If Task.Complete > 0 Then i.Auto.Add(New Icon With {.Type = MmIconType.mmIconTypeAutomaticTaskComplete, .Name = "TaskCompleteIcon-" & Array.FindLastIndex({0, 10, 25, 35, 50, 65, 75, 90, 100}, Function(v) v <= Task.Complete)})
+                If Task.Priority > 0 Then i.Auto.Add(New Icon With {.Type = MmIconType.mmIconTypeAutomaticTaskPriority, .Name = "TaskPriorityIcon-" & CInt(Task.Priority)})
                 Return i
             End Get
         End Property
