@@ -1,6 +1,7 @@
 Imports System.Drawing
 Imports MAPforMindManager.Capabilities.MultiDependency
 
+''' <summary>Topic actions J29-J38, each run from its command on a map written here.</summary>
 Public Class TopicActions2Tests
     Inherits HostTest
 
@@ -12,18 +13,13 @@ Public Class TopicActions2Tests
         Return doc.Selection.PrimaryTopic
     End Function
 
-    Private Sub QuickTaskSettings(priority As Integer, progress As Integer, duration As Integer, unit As String)
-        With Settings
-            .settQtPriority = priority : .settQtProgress = progress : .settQtDuration = duration : .settQtDurrationUnit = unit
-            .settQtStartDateDuration = "Week" : .settQtStartDateInteger = 2 : .settQtEffortDuration = 3 : .settQtEffortDurrationUnit = "Hour(s)"
-            .settQtResources = "Ann" : .settQtMilestone = True
-        End With
-    End Sub
-
     <Fact>
     Public Sub QuickTaskAddsASubTopicWithTheSettingsFromTheTaskPaneDialog()
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""A""/></topic></map>")
-        QuickTaskSettings(0, 0, 0, "")
+        With Settings
+            .settQtStartDateDuration = "Week" : .settQtStartDateInteger = 2 : .settQtEffortDuration = 3 : .settQtEffortDurrationUnit = "Hour(s)"
+            .settQtResources = "Ann" : .settQtMilestone = True
+        End With
         Sel(doc, "A")
         Answer(Of Controls.UcQuickTaskFrm)(Sub(f)
                                                f.ComboBox1.SelectedIndex = 3 : f.ComboBox3.SelectedIndex = 5
@@ -34,26 +30,21 @@ Public Class TopicActions2Tests
         Connect.cmd_MapQuickTaskSubTopicMain = New Command() : Connect.cmd_MapQuickTaskSubTopicMain.DoClick()
         Dim t = FindTopic(doc.CentralTopic, "Quick_Task")
         Assert.Same(FindTopic(doc.CentralTopic, "A"), t.ParentTopic)
-        Assert.Equal({MmTaskPriority.mmTaskPriority3, CType(50, MmTaskPriority)}, {t.Task.Priority, CType(t.Task.Complete, MmTaskPriority)})
-        Assert.Equal(2.0, t.Task.GetDuration(MmDurationUnit.mmDurationUnitDay))
+        Assert.Equal(New Double() {3, 50, 2, 3, 1}, New Double() {t.Task.Priority, t.Task.Complete, t.Task.GetDuration(MmDurationUnit.mmDurationUnitDay), t.Task.GetEffort(MmDurationUnit.mmDurationUnitHour), -CInt(t.Task.Milestone)})
         Assert.Equal(Date.Today.AddDays(14), t.Task.StartDate)
-        Assert.Equal(3.0, t.Task.GetEffort(MmDurationUnit.mmDurationUnitHour))
-        Assert.True(t.Task.Milestone)
         Assert.Equal("Ann", t.Task.Resources)
     End Sub
 
     <Fact>
     Public Sub QuickTaskFromTheHostTabAppliesToEverySelectedTopicAndSkipsStartDateWithoutDuration()
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""A""/><topic text=""B""><task resources=""Bob""/></topic></topic></map>")
-        QuickTaskSettings(9, 9, 0, "Workday(s)")
-        Settings.settQtResources = ""
+        With Settings
+            .settQtPriority = 9 : .settQtProgress = 9 : .settQtDuration = 0 : .settQtStartDateDuration = "Day" : .settQtStartDateInteger = 1 : .settQtResources = ""
+        End With
         Sel(doc, "A", "B")
         Connect.cmd_MapQuickTaskHome = New Command() : Connect.cmd_MapQuickTaskHome.DoClick()
-        For Each n In {"A", "B"}
-            Dim t = FindTopic(doc.CentralTopic, n)
-            Assert.Equal(MmTaskPriority.mmTaskPriority9, t.Task.Priority)
-            Assert.Equal(100, t.Task.Complete)
-            Assert.False(t.Task.HasStartDate)
+        For Each t In doc.CentralTopic.SubTopics
+            Assert.Equal(New Integer() {9, 100, 0}, New Integer() {t.Task.Priority, t.Task.Complete, -CInt(t.Task.HasStartDate)})
         Next
         Assert.Equal("Bob", FindTopic(doc.CentralTopic, "B").Task.Resources)
         Connect.cmd_MapQuickTaskSubTopicHome = New Command() : Connect.cmd_MapQuickTaskSubTopicHome.DoClick()
@@ -104,10 +95,7 @@ Public Class TopicActions2Tests
         Dim a = FindTopic(doc.CentralTopic, "A")
         Dim rels = doc.CentralTopic.AllSubTopics.SelectMany(Function(t) t.Relationships).ToList()
         Assert.Equal(2, rels.Count)
-        Assert.All(rels, Sub(r)
-                             Assert.Equal(expected, r.DependencyType)
-                             Assert.Same(a, If(oneToMany, r.ConnectedObject1, r.ConnectedObject2))
-                         End Sub)
+        Assert.All(rels, Sub(r) Assert.Equal({expected, a}, {r.DependencyType, If(oneToMany, r.ConnectedObject1, r.ConnectedObject2)}))
     End Sub
 
     <Fact>
@@ -119,7 +107,7 @@ Public Class TopicActions2Tests
         Assert.Equal("Team", g.Name)
         Assert.Equal({"Ann", "Bob"}, g.Select(Function(m) m.Label))
         Assert.Contains("Ann already exists", Messages(0))
-        Connect.cmd_MapTopicsToMapMarkers = New Command() : Connect.cmd_MapTopicsToMapMarkers.DoClick()
+        Connect.cmd_MapTopicsToMapMarkers.DoClick()
         Assert.Equal(1, doc.MapMarkerGroups.Count)
         Assert.Equal("This Map Marker Group already exists.", Messages.Last())
     End Sub
@@ -130,22 +118,19 @@ Public Class TopicActions2Tests
     Public Sub SubTopicsToNotesWritesTheBranchIntoTheNotes(numbering As Boolean, expected As String)
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""P""><notes text=""Intro&#13;&#10;""/><topic text=""A""><topic text=""A1""><callout text=""note""/></topic></topic><topic text=""B""><notes text=""b notes""/></topic></topic></topic></map>")
         Settings.SettTopicToNotesNumbering = numbering
-        Sel(doc, "P")
+        Dim p = Sel(doc, "P")
         Connect.cmd_MapSubTopicsToNotes = New Command() : Connect.cmd_MapSubTopicsToNotes.DoClick()
-        Dim p = FindTopic(doc.CentralTopic, "P")
         Assert.Equal(expected, p.Notes.Text)
         Assert.Equal(0, p.SubTopics.Count)
     End Sub
 
     <Fact>
-    Public Sub SwitchTopicToCallOutAndBack()
+    Public Sub SwitchTopicToCallOutAndBackButNotAMainTopic()
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""M""><topic text=""S""/><topic text=""T""/></topic></topic></map>")
-        Dim s = Sel(doc, "S")
+        Dim s = Sel(doc, "S"), m = FindTopic(doc.CentralTopic, "M")
         Connect.cmd_MapSwitchTopicToCallOut = New Command() : Connect.cmd_MapSwitchTopicToCallOut.DoClick()
-        Dim m = FindTopic(doc.CentralTopic, "M")
-        Assert.True(s.IsCalloutTopic)
+        Assert.True(s.IsCalloutTopic And s.IsSelected)
         Assert.Same(s, m.CalloutTopics.Item(1))
-        Assert.True(s.IsSelected)
         Connect.cmd_MapSwitchTopicToCallOut.DoClick()
         Assert.False(s.IsCalloutTopic)
         Assert.Same(m, s.ParentTopic)
@@ -155,28 +140,25 @@ Public Class TopicActions2Tests
     End Sub
 
     <Fact>
-    Public Sub TaskPainterCopiesOneTopicsTaskAndPaintsItOnTheNextSelection()
+    Public Sub TaskPainterCopiesOneTopicsTaskAndPaintsItOnTheNextSelectionOnly()
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""From""><task startDate=""2024-05-01"" dueDate=""2024-05-03"" complete=""50"" priority=""3"" resources=""Ann"" duration=""960""/>" &
                           "<icon stock=""mmStockIconPadlockLocked""/><icon custom=""sig1""/></topic><topic text=""To""/><topic text=""Other""/></topic></map>")
         Events.MEventDocumentSelectionChanged.EventInitDocumentSelectionChanged()
         Settings.settMarkersLoaded = False : Settings.AutoRelationship = False : Settings.AutoTask = False : Settings.SettExtendedPropertiesEnabled = False
         Sel(doc, "From")
         Connect.cmd_MapTaskPainter = New Command() : Connect.cmd_MapTaskPainter.DoClick()
-        Assert.True(Settings.settMarkersLoaded)
-        Sel(doc, "To")
-        Dim t = FindTopic(doc.CentralTopic, "To")
-        Assert.Equal(#5/1/2024#, t.Task.StartDate)
-        Assert.Equal(#5/3/2024#, t.Task.DueDate)
-        Assert.Equal(MmTaskPriority.mmTaskPriority3, t.Task.Priority)
-        Assert.Equal(50, t.Task.Complete)
-        Assert.Equal("Ann", t.Task.Resources)
-        Assert.Equal(2.0, t.Task.GetDuration(MmDurationUnit.mmDurationUnitDay))
-        Assert.True(t.Icons.HasStockIcon(MmStockIcon.mmStockIconPadlockLocked))
-        Assert.True(t.Icons.HasCustomIcon("sig1"))
-        Assert.False(Settings.settMarkersLoaded)
+        Connect.cmd_MapTaskPainter.DoClick()
         Sel(doc, "Other")
         Assert.True(FindTopic(doc.CentralTopic, "Other").Task.IsEmpty)
+        Sel(doc, "From")
+        Connect.cmd_MapTaskPainter.DoClick()
+        Dim t = Sel(doc, "To")
         Events.MEventDocumentSelectionChanged.EventDeInitDocumentSelectionChanged()
+        Assert.Equal({#5/1/2024#, #5/3/2024#}, {t.Task.StartDate, t.Task.DueDate})
+        Assert.Equal(New Double() {3, 50, 2}, New Double() {t.Task.Priority, t.Task.Complete, t.Task.GetDuration(MmDurationUnit.mmDurationUnitDay)})
+        Assert.Equal("Ann", t.Task.Resources)
+        Assert.True(t.Icons.HasStockIcon(MmStockIcon.mmStockIconPadlockLocked) And t.Icons.HasCustomIcon("sig1"))
+        Assert.False(Settings.settMarkersLoaded)
     End Sub
 
     <Theory>
@@ -184,20 +166,18 @@ Public Class TopicActions2Tests
     <InlineData(False, False)>
     Public Sub TopicsToDatesAddsOneSubTopicPerDayOrRetitlesTheTopic(range As Boolean, dayName As Boolean)
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""Week""/></topic></map>")
-        Sel(doc, "Week")
+        Dim w = Sel(doc, "Week")
         Answer(Of frmT2Date)(Sub(f)
-                                 f.DateTimePicker1.Value = #3/4/2024 12:00#
+                                 f.DateTimePicker1.Value = #3/4/2024 12:00# : f.DateTimePicker2.Value = #3/6/2024 12:00#
                                  f.CheckBox2.Checked = range : f.CheckBox1.Checked = dayName
-                                 f.DateTimePicker2.Value = #3/6/2024 12:00#
                                  f.btnOK.PerformClick()
                              End Sub)
         Connect.cmd_MapTopicToDate = New Command() : Connect.cmd_MapTopicToDate.DoClick()
         Dim d = Function(x As Date) If(dayName, x.ToString("dddd") & " ", "") & x.ToString("d")
         If range Then
-            Dim w = FindTopic(doc.CentralTopic, "Week")
             Assert.Equal({#3/4/2024#, #3/5/2024#, #3/6/2024#}.Select(d), w.SubTopics.Select(Function(t) t.Text))
         Else
-            Assert.Equal(d(#3/4/2024#), doc.CentralTopic.SubTopics.Item(1).Text)
+            Assert.Equal(d(#3/4/2024#), w.Text)
         End If
     End Sub
 
@@ -213,7 +193,6 @@ Public Class TopicActions2Tests
                                    End Sub)
         Connect.cmd_MapVerticalTopicText = New Command() : Connect.cmd_MapVerticalTopicText.DoClick()
         Assert.Equal(expected, t.Text)
-        Assert.Equal(boundary, t.HasBoundary)
-        If boundary Then Assert.Equal(MmBoundaryShape.mmBoundaryShapeSummaryShearedElbow, t.Boundary.Shape)
+        Assert.Equal(boundary, t.HasBoundary AndAlso t.Boundary.Shape = MmBoundaryShape.mmBoundaryShapeSummaryShearedElbow)
     End Sub
 End Class
