@@ -58,7 +58,7 @@ Module m_Main
         If m_document.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
             If m_topic.Relationships.Count > 0 Then
                 Try
-                    For i = 0 To m_topic.Relationships.Count
+                    For i = 1 To m_topic.Relationships.Count
                         Dim m_rs As Relationship = m_topic.Relationships(i)
                         m_rs.ConnectedObject1.SnapIntoView()
                         m_rs.ConnectedObject2.SnapIntoView()

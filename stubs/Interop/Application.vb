@@ -24,6 +24,9 @@ Namespace Mindjet.MindManager.Interop
 
         Public Sub New()
             Events = New DocumentEvents(Me)
+            For Each c In {"Library", "Map Parts", "Task Info"}
+                TaskPanes.Add(0, "", c, c) ' the host's own panes, the third being the task pane
+            Next
         End Sub
         Public ReadOnly Property Application As Application
             Get

@@ -13,7 +13,12 @@ Namespace Mindjet.MindManager.Interop
         Implements IDocumentObject
         Public MustOverride ReadOnly Property Type As MmDocumentObjectType Implements IDocumentObject.Type
         Public MustOverride Sub Delete()
+        ' Bringing a topic into view opens its collapsed ancestors.
         Public Sub SnapIntoView() Implements IDocumentObject.SnapIntoView
+            Dim p = TryCast(Me, Topic)?.Parent
+            While p IsNot Nothing
+                p.Collapsed = False : p = p.Parent
+            End While
         End Sub
     End Class
 
