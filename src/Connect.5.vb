@@ -510,7 +510,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
         Try
             ' Opening the folder goes through the shell. Any failure, such as a missing directory,
             ' is shown as a message instead of being thrown to the host.
-            Process.Start("xdg-open", M_MapSnap.s_MapSnapDefaultDirectory.ToString.Replace("\", IO.Path.DirectorySeparatorChar))
+            Process.Start("xdg-open", """" & M_MapSnap.s_MapSnapDefaultDirectory.ToString.Replace("\", IO.Path.DirectorySeparatorChar) & """")
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

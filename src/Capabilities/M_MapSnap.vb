@@ -258,7 +258,7 @@ Module M_MapSnap
 
                 If Connect.OMapMm.ActiveDocument.CentralTopic(s_MapSnapUri).GetAttributeValue("SnapToClipboard") = "True" Then
                     'Copy the image to the clipboard
-                    Dim myImage As System.Drawing.Image = System.Drawing.Image.FromFile(s_SnapImagePath)
+                    Dim myImage As System.Drawing.Image = System.Drawing.Image.FromFile(s_SnapImagePath.Replace("\", IO.Path.DirectorySeparatorChar))
                     My.Computer.Clipboard.SetImage(myImage)
                 End If
             Catch ex As Exception
