@@ -13,9 +13,13 @@ Public NotInheritable Class FormAnimator
   ''' </summary>
   Private Const AW_HIDE As Integer = &H10000
   Private Const AW_ACTIVATE As Integer = &H20000
-  <DllImport("user32")> _
-  Private Shared Function AnimateWindow(ByVal hWnd As IntPtr, _
+  <DllImport("user32", EntryPoint:="AnimateWindow")> _
+  Private Shared Function AnimateWindowApi(ByVal hWnd As IntPtr, _
     ByVal dwTime As Integer, ByVal dwFlags As Integer) As Boolean
+  End Function
+  ''' <summary>Where user32 is missing (Mono), the form shows and hides without the animation.</summary>
+  Private Shared Function AnimateWindow(ByVal hWnd As IntPtr, ByVal dwTime As Integer, ByVal dwFlags As Integer) As Boolean
+    Try : Return AnimateWindowApi(hWnd, dwTime, dwFlags) : Catch ex As Exception When TypeOf ex Is DllNotFoundException OrElse TypeOf ex Is EntryPointNotFoundException : Return False : End Try
   End Function
 #End Region
 
@@ -150,7 +154,7 @@ Public NotInheritable Class FormAnimator
   Private Sub Form_Load(ByVal sender As Object, ByVal e As EventArgs) Handles _form.Load
     ' Blend works only on top-level windows, so an MDI child using Blend opens without animation.
     If _form.MdiParent IsNot Nothing AndAlso _method = AnimationMethod.Blend Then Return
-    Try : AnimateWindow(_form.Handle, _duration, AW_ACTIVATE Or _method Or _direction) : Catch ex As EntryPointNotFoundException : End Try
+    AnimateWindow(_form.Handle, _duration, AW_ACTIVATE Or _method Or _direction)
   End Sub
 
 
@@ -163,7 +167,7 @@ Public NotInheritable Class FormAnimator
     Dim visibility As Integer = _method Or _direction
     ' Visible chooses between show and hide, and both use the opening direction.
     visibility = visibility Or (If(_form.Visible, AW_ACTIVATE, AW_HIDE))
-    Try : AnimateWindow(_form.Handle, _duration, visibility) : Catch ex As EntryPointNotFoundException : End Try
+    AnimateWindow(_form.Handle, _duration, visibility)
   End Sub
 
 #End Region
@@ -171,7 +175,6 @@ Public NotInheritable Class FormAnimator
     ' If an earlier handler already cancelled the close, the form stays on screen, so no hide
     ' animation runs.
     If e.Cancel Then Return
-    Try : If (_form.MdiParent Is Nothing OrElse _method <> AnimationMethod.Blend) Then AnimateWindow(_form.Handle, _duration, AW_HIDE Or _method Or _direction_Out)
-    Catch ex As EntryPointNotFoundException : End Try
+    If (_form.MdiParent Is Nothing OrElse _method <> AnimationMethod.Blend) Then AnimateWindow(_form.Handle, _duration, AW_HIDE Or _method Or _direction_Out)
   End Sub
 End Class
