@@ -163,7 +163,7 @@ Partial Public Class Connect
 
                 ' The path has the form folder\101-Title.bmp. Two slides whose shortened titles
                 ' come out alike still differ by prefix, so neither overwrites the other.
-                Dim strImagePath As String = str_ImageExportPath & "\" + int_FileCount.ToString + "-" + strImagePrepared + ".bmp"
+                Dim strImagePath As String = (str_ImageExportPath & "\" + int_FileCount.ToString + "-" + strImagePrepared + ".bmp").Replace("\", IO.Path.DirectorySeparatorChar)
 
                 Try
                     image.Save(strImagePath, System.Drawing.Imaging.ImageFormat.Bmp)

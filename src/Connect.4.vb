@@ -315,9 +315,9 @@ Partial Public Class Connect
         Dim f_This As New MAPforMindManager.Capabilities.OutMap.F_OutMap
         f_This.Location = NewFormScreenPosition(f_This)
         If f_This.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            ' The selected tree node's Tag is used as the folder key for the lookup, and the
-            ' result is then read from mySelectedFolder below.
-            Dim selectedNodeTag As String = f_This.TreeView1.SelectedNode.Tag.ToString()
+            ' The Tag of the node last clicked (kept by the form in folderStoreID) is used as the folder key
+            ' for the lookup, and the result is then read from mySelectedFolder below.
+            Dim selectedNodeTag As String = MAPforMindManager.Capabilities.OutMap.M_OutMap.folderStoreID
             MAPforMindManager.Capabilities.OutMap.M_OutMap.GetSubFolderByName(MAPforMindManager.Capabilities.OutMap.M_OutMap.oFolders, selectedNodeTag)
         Else
             f_This.Close()

@@ -64,8 +64,15 @@ Partial Public Class Connect
     ''' coordinates, so width is Right minus Left and height is Bottom minus Top. For example, Left
     ''' 100 and Right 900 give a width of 800 pixels.
     ''' </summary>
-    Public Declare Function GetWindowRect Lib "user32" (ByVal hWnd As IntPtr,
+    Private Declare Function GetWindowRectApi Lib "user32" Alias "GetWindowRect" (ByVal hWnd As IntPtr,
     ByRef lpRect As RECT) As Boolean
+    ''' <summary>Where user32 is missing (Mono), the edges come from the host window's bounds, or the primary screen's working area.</summary>
+    Public Shared Function GetWindowRect(ByVal hWnd As IntPtr, ByRef lpRect As RECT) As Boolean
+        Try : Return GetWindowRectApi(hWnd, lpRect) : Catch ex As Exception When TypeOf ex Is DllNotFoundException OrElse TypeOf ex Is EntryPointNotFoundException : End Try
+        Dim b = If(System.Windows.Forms.Control.FromHandle(hWnd)?.Bounds, System.Windows.Forms.Screen.PrimaryScreen.WorkingArea)
+        lpRect = New RECT With {.Left = b.Left, .Top = b.Top, .Right = b.Right, .Bottom = b.Bottom}
+        Return True
+    End Function
 #End Region 'MindManager version capture declarations
 
 #End Region ' General Declarations

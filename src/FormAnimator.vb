@@ -13,9 +13,13 @@ Public NotInheritable Class FormAnimator
   ''' </summary>
   Private Const AW_HIDE As Integer = &H10000
   Private Const AW_ACTIVATE As Integer = &H20000
-  <DllImport("user32")> _
-  Private Shared Function AnimateWindow(ByVal hWnd As IntPtr, _
+  <DllImport("user32", EntryPoint:="AnimateWindow")> _
+  Private Shared Function AnimateWindowApi(ByVal hWnd As IntPtr, _
     ByVal dwTime As Integer, ByVal dwFlags As Integer) As Boolean
+  End Function
+  ''' <summary>Where user32 is missing (Mono), the form shows and hides without the animation.</summary>
+  Private Shared Function AnimateWindow(ByVal hWnd As IntPtr, ByVal dwTime As Integer, ByVal dwFlags As Integer) As Boolean
+    Try : Return AnimateWindowApi(hWnd, dwTime, dwFlags) : Catch ex As Exception When TypeOf ex Is DllNotFoundException OrElse TypeOf ex Is EntryPointNotFoundException : Return False : End Try
   End Function
 #End Region
 

@@ -27,6 +27,18 @@ Module M_QuickPDF
     Private s_PDFSavePath As String = String.Empty
     Public s_FooterText As String = String.Empty
     Private dbl_ScaleFactor As Double = 0
+    Private ReadOnly o_FontResolver As New DejaVuFontResolver
+
+    ' Every typeface PDFsharp asks for is served by the Debian font DejaVu Sans (package fonts-dejavu-core).
+    Private Class DejaVuFontResolver
+        Implements PdfSharp.Fonts.IFontResolver
+        Public Function ResolveTypeface(familyName As String, isBold As Boolean, isItalic As Boolean) As PdfSharp.Fonts.FontResolverInfo Implements PdfSharp.Fonts.IFontResolver.ResolveTypeface
+            Return New PdfSharp.Fonts.FontResolverInfo("DejaVuSans")
+        End Function
+        Public Function GetFont(faceName As String) As Byte() Implements PdfSharp.Fonts.IFontResolver.GetFont
+            Return File.ReadAllBytes("/usr/share/fonts/truetype/dejavu/DejaVuSans.ttf")
+        End Function
+    End Class
 
     Public Sub SaveAsQuickPDF()
         ' sub saves an image of the active document
@@ -69,12 +81,13 @@ Module M_QuickPDF
         '' and apply an orientation for the pdf created. Then sync image to landscape orientation of page
         ''---------------------------------------------------------------------------------------------------
 
-        myImage = System.Drawing.Image.FromFile(str_CopyMmOriginal) 'load the image in memory as an object
+        myImage = System.Drawing.Image.FromFile(str_CopyMmOriginal.Replace("\", IO.Path.DirectorySeparatorChar)) 'load the image in memory as an object
 
         ' determine the orientation of the Mindmap
 
         If myImage.Width > myImage.Height Then b_LandScape = True 'If the document is a landscape format then declare landscape orientation is True
 
+        PdfSharp.Fonts.GlobalFontSettings.FontResolver = o_FontResolver
         Dim doc As New PdfDocument()
         doc.Info.Title = "Created with PDFsharp"
 
@@ -140,7 +153,7 @@ Module M_QuickPDF
         doc.Save(s_PDFSavePath)
 
         ' ...and start a viewer.
-        System.Diagnostics.Process.Start(s_PDFSavePath)
+        System.Diagnostics.Process.Start("xdg-open", """" & s_PDFSavePath & """")
 
     End Sub
 

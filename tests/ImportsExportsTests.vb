@@ -1,0 +1,119 @@
+Imports System.Reflection
+Imports MAPforMindManager.Capabilities.GoogleSearchPlus
+Imports MAPforMindManager.Capabilities.OutMap
+Imports Outlook = Microsoft.Office.Interop.Outlook
+
+' J6-J9: Outlook Mail Map, Google Search Plus, Image Export (folder, Word, PowerPoint), QuickPDF.
+Public Class ImportsExportsTests
+    Inherits HostTest
+
+    Private Const SlideMap = "<map><topic text=""C""><topic text=""Alpha"" guid=""{A}""><topic text=""A1""/></topic><topic text=""Beta"" guid=""{B}""/></topic><slide topic=""{A}""/><slide topic=""{B}""/></map>"
+
+    ' Answers the next file or folder dialog (Mono's own dialog form) with the path, then presses its OK button.
+    Private Sub AnswerDialog(target As String)
+        Answer(Of Form)(Sub(f)
+                            Dim bf = BindingFlags.NonPublic Or BindingFlags.Instance
+                            Dim dlg = f.GetType().GetField("owner", bf).GetValue(f)
+                            If TypeOf dlg Is FolderBrowserDialog Then
+                                DirectCast(dlg, FolderBrowserDialog).SelectedPath = target
+                                DirectCast(GetType(FolderBrowserDialog).GetField("okButton", bf).GetValue(dlg), Button).PerformClick()
+                            Else
+                                DirectCast(GetType(FileDialog).GetField("fileNameComboBox", bf).GetValue(dlg), ComboBox).Text = target
+                                DirectCast(GetType(FileDialog).GetField("openSaveButton", bf).GetValue(dlg), Button).PerformClick()
+                            End If
+                        End Sub)
+    End Sub
+
+    Private Function Mail(folder As String, name As String, from As String, subject As String, Optional attachment As String = Nothing) As String
+        Return WriteFile(Path.Combine("Mail", folder, name), "From: " & from & vbCrLf & "To: bob@example.org" & vbCrLf & "Subject: " & subject & vbCrLf &
+            "Date: Mon, 6 May 2024 10:00:00 +0000" & vbCrLf & "Content-Type: multipart/mixed; boundary=""XX""" & vbCrLf & vbCrLf &
+            "--XX" & vbCrLf & "Content-Type: text/plain" & vbCrLf & vbCrLf & "Hello Bob," & vbCrLf & vbCrLf & "  see the <b>figures</b>." & vbCrLf &
+            If(attachment Is Nothing, "", "--XX" & vbCrLf & "Content-Type: text/plain; name=""" & attachment & """" & vbCrLf & vbCrLf & "1,2,3" & vbCrLf) & "--XX--" & vbCrLf)
+    End Function
+
+    Private Function ImportMail(all As Boolean) As Topic
+        Outlook.Application.MailFolder = Path.Combine(Folder, "Mail")
+        Mail("Inbox", "a.eml", """Ann Lee"" <ann@example.org>", "Budget review", "figures.txt")
+        Mail("Inbox", "b.eml", "noreply@example.org", "A subject that runs well past forty characters")
+        Mail("Inbox/Archive", "c.eml", "ann@example.org", "Old news")
+        Call New Connect().CheckRequiredDirectoriesExist()
+        Dim doc = OpenMap("<map><topic text=""Mail""/></map>")
+        Answer(Of F_OutMap)(Sub(f)
+                                Dim inbox = f.TreeView1.Nodes(0).Nodes(0)
+                                f.TreeView1.SelectedNode = inbox
+                                GetType(TreeView).GetMethod("OnNodeMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.TreeView1, {New TreeNodeMouseClickEventArgs(inbox, MouseButtons.Left, 1, 0, 0)})
+                                For Each c In {f.cbxAttachMsg, f.cbxIncludeAttachments, f.cbxIncludeReturnAddress, f.cbxIncludeTopicNotes, f.cbxRecursive, f.cbxProperties}
+                                    c.Checked = all
+                                Next
+                                f.btnImport.PerformClick()
+                            End Sub)
+        Connect.cmd_OutMap = New Command() : Connect.cmd_OutMap.DoClick()
+        Return FindTopic(doc.CentralTopic, "Inbox")
+    End Function
+
+    <Fact>
+    Public Sub OutlookMailMapImportsTheChosenFolderAsTopics()
+        Dim inbox = ImportMail(True)
+        Dim a = FindTopic(inbox, "Budget review")
+        Assert.Equal({"Budget review", "A subject that runs well past forty c...", "Archive"}, inbox.SubTopics.Cast(Of Topic).Select(Function(t) t.Text))
+        Assert.Equal("Ann Lee", a.DataContainer.CustomProperties.CustomPropertyCollection.Cast(Of CustomProperty).First(Function(p) p.CustomPropertyName = "From:").Value)
+        Assert.Equal("mailto:ann@example.org", a.Hyperlink.Address)
+        Assert.Equal("Budget review" & vbCrLf & "Hello Bob," & vbCrLf & "see the figures." & vbCrLf & vbCrLf, a.Notes.Text)
+        Assert.Equal({".msg", "figures.txt"}, a.Attachments.Cast(Of Attachment).Select(Function(x) If(x.FileName.EndsWith(".msg"), ".msg", x.FileName)))
+        Assert.False(FindTopic(inbox, "A subject that runs well past forty c...").HasHyperlink)
+        Assert.True(FindTopic(inbox, "Archive").Collapsed)
+        Assert.NotNull(FindTopic(inbox, "Old news"))
+        Assert.Empty(Directory.GetFiles(Connect.str_GeneralTempFolder.Replace("\", "/")))
+    End Sub
+
+    <Fact>
+    Public Sub OutlookMailMapWithOptionsOffImportsSubjectsOnly()
+        Dim inbox = ImportMail(False)
+        Dim a = FindTopic(inbox, "Budget review")
+        Assert.Equal(2, inbox.SubTopics.Count)
+        Assert.False(a.HasHyperlink)
+        Assert.Equal("", a.Notes.Text)
+        Assert.Equal(0, a.Attachments.Count)
+    End Sub
+
+    Private Function Search(todaysDate As String, quota As Integer) As Topic
+        WriteFile("web/a.html", "<html><title>Mind maps</title><body>Mind mapping with topics, mind maps everywhere.</body></html>")
+        WriteFile("web/b.txt", "Mapping notes" & vbLf & "mind mapping tips")
+        WriteFile("web/c.html", "<title>Other</title>unrelated")
+        Dim server As New WebServer.LoopbackServer(Path.Combine(Folder, "web"))
+        Settings.settCustomSearchUrl = server.Start() & "customsearch/v1?"
+        Settings.settGoogleApiKey = "key" : Settings.settCustomSearchEngineId = "engine"
+        Settings.settTodaysDate = todaysDate : Settings.settQuota = quota
+        Dim doc = OpenMap("<map><topic text=""mind mapping""/></map>")
+        doc.CentralTopic.SelectOnly()
+        Answer(Of frm_GoogleWebSearch)(Sub(f)
+                                           f.cbxDateResult.Checked = True
+                                           f.btnSearch.PerformClick()
+                                       End Sub)
+        Connect.cmd_GoogleSearchPlus = New Command() : Connect.cmd_GoogleSearchPlus.DoClick()
+        server.Stop()
+        Return doc.CentralTopic
+    End Function
+
+    <Fact>
+    Public Sub GoogleSearchPlusAddsTheHitsAsLinkedTopicsWithTheDatedMarker()
+        Dim results = FindTopic(Search("", 7), "Google Results")
+        Dim label = "Returned on: " & Date.Now.ToShortDateString
+        Assert.Equal({"Mind maps", "Mapping notes"}, results.SubTopics.Cast(Of Topic).Select(Function(t) t.Text))
+        Dim hit = FindTopic(results, "Mind maps")
+        Assert.EndsWith("/a.html", hit.Hyperlinks(1).Address)
+        Assert.Contains("Mind mapping with topics", hit.Notes.Text)
+        Assert.Equal(label, FindTopic(results, "Mapping notes").TextLabels(1).Name)
+        Assert.Equal(label, Host.ActiveDocument.MapMarkerGroups.Cast(Of MapMarkerGroup).Single(Function(g) g.Name = "GSP").Single().Label)
+        Assert.Equal(1, Settings.settQuota)
+    End Sub
+
+    <Theory>
+    <InlineData("01/01/2000", 50, 1)>
+    <InlineData(Nothing, 100, 100)>
+    Public Sub GoogleSearchPlusQuotaStartsAgainEachDayAndStopsCountingAt100(day As String, quota As Integer, expected As Integer)
+        Search(If(day, Date.Today.ToShortDateString), quota)
+        Assert.Equal(expected, Settings.settQuota)
+        Assert.Equal(Date.Today.ToShortDateString, Settings.settTodaysDate)
+    End Sub
+End Class
