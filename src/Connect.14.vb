@@ -149,6 +149,8 @@ Partial Public Class Connect
                 OMapMm.ActiveDocument.Selection.Copy()
 
                 Dim image As System.Drawing.Image = System.Windows.Forms.Clipboard.GetImage()
+                ' Mono's clipboard carries no pictures: the host's export of the map gives the picture instead.
+                If image Is Nothing AndAlso OMapMm.ActiveDocument.GraphicExport.ExportSized(IO.Path.GetTempPath & "SlideExport.bmp", Mindjet.MindManager.Interop.MmGraphicType.mmGraphicTypeBmp, 1024, 768, True, False) Then image = System.Drawing.Image.FromStream(New MemoryStream(File.ReadAllBytes(IO.Path.GetTempPath & "SlideExport.bmp")))
 
                 Dim strTopicText As String = slide.RootTopic.Text
 

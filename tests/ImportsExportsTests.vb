@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.Reflection
 Imports MAPforMindManager.Capabilities.GoogleSearchPlus
 Imports MAPforMindManager.Capabilities.OutMap
@@ -24,6 +25,13 @@ Public Class ImportsExportsTests
                         End Sub)
     End Sub
 
+    ' The add-in's temp folders (made at start-up, one missing folder per start).
+    Private Shared Sub TempFolders()
+        For Each d In {Connect.str_GeneralTempFolder, Connect.str_ImageExportPath}
+            Directory.CreateDirectory(d.Replace("\", "/"))
+        Next
+    End Sub
+
     Private Function Mail(folder As String, name As String, from As String, subject As String, Optional attachment As String = Nothing) As String
         Return WriteFile(Path.Combine("Mail", folder, name), "From: " & from & vbCrLf & "To: bob@example.org" & vbCrLf & "Subject: " & subject & vbCrLf &
             "Date: Mon, 6 May 2024 10:00:00 +0000" & vbCrLf & "Content-Type: multipart/mixed; boundary=""XX""" & vbCrLf & vbCrLf &
@@ -36,7 +44,7 @@ Public Class ImportsExportsTests
         Mail("Inbox", "a.eml", """Ann Lee"" <ann@example.org>", "Budget review", "figures.txt")
         Mail("Inbox", "b.eml", "noreply@example.org", "A subject that runs well past forty characters")
         Mail("Inbox/Archive", "c.eml", "ann@example.org", "Old news")
-        Call New Connect().CheckRequiredDirectoriesExist()
+        TempFolders()
         Dim doc = OpenMap("<map><topic text=""Mail""/></map>")
         Answer(Of F_OutMap)(Sub(f)
                                 Dim inbox = f.TreeView1.Nodes(0).Nodes(0)
@@ -115,5 +123,73 @@ Public Class ImportsExportsTests
         Search(If(day, Date.Today.ToShortDateString), quota)
         Assert.Equal(expected, Settings.settQuota)
         Assert.Equal(Date.Today.ToShortDateString, Settings.settTodaysDate)
+    End Sub
+
+    <Fact>
+    Public Sub ImageExportWritesEachSlideAsAnImageIntoTheChosenFolder()
+        Dim saved = Connect.str_ImageExportPath, target = Path.Combine(Folder, "images")
+        Directory.CreateDirectory(target)
+        OpenMap(SlideMap)
+        AnswerDialog(target)
+        MessageAnswer = DialogResult.Yes
+        Try
+            Connect.cmd_MapImageExport = New Command() : Connect.cmd_MapImageExport.DoClick()
+        Finally
+            Connect.str_ImageExportPath = saved
+        End Try
+        Assert.Equal({"101-Alpha.bmp", "102-Beta.bmp"}, Directory.GetFiles(target).Select(AddressOf Path.GetFileName).OrderBy(Function(x) x))
+        Using a = Image.FromFile(Path.Combine(target, "101-Alpha.bmp"))
+            Assert.Equal(1024, a.Width)
+        End Using
+        Assert.Contains(target, File.ReadAllText(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "xdg-open.log")))
+    End Sub
+
+    <Fact>
+    Public Sub ImageExportIntoWordPutsEachSlideCaptionAndPictureInADocument()
+        TempFolders()
+        Microsoft.Office.Interop.Word.Application.SaveFolder = Folder
+        OpenMap(SlideMap)
+        Connect.cmd_MapImageExportWord = New Command() : Connect.cmd_MapImageExportWord.DoClick()
+        Dim doc = Path.Combine(Folder, "Document1")
+        Dim lines = File.ReadAllLines(Path.Combine(doc, "document.txt"))
+        Assert.Equal({"Alpha", "[picture image1.bmp 384 288]", "Beta", "[picture image2.bmp 384 288]"}, lines)
+        Assert.True(New FileInfo(Path.Combine(doc, "image1.bmp")).Length > 0)
+        Assert.Empty(Directory.GetFiles(Connect.str_ImageExportPath.Replace("\", "/")))
+    End Sub
+
+    <Theory>
+    <InlineData(False, "slide1-2.bmp")>
+    <InlineData(True, "slide1-2.png")>
+    Public Sub ImageExportIntoPowerPointMakesOneTitledSlideEachAndCanClearTheBackground(transparent As Boolean, picture As String)
+        TempFolders()
+        Microsoft.Office.Interop.PowerPoint.Application.SaveFolder = Folder
+        Settings.SettUseTransparentBackground = transparent
+        OpenMap(SlideMap)
+        Connect.cmd_MapImageExportPowerPoint = New Command() : Connect.cmd_MapImageExportPowerPoint.DoClick()
+        Settings.SettUseTransparentBackground = False
+        Dim deck = Path.Combine(Folder, "Presentation1")
+        Dim lines = File.ReadAllLines(Path.Combine(deck, "slides.txt"))
+        Assert.Equal("Slide 1: Alpha", lines(0))
+        Assert.Equal("Slide 2: Beta", lines(2))
+        Assert.Equal(picture & vbTab & "168" & vbTab & "126" & vbTab & "384" & vbTab & "288", lines(1))
+        Using bmp As New Bitmap(Path.Combine(deck, picture))
+            Assert.Equal(If(transparent, 0, 255), CInt(bmp.GetPixel(1, 1).A))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub QuickPdfSavesTheMapPictureAsAPdfAndOpensIt()
+        Dim pdf = Path.Combine(Folder, "out.pdf")
+        OpenMap("<map><topic text=""Plan""><topic text=""Step""/></topic></map>", "Plan.mmap")
+        AnswerDialog(pdf)
+        Connect.cmd_QuickPDF = New Command() : Connect.cmd_QuickPDF.DoClick()
+        Using doc = PdfSharp.Pdf.IO.PdfReader.Open(pdf, PdfSharp.Pdf.IO.PdfDocumentOpenMode.Import)
+            Assert.Equal(1, doc.PageCount)
+            Assert.Equal(PdfSharp.PageOrientation.Landscape, doc.Pages(0).Orientation)
+        End Using
+        Dim raw = System.Text.Encoding.ASCII.GetString(File.ReadAllBytes(pdf))
+        Assert.Contains("/Subtype/Image", raw)
+        Assert.Contains("DejaVu#20Sans", raw)
+        Assert.Contains(pdf, File.ReadAllText(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "xdg-open.log")))
     End Sub
 End Class

@@ -177,21 +177,9 @@ Namespace Mindjet.MindManager.Interop
             End Using
             Return True
         End Function
-        ' The picture of one topic and its subtopics, cut to what was drawn (what a copy puts on the clipboard).
-        Friend Function Picture(t As Topic) As Bitmap
-            Dim y = 10
-            Using bmp As New Bitmap(2000, 1500), g = Graphics.FromImage(bmp), f As New Font(FontFamily.GenericSansSerif, 9)
-                g.Clear(Drawing.Color.White)
-                right = 0
-                DrawTopic(g, f, t, 10, y)
-                Return bmp.Clone(New Rectangle(0, 0, Math.Min(2000, right + 10), Math.Min(1500, y + 2)), bmp.PixelFormat)
-            End Using
-        End Function
-        Private right As Integer
         Private Sub DrawTopic(g As Graphics, f As Font, t As Topic, x As Integer, ByRef y As Integer)
             Dim s = g.MeasureString(t.Text, f)
             Dim r As New Rectangle(x, y, CInt(s.Width) + 10, CInt(s.Height) + 6)
-            right = Math.Max(right, r.Right)
             g.FillRectangle(Brushes.AliceBlue, r)
             g.DrawRectangle(Pens.SteelBlue, r)
             g.DrawString(t.Text, f, Brushes.Black, x + 5, y + 3)
@@ -246,12 +234,10 @@ Namespace Mindjet.MindManager.Interop
             L.Clear()
             Changed()
         End Sub
-        ' Puts the selected topics' texts, and the primary topic's picture, on the clipboard when there is one.
+        ' Puts the selected topics' texts on the clipboard when there is one.
         Public Sub Copy(Optional clipboard As Object = 0)
             Try
-                Dim d As New Windows.Forms.DataObject(Windows.Forms.DataFormats.UnicodeText, String.Join(vbCrLf, L.OfType(Of Topic).Select(Function(t) t.Text)))
-                If PrimaryTopic IsNot Nothing Then d.SetImage(Doc.GraphicExport.Picture(PrimaryTopic))
-                Windows.Forms.Clipboard.SetDataObject(d, True)
+                Windows.Forms.Clipboard.SetText(String.Join(vbCrLf, L.OfType(Of Topic).Select(Function(t) t.Text)))
             Catch ex As Exception
             End Try
         End Sub
