@@ -58,7 +58,7 @@ Partial Public Class Connect
                 SlidesToImage()
 
                 If MsgBox("Images created!" & vbNewLine & vbNewLine & "Do you want to view the image folder contents now?", MsgBoxStyle.YesNo, "Image Export to (Folder) Complete") = MsgBoxResult.Yes Then
-                    Process.Start(str_ImageExportPath.ToString())
+                    Process.Start("xdg-open", """" & str_ImageExportPath.ToString() & """")
                 Else
                     Exit Sub
                 End If

@@ -25,12 +25,19 @@ Public Class ImportsExportsTests
                         End Sub)
     End Sub
 
-    ' The add-in's temp folders (made at start-up, one missing folder per start).
+    ' The add-in's temp folders, made as the start makes them (which adds only one missing folder once Contoso exists).
     Private Shared Sub TempFolders()
+        Call New Connect().CheckRequiredDirectoriesExist()
         For Each d In {Connect.str_GeneralTempFolder, Connect.str_ImageExportPath}
             Directory.CreateDirectory(d.Replace("\", "/"))
         Next
     End Sub
+
+    ' Whether the opener stand-in (a process of its own) has logged the path.
+    Private Shared Function Opened(target As String) As Boolean
+        Dim log = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "xdg-open.log")
+        Return Threading.SpinWait.SpinUntil(Function() File.Exists(log) AndAlso File.ReadAllText(log).Contains(target), 10000)
+    End Function
 
     Private Function Mail(folder As String, name As String, from As String, subject As String, Optional attachment As String = Nothing) As String
         Return WriteFile(Path.Combine("Mail", folder, name), "From: " & from & vbCrLf & "To: bob@example.org" & vbCrLf & "Subject: " & subject & vbCrLf &
@@ -141,7 +148,7 @@ Public Class ImportsExportsTests
         Using a = Image.FromFile(Path.Combine(target, "101-Alpha.bmp"))
             Assert.Equal(1024, a.Width)
         End Using
-        Assert.Contains(target, File.ReadAllText(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "xdg-open.log")))
+        Assert.True(Opened(target))
     End Sub
 
     <Fact>
@@ -190,6 +197,6 @@ Public Class ImportsExportsTests
         Dim raw = System.Text.Encoding.ASCII.GetString(File.ReadAllBytes(pdf))
         Assert.Contains("/Subtype/Image", raw)
         Assert.Contains("DejaVu#20Sans", raw)
-        Assert.Contains(pdf, File.ReadAllText(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "xdg-open.log")))
+        Assert.True(Opened(pdf))
     End Sub
 End Class
