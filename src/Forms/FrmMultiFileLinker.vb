@@ -320,7 +320,7 @@ Public Class FrmMultiFileLinker
         Dim _startPath As String = Path.GetFullPath(p_startPath)
         ' Trimming the trailing separator keeps Split from producing an empty last part, which
         ' would add one extra "..".
-        _startPath = _startPath.Trim(_pathSeparatorChar)
+        _startPath = _startPath.TrimEnd(_pathSeparatorChar)
         ' The destination is split as given, not passed through GetFullPath, so it must be a full
         ' path in the same form as the start path for its parts to match.
         Dim _destinationPath As String = p_fullDestinationPath

@@ -27,7 +27,7 @@ Namespace Mindjet.MindManager.Interop
             Selection = New Selection(Me)
             GraphicExport = New GraphicExport(Me)
             CentralTopic = New Topic(Me, Nothing)
-            FloatingTopics = New Topics(Nothing, New List(Of Topic))
+            FloatingTopics = New Topics(Nothing, New List(Of Topic)) With {.D = Me}
             Properties.CreatedTime = Now
             Properties.ModifiedTime = Now
             Properties.AuthorName = a.Options.UserName

@@ -329,13 +329,14 @@ Namespace Mindjet.MindManager.Interop
     Public Class Topics
         Inherits Coll(Of Topic)
         Private ReadOnly Owner As Topic, AsCallout As Boolean
+        Friend D As Document
         Friend Sub New(o As Topic, list As List(Of Topic), Optional callout As Boolean = False)
             Owner = o : L = list : AsCallout = callout
         End Sub
         Public Function Add(Optional text As String = "") As Topic
-            Dim t As New Topic(Owner.Doc, Owner) With {.IsCallout = AsCallout, .TextValue = If(text, "")}
+            Dim t As New Topic(If(Owner?.Doc, D), Owner) With {.IsCallout = AsCallout, .TextValue = If(text, "")}
             L.Add(t)
-            Owner.Changed()
+            Owner?.Changed()
             Return t
         End Function
         ' Moves an existing topic (from wherever it is) under the owner.

@@ -20,7 +20,7 @@ Namespace Capabilities.ImageExtractor
                 If My.Settings.SettImgExtractorOpenFolderOnExtraction Then
                     ' s_ExtractDirectory was filled by sub_Extraction just above, and the folder
                     ' opens only after the modal completion box is closed.
-                    System.Diagnostics.Process.Start(s_ExtractDirectory & "\ImageExtractor")
+                    System.Diagnostics.Process.Start("xdg-open", IO.Path.Combine(s_ExtractDirectory, "ImageExtractor"))
                 End If
             Else
                 f_ImageExtractor.Close()
