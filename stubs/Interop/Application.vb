@@ -63,7 +63,7 @@ Namespace Mindjet.MindManager.Interop
                 Dim n = {"", "My Maps", "Templates", "Map Parts", "Macros"}(dir)
                 Dim p = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "MapHost", n)
                 Directory.CreateDirectory(p)
-                Return p
+                Return p & IO.Path.DirectorySeparatorChar
             End Get
         End Property
         Public Sub RunMacro(macroPath As String)
