@@ -78,13 +78,15 @@ Public Class TopicTrackerMediaTests
         Assert.True(Host.ControlStripTypeRegistry.Types.ContainsKey("cs_RefreshTrackedTopicDisconnected"))
         Dim t = dash.CentralTopic.SubTopics(False)(1)
         t.SelectOnly()
-        M_TopicTrackeLEControlStrips.cmd_UpdateContext.DoClick()
-        Assert.Equal("Budget", t.Text)
+        M_TopicTrackeLEControlStrips.cmd_UpdateMap.DoClick()
         Assert.Equal("Q1", t.SubTopics(False)(1).Text)
+        WriteFile("Source.mmap", SourceXml.Replace("Budget", "Budget v2"))
+        M_TopicTrackeLEControlStrips.cmd_UpdateContext.DoClick()
+        Assert.Equal("Budget v2", t.Text)
         M_TopicTrackeLEControlStrips.cmd_OpenSourceMap.DoClick()
         Assert.Equal(src, Host.ActiveDocument.FullName)
         dash.Activate()
-        Dim part = WriteFile(Path.Combine(Host.Path(MmDirectory.mmDirectoryMapParts), "Dash", "Budget.mmmp"), "<map/>")
+        Dim part = WriteFile(Path.Combine(Host.Path(MmDirectory.mmDirectoryMapParts), "Dash", "Budget v2.mmmp"), "<map/>")
         M_TopicTrackeLEControlStrips.cmd_ClearTrackedTopic.DoClick()
         Assert.False(File.Exists(part))
         Assert.Equal(0, dash.CentralTopic.SubTopics(False).Count)
@@ -115,10 +117,18 @@ Public Class TopicTrackerMediaTests
         Assert.Equal("abc123XYZ", t(Connect.uri_MediaPlayer).GetAttributeValue("YouTubeVideoID"))
         Assert.Equal("False", t(Connect.uri_MediaPlayer).GetAttributeValue("YouTubeTopicNotes"))
         Assert.True(t.ContainsControlStripType("cs_MediaPlayer"))
-        Using f As New F_MediaPlayerNewTopic
-            Assert.Equal({"abc123XYZ", "http://127.0.0.1/info", "Update"}, {f.txtVideoID.Text, f.txtUrl.Text, f.btnInsert.Text})
-            Assert.True(f.rbDisplayUrl.Checked And f.txtUrl.Enabled)
-        End Using
+        M_MediaPlayerTaskPane.InitialiseMediaPlayerTaskPane()
+        M_MediaPlayerControlStrips.InitialiseMediaPlayerControlStrips()
+        M_MediaPlayerControlStrips.cmd_MediaPlayerPlay.DoClick()
+        Assert.EndsWith("?v=abc123XYZ&autoplay=1", M_MediaPlayerTaskPane.s_MediaPlayerUrl)
+        Assert.Equal("http://127.0.0.1/info", M_MediaPlayerTaskPane.s_MediaPlayerInfoUrl)
+        Dim seen As String() = Nothing
+        Answer(Of F_MediaPlayerNewTopic)(Sub(f)
+                                             seen = {f.txtVideoID.Text, f.txtUrl.Text, f.btnInsert.Text, CStr(f.rbDisplayUrl.Checked And f.txtUrl.Enabled)}
+                                             f.btnClose.PerformClick()
+                                         End Sub)
+        M_MediaPlayerControlStrips.cmd_MediaPlayerEdit.DoClick()
+        Assert.Equal({"abc123XYZ", "http://127.0.0.1/info", "Update", "True"}, seen)
     End Sub
 
     <Fact>

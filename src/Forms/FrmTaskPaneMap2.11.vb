@@ -489,10 +489,10 @@ Partial Public Class FrmTaskPaneMap2
 #Region "MAP Help Toolstrip Menu"
     Private Sub MAPHelpMapFormatToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles MAPHelpMapFormatToolStripMenuItem.Click
         Try
-            ' Process.Start opens the help map with whatever program is associated with .mmap
-            ' files. A missing file or a missing association raises an exception, which is shown
+            ' The desktop opener opens the help map with whatever program is associated with .mmap
+            ' files. An opener that cannot be started raises an exception, which is shown
             ' as a message below.
-            System.Diagnostics.Process.Start(Connect.str_MapAppPath & "\Resources\MAP for MindManager.mmap")
+            System.Diagnostics.Process.Start("xdg-open", """" & (Connect.str_MapAppPath & "\Resources\MAP for MindManager.mmap").Replace("\", IO.Path.DirectorySeparatorChar) & """")
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
