@@ -113,7 +113,7 @@ Partial Public Class Connect
         PtrMindManagerApplication = OMapMm.hWnd()
         ' _rect receives the window's edges in screen coordinates and is shared, so each call
         ' overwrites it.
-        Try : GetWindowRect(PtrMindManagerApplication, _rect) : Catch ex As EntryPointNotFoundException : _rect = New RECT With {.Right = Screen.PrimaryScreen.Bounds.Right, .Bottom = Screen.PrimaryScreen.Bounds.Bottom} : End Try
+        GetWindowRect(PtrMindManagerApplication, _rect)
         ' If the SmartForms flag is True we will display based on where the mouse is on the screen.
         ' We need to work out which side of the screen the mouse is on. 
         ' if the mouse is in the bottom right corner we will display to the left and above the mouse position 

@@ -154,7 +154,7 @@ Public NotInheritable Class FormAnimator
   Private Sub Form_Load(ByVal sender As Object, ByVal e As EventArgs) Handles _form.Load
     ' Blend works only on top-level windows, so an MDI child using Blend opens without animation.
     If _form.MdiParent IsNot Nothing AndAlso _method = AnimationMethod.Blend Then Return
-    Try : AnimateWindow(_form.Handle, _duration, AW_ACTIVATE Or _method Or _direction) : Catch ex As EntryPointNotFoundException : End Try
+    AnimateWindow(_form.Handle, _duration, AW_ACTIVATE Or _method Or _direction)
   End Sub
 
 
@@ -167,7 +167,7 @@ Public NotInheritable Class FormAnimator
     Dim visibility As Integer = _method Or _direction
     ' Visible chooses between show and hide, and both use the opening direction.
     visibility = visibility Or (If(_form.Visible, AW_ACTIVATE, AW_HIDE))
-    Try : AnimateWindow(_form.Handle, _duration, visibility) : Catch ex As EntryPointNotFoundException : End Try
+    AnimateWindow(_form.Handle, _duration, visibility)
   End Sub
 
 #End Region
@@ -175,7 +175,6 @@ Public NotInheritable Class FormAnimator
     ' If an earlier handler already cancelled the close, the form stays on screen, so no hide
     ' animation runs.
     If e.Cancel Then Return
-    Try : If (_form.MdiParent Is Nothing OrElse _method <> AnimationMethod.Blend) Then AnimateWindow(_form.Handle, _duration, AW_HIDE Or _method Or _direction_Out)
-    Catch ex As EntryPointNotFoundException : End Try
+    If (_form.MdiParent Is Nothing OrElse _method <> AnimationMethod.Blend) Then AnimateWindow(_form.Handle, _duration, AW_HIDE Or _method Or _direction_Out)
   End Sub
 End Class
