@@ -142,6 +142,7 @@ Public Class TopicTrackerMediaTests
         M_MediaPlayerTaskPane.InitialiseMediaPlayerTaskPane()
         E_MediaPlayerTopicSelected.EventInitMediaPLayerTopicSelected()
         M_MediaPlayerTaskPane.s_MediaPlayerUrl = ""
+        M_MediaPlayerTaskPane.s_MediaPlayerResourcePath = Path.Combine(Folder, "MediaPlayer") & Path.DirectorySeparatorChar
         FindTopic(doc.CentralTopic, "Plain").SelectOnly()
         Assert.Equal("", M_MediaPlayerTaskPane.s_MediaPlayerUrl)
         FindTopic(doc.CentralTopic, "Keynote").SelectOnly()
@@ -149,6 +150,8 @@ Public Class TopicTrackerMediaTests
         Assert.Equal(Connect.url_YouTubeVideoTopicBrowser2DefaultUrl & "?v=abc123XYZ&autoplay=1", M_MediaPlayerTaskPane.s_MediaPlayerUrl)
         Assert.True(M_MediaPlayerTaskPane.tp_MediaPlayerTaskPane.Visible)
         Assert.Contains("Slides at 5", File.ReadAllText(M_MediaPlayerTaskPane.s_MediaPlayerInfoUrl))
+        M_MediaPlayerTaskPane.sub_ClearResourceDirectory()
+        Assert.Empty(Directory.GetFiles(M_MediaPlayerTaskPane.s_MediaPlayerResourcePath))
     End Sub
 
     <Fact>
