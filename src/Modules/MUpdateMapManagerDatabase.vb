@@ -100,12 +100,14 @@ Public Module MUpdateMapManagerDatabase
                 _mapCategory, "No description", 0)
             mDoc.Selection.Copy()
             previewImage = Clipboard.GetImage()
+            ' Mono's clipboard carries no pictures: the host's export of the map gives the preview instead.
+            If previewImage Is Nothing AndAlso mDoc.GraphicExport.ExportSized(MtMVariables.mMUserDocsPath & "\TEMP\TempImg" & mDoc.CentralTopic.Guid.GetHashCode & ".png", Mindjet.MindManager.Interop.MmGraphicType.mmGraphicTypePng, 256, 192) Then previewImage = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(MtMVariables.mMUserDocsPath & "\TEMP\TempImg" & mDoc.CentralTopic.Guid.GetHashCode & ".png")))
             ' The preview goes through a temp file named from the hash code of the central topic's
             ' Guid, as in TempImg123456.png. Both parameter blocks below read back this same name.
             Try
                 previewImage.Save(
-                    MtMVariables.mMUserDocsPath & "\TEMP\TempImg" & mDoc.CentralTopic.Guid.GetHashCode &
-                    ".png", Imaging.ImageFormat.Png)
+                    (MtMVariables.mMUserDocsPath & "\TEMP\TempImg" & mDoc.CentralTopic.Guid.GetHashCode &
+                    ".png").Replace("\", IO.Path.DirectorySeparatorChar), Imaging.ImageFormat.Png)
             Catch ex As System.Exception
                 MsgBox(ex.ToString)
             End Try
@@ -335,7 +337,7 @@ Public Module MUpdateMapManagerDatabase
                 End If
             End If
             ' This removes every file in the folder, not only this call's preview.
-            Dim di As New IO.DirectoryInfo(MtMVariables.mMUserAppPath & "\Temp\")
+            Dim di As New IO.DirectoryInfo(MtMVariables.mMUserDocsPath & "\TEMP\")
             Dim aryFi As IO.FileInfo() = di.GetFiles()
             For Each fi As IO.FileInfo In aryFi
                 fi.Delete()

@@ -73,6 +73,7 @@ Namespace Mindjet.MindManager.Interop
             If FullName = "" Then FullName = IO.Path.Combine(App.Path(MmDirectory.mmDirectoryMyMaps), Name)
             App.Raise(32, True, Me)
             Properties.ModifiedTime = Now
+            Properties.Version = CStr(Val(Properties.Version) + 1)
             MapFile.Save(Me, FullName)
             App.Raise(32, False, Me)
         End Sub
