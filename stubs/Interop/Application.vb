@@ -24,6 +24,9 @@ Namespace Mindjet.MindManager.Interop
 
         Public Sub New()
             Events = New DocumentEvents(Me)
+            For Each c In {"Library", "Map Parts", "Task Info"}
+                TaskPanes.Add(0, "", c, c) ' the host's own panes, the third being the task pane
+            Next
         End Sub
         Public ReadOnly Property Application As Application
             Get
@@ -63,7 +66,7 @@ Namespace Mindjet.MindManager.Interop
                 Dim n = {"", "My Maps", "Templates", "Map Parts", "Macros"}(dir)
                 Dim p = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "MapHost", n)
                 Directory.CreateDirectory(p)
-                Return p
+                Return p & IO.Path.DirectorySeparatorChar
             End Get
         End Property
         Public Sub RunMacro(macroPath As String)

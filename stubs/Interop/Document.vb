@@ -27,7 +27,7 @@ Namespace Mindjet.MindManager.Interop
             Selection = New Selection(Me)
             GraphicExport = New GraphicExport(Me)
             CentralTopic = New Topic(Me, Nothing)
-            FloatingTopics = New Topics(Nothing, New List(Of Topic))
+            FloatingTopics = New Topics(Nothing, New List(Of Topic)) With {.D = Me}
             Properties.CreatedTime = Now
             Properties.ModifiedTime = Now
             Properties.AuthorName = a.Options.UserName
@@ -73,6 +73,7 @@ Namespace Mindjet.MindManager.Interop
             If FullName = "" Then FullName = IO.Path.Combine(App.Path(MmDirectory.mmDirectoryMyMaps), Name)
             App.Raise(32, True, Me)
             Properties.ModifiedTime = Now
+            Properties.Version = CStr(Val(Properties.Version) + 1)
             MapFile.Save(Me, FullName)
             App.Raise(32, False, Me)
         End Sub

@@ -13,7 +13,12 @@ Namespace Mindjet.MindManager.Interop
         Implements IDocumentObject
         Public MustOverride ReadOnly Property Type As MmDocumentObjectType Implements IDocumentObject.Type
         Public MustOverride Sub Delete()
+        ' Bringing a topic into view opens its collapsed ancestors.
         Public Sub SnapIntoView() Implements IDocumentObject.SnapIntoView
+            Dim p = TryCast(Me, Topic)?.Parent
+            While p IsNot Nothing
+                p.Collapsed = False : p = p.Parent
+            End While
         End Sub
     End Class
 
@@ -229,8 +234,8 @@ Namespace Mindjet.MindManager.Interop
             Get
                 If Not withAutomatic Then Return UserIcons
                 Dim i As New Icons With {.L = UserIcons.L, .Auto = New List(Of Icon)}
-                If Task.Complete > 0 Then i.Auto.Add(New Icon With {.Type = MmIconType.mmIconTypeAutomaticTaskComplete, .Name = "Complete " & Task.Complete})
-                If Task.Priority > 0 Then i.Auto.Add(New Icon With {.Type = MmIconType.mmIconTypeAutomaticTaskPriority, .Name = "Priority " & CInt(Task.Priority)})
+                If Task.Complete > 0 Then i.Auto.Add(New Icon With {.Type = MmIconType.mmIconTypeAutomaticTaskComplete, .Name = "TaskCompleteIcon-" & Array.FindLastIndex({0, 10, 25, 35, 50, 65, 75, 90, 100}, Function(v) v <= Task.Complete)})
+                If Task.Priority > 0 Then i.Auto.Add(New Icon With {.Type = MmIconType.mmIconTypeAutomaticTaskPriority, .Name = "TaskPriorityIcon-" & CInt(Task.Priority)})
                 Return i
             End Get
         End Property
@@ -329,13 +334,14 @@ Namespace Mindjet.MindManager.Interop
     Public Class Topics
         Inherits Coll(Of Topic)
         Private ReadOnly Owner As Topic, AsCallout As Boolean
+        Friend D As Document
         Friend Sub New(o As Topic, list As List(Of Topic), Optional callout As Boolean = False)
             Owner = o : L = list : AsCallout = callout
         End Sub
         Public Function Add(Optional text As String = "") As Topic
-            Dim t As New Topic(Owner.Doc, Owner) With {.IsCallout = AsCallout, .TextValue = If(text, "")}
-            Call If(AsCallout, Owner.Callouts, Owner.Kids).Add(t)
-            Owner.Changed()
+            Dim t As New Topic(If(Owner?.Doc, D), Owner) With {.IsCallout = AsCallout, .TextValue = If(text, "")}
+            If Owner Is Nothing Then L.Add(t) Else Call If(AsCallout, Owner.Callouts, Owner.Kids).Add(t)
+            Owner?.Changed()
             Return t
         End Function
         ' Moves an existing topic (from wherever it is) under the owner.
