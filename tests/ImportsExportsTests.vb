@@ -36,7 +36,7 @@ Public Class ImportsExportsTests
     ' Whether the opener stand-in (a process of its own) has logged the path.
     Private Shared Function Opened(target As String) As Boolean
         Dim log = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "xdg-open.log")
-        Return Threading.SpinWait.SpinUntil(Function() File.Exists(log) AndAlso File.ReadAllText(log).Contains(target), 10000)
+        Return Threading.SpinWait.SpinUntil(Function() File.Exists(log) AndAlso File.ReadAllText(log).Contains(target), 30000)
     End Function
 
     Private Function Mail(folder As String, name As String, from As String, subject As String, Optional attachment As String = Nothing) As String

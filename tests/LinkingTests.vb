@@ -230,7 +230,7 @@ Public Class LinkingTests
         End Sub)
         Connect.cmd_ImageExtractor = New Command()
         For Each p In RunInTools(Connect.cmd_ImageExtractor, "xdg-open")
-            p.WaitForExit(5000)
+            p.WaitForExit(30000)
         Next
         Using img = Drawing.Image.FromFile(Directory.GetFiles(Path.Combine(outDir, "ImageExtractor", "Images")).Single())
             Assert.Equal(New Size(20, 10), img.Size)

@@ -165,7 +165,7 @@ Public Class MapActionsTests
         Dim log = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "xdg-open.log")
         File.Delete(log)
         Click("MapSnapOpenSnapFolder")
-        For i = 1 To 100
+        For i = 1 To 600
             If File.Exists(log) AndAlso File.ReadAllText(log) <> "" Then Exit For Else Threading.Thread.Sleep(50)
         Next
         Assert.Equal(Snaps & "/", File.ReadAllText(log).Trim())

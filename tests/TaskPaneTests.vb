@@ -64,8 +64,8 @@ Public Class TaskPaneTests
         Dim log = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "xdg-open.log")
         File.Delete(log)
         f.MAPHelpMapFormatToolStripMenuItem.PerformClick()
-        For i = 1 To 100
-            If File.Exists(log) Then Exit For
+        For i = 1 To 600
+            If File.Exists(log) AndAlso File.ReadAllText(log).EndsWith(vbLf) Then Exit For
             Threading.Thread.Sleep(50)
         Next
         Assert.EndsWith("/Resources/MAP for MindManager.mmap", File.ReadAllText(log).Trim())

@@ -56,7 +56,8 @@ Public MustInherit Class HostTest
             If i >= 0 Then
                 Dim a = Answers(i).Value
                 Answers.RemoveAt(i)
-                a(f)
+                ' Run after this tick, so a dialog the answer opens is answered by later ticks.
+                f.BeginInvoke(a, f)
                 Return
             End If
             If Not f.Modal Then Continue For
