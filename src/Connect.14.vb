@@ -740,19 +740,19 @@ Partial Public Class Connect
 
         Try
             ' For url, MyLink1External decides between the default handler and OpenBpLink. File
-            ' and map targets go to the shell, and macro runs inside the application. Any other
-            ' type does nothing.
+            ' targets go to the desktop opener, maps open in the host, and macro runs inside the
+            ' application. Any other type does nothing.
             Select Case My.Settings.MyLink1Type
                 Case "url"
                     If My.Settings.MyLink1External = True Then
-                        System.Diagnostics.Process.Start(My.Settings.MyLink1Target)
+                        System.Diagnostics.Process.Start("xdg-open", """" & My.Settings.MyLink1Target & """")
                     Else
                         OpenBpLink(My.Settings.MyLink1Target)
                     End If
                 Case "file"
-                    System.Diagnostics.Process.Start(My.Settings.MyLink1Target)
+                    System.Diagnostics.Process.Start("xdg-open", """" & My.Settings.MyLink1Target & """")
                 Case "map"
-                    System.Diagnostics.Process.Start(My.Settings.MyLink1Target)
+                    OMapMm.Documents.Open(My.Settings.MyLink1Target)
                 Case "macro"
                     OMapMm.RunMacro(My.Settings.MyLink1Target)
             End Select

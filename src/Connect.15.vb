@@ -22,18 +22,18 @@ Partial Public Class Connect
         Try
             ' Type values are matched exactly. Any other value, including an empty one, does
             ' nothing. A "url" link opens in the embedded browser window unless it is marked
-            ' external, in which case it goes to the shell like files and maps.
+            ' external, in which case it goes to the desktop opener like files; maps open in the host.
             Select Case My.Settings.myLink2Type
                 Case "url"
                     If My.Settings.myLink2external = False Then
                         OpenBpLink(My.Settings.myLink2Target)
                     Else
-                        System.Diagnostics.Process.Start(My.Settings.myLink2Target)
+                        System.Diagnostics.Process.Start("xdg-open", """" & My.Settings.myLink2Target & """")
                     End If
                 Case "file"
-                    System.Diagnostics.Process.Start(My.Settings.myLink2Target)
+                    System.Diagnostics.Process.Start("xdg-open", """" & My.Settings.myLink2Target & """")
                 Case "map"
-                    System.Diagnostics.Process.Start(My.Settings.myLink2Target)
+                    OMapMm.Documents.Open(My.Settings.myLink2Target)
                 Case "macro"
                     ' Macros run inside the host application instead of being passed to the shell.
                     OMapMm.RunMacro(My.Settings.myLink2Target)
@@ -49,12 +49,12 @@ Partial Public Class Connect
                     If My.Settings.myLink3external = False Then
                         OpenBpLink(My.Settings.myLink3Target)
                     Else
-                        System.Diagnostics.Process.Start(My.Settings.myLink3Target)
+                        System.Diagnostics.Process.Start("xdg-open", """" & My.Settings.myLink3Target & """")
                     End If
                 Case "file"
-                    System.Diagnostics.Process.Start(My.Settings.myLink3Target)
+                    System.Diagnostics.Process.Start("xdg-open", """" & My.Settings.myLink3Target & """")
                 Case "map"
-                    System.Diagnostics.Process.Start(My.Settings.myLink3Target)
+                    OMapMm.Documents.Open(My.Settings.myLink3Target)
                 Case "macro"
                     OMapMm.RunMacro(My.Settings.myLink3Target)
             End Select
@@ -69,12 +69,12 @@ Partial Public Class Connect
                     If My.Settings.myLink4external = False Then
                         OpenBpLink(My.Settings.myLink4Target)
                     Else
-                        System.Diagnostics.Process.Start(My.Settings.myLink4Target)
+                        System.Diagnostics.Process.Start("xdg-open", """" & My.Settings.myLink4Target & """")
                     End If
                 Case "file"
-                    System.Diagnostics.Process.Start(My.Settings.myLink4Target)
+                    System.Diagnostics.Process.Start("xdg-open", """" & My.Settings.myLink4Target & """")
                 Case "map"
-                    System.Diagnostics.Process.Start(My.Settings.myLink4Target)
+                    OMapMm.Documents.Open(My.Settings.myLink4Target)
                 Case "macro"
                     OMapMm.RunMacro(My.Settings.myLink4Target)
             End Select
@@ -90,12 +90,12 @@ Partial Public Class Connect
                     If My.Settings.myLink5external = False Then
                         OpenBpLink(My.Settings.myLink5Target)
                     Else
-                        System.Diagnostics.Process.Start(My.Settings.myLink5Target)
+                        System.Diagnostics.Process.Start("xdg-open", """" & My.Settings.myLink5Target & """")
                     End If
                 Case "file"
-                    System.Diagnostics.Process.Start(My.Settings.myLink5Target)
+                    System.Diagnostics.Process.Start("xdg-open", """" & My.Settings.myLink5Target & """")
                 Case "map"
-                    System.Diagnostics.Process.Start(My.Settings.myLink5Target)
+                    OMapMm.Documents.Open(My.Settings.myLink5Target)
                 Case "macro"
                     OMapMm.RunMacro(My.Settings.myLink5Target)
             End Select
@@ -116,12 +116,12 @@ Partial Public Class Connect
                     If My.Settings.myLink1external = False Then
                         OpenBpLink(My.Settings.myLink1Target)
                     Else
-                        System.Diagnostics.Process.Start(My.Settings.myLink1Target)
+                        System.Diagnostics.Process.Start("xdg-open", """" & My.Settings.myLink1Target & """")
                     End If
                 Case "file"
-                    System.Diagnostics.Process.Start(My.Settings.myLink1Target)
+                    System.Diagnostics.Process.Start("xdg-open", """" & My.Settings.myLink1Target & """")
                 Case "map"
-                    System.Diagnostics.Process.Start(My.Settings.myLink1Target)
+                    OMapMm.Documents.Open(My.Settings.myLink1Target)
                 Case "macro"
                     OMapMm.RunMacro(My.Settings.myLink1Target)
             End Select
@@ -133,12 +133,12 @@ Partial Public Class Connect
                     If My.Settings.myLink2external = False Then
                         OpenBpLink(My.Settings.myLink2Target)
                     Else
-                        System.Diagnostics.Process.Start(My.Settings.myLink2Target)
+                        System.Diagnostics.Process.Start("xdg-open", """" & My.Settings.myLink2Target & """")
                     End If
                 Case "file"
-                    System.Diagnostics.Process.Start(My.Settings.myLink2Target)
+                    System.Diagnostics.Process.Start("xdg-open", """" & My.Settings.myLink2Target & """")
                 Case "map"
-                    System.Diagnostics.Process.Start(My.Settings.myLink2Target)
+                    OMapMm.Documents.Open(My.Settings.myLink2Target)
                 Case "macro"
                     OMapMm.RunMacro(My.Settings.myLink2Target)
             End Select
@@ -151,12 +151,12 @@ Partial Public Class Connect
                     If My.Settings.myLink3external = False Then
                         OpenBpLink(My.Settings.myLink3Target)
                     Else
-                        System.Diagnostics.Process.Start(My.Settings.myLink3Target)
+                        System.Diagnostics.Process.Start("xdg-open", """" & My.Settings.myLink3Target & """")
                     End If
                 Case "file"
-                    System.Diagnostics.Process.Start(My.Settings.myLink3Target)
+                    System.Diagnostics.Process.Start("xdg-open", """" & My.Settings.myLink3Target & """")
                 Case "map"
-                    System.Diagnostics.Process.Start(My.Settings.myLink3Target)
+                    OMapMm.Documents.Open(My.Settings.myLink3Target)
                 Case "macro"
                     OMapMm.RunMacro(My.Settings.myLink3Target)
             End Select
@@ -168,12 +168,12 @@ Partial Public Class Connect
                     If My.Settings.myLink4external = False Then
                         OpenBpLink(My.Settings.myLink4Target)
                     Else
-                        System.Diagnostics.Process.Start(My.Settings.myLink4Target)
+                        System.Diagnostics.Process.Start("xdg-open", """" & My.Settings.myLink4Target & """")
                     End If
                 Case "file"
-                    System.Diagnostics.Process.Start(My.Settings.myLink4Target)
+                    System.Diagnostics.Process.Start("xdg-open", """" & My.Settings.myLink4Target & """")
                 Case "map"
-                    System.Diagnostics.Process.Start(My.Settings.myLink4Target)
+                    OMapMm.Documents.Open(My.Settings.myLink4Target)
                 Case "macro"
                     OMapMm.RunMacro(My.Settings.myLink4Target)
             End Select
@@ -185,12 +185,12 @@ Partial Public Class Connect
                     If My.Settings.myLink5external = False Then
                         OpenBpLink(My.Settings.myLink5Target)
                     Else
-                        System.Diagnostics.Process.Start(My.Settings.myLink5Target)
+                        System.Diagnostics.Process.Start("xdg-open", """" & My.Settings.myLink5Target & """")
                     End If
                 Case "file"
-                    System.Diagnostics.Process.Start(My.Settings.myLink5Target)
+                    System.Diagnostics.Process.Start("xdg-open", """" & My.Settings.myLink5Target & """")
                 Case "map"
-                    System.Diagnostics.Process.Start(My.Settings.myLink5Target)
+                    OMapMm.Documents.Open(My.Settings.myLink5Target)
                 Case "macro"
                     OMapMm.RunMacro(My.Settings.myLink5Target)
             End Select

@@ -64,8 +64,12 @@ Partial Public Class Connect
     ''' coordinates, so width is Right minus Left and height is Bottom minus Top. For example, Left
     ''' 100 and Right 900 give a width of 800 pixels.
     ''' </summary>
-    Public Declare Function GetWindowRect Lib "user32" (ByVal hWnd As IntPtr,
-    ByRef lpRect As RECT) As Boolean
+    Public Shared Function GetWindowRect(ByVal hWnd As IntPtr, ByRef lpRect As RECT) As Boolean
+        Dim w = System.Windows.Forms.Control.FromHandle(hWnd) ' the host window (no user32 here)
+        If w Is Nothing Then Return False
+        lpRect = New RECT With {.Left = w.Bounds.Left, .Top = w.Bounds.Top, .Right = w.Bounds.Right, .Bottom = w.Bounds.Bottom}
+        Return True
+    End Function
 #End Region 'MindManager version capture declarations
 
 #End Region ' General Declarations

@@ -13,7 +13,7 @@ Public NotInheritable Class FormAnimator
   ''' </summary>
   Private Const AW_HIDE As Integer = &H10000
   Private Const AW_ACTIVATE As Integer = &H20000
-  <DllImport("user32")> _
+  ' No user32 here: a plain function, so the form shows and hides without the animation.
   Private Shared Function AnimateWindow(ByVal hWnd As IntPtr, _
     ByVal dwTime As Integer, ByVal dwFlags As Integer) As Boolean
   End Function
