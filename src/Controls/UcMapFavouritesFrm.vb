@@ -132,7 +132,7 @@ Public Class UcMapFavouritesFrm
         If myLinkIcon.Length >= 1 Then
             ' set the xIcon image
             ' and create the Bitmap
-            _xImg = Image.FromFile(myLinkIcon, True)
+            _xImg = Image.FromFile(myLinkIcon.Replace("\", IO.Path.DirectorySeparatorChar), True)
             'and show it in the PictureBox
             pbIcon.Image = _xImg
         Else
