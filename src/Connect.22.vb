@@ -610,8 +610,8 @@ Partial Public Class Connect
     ''' <summary>Opens the .MMAP version of the MAP for MindManager User Guide in Mindmanager.</summary>
     Public Sub cMapUserGuide_Click() Handles cmd_MapUserGuide.Click
         Try
-            ' The guide file is opened through its registered file association.
-            System.Diagnostics.Process.Start(str_MapAppPath & "\Resources\MAP for MindManager.mmap")
+            ' The guide map opens in the host.
+            OMapMm.Documents.Open(str_MapAppPath & "\Resources\MAP for MindManager.mmap")
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -713,7 +713,7 @@ Partial Public Class Connect
     ''' <summary>Link to website. Clicking menu command opens the MAP for MindManager Website URL.</summary>
     Public Sub cMapWebsiteLink_Click() Handles cmd_MapWebsiteLink.Click
         Try
-            System.Diagnostics.Process.Start(My.Resources.Web_URL)
+            System.Diagnostics.Process.Start("xdg-open", My.Resources.Web_URL)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -726,7 +726,7 @@ Partial Public Class Connect
     ''' <summary>Link to download site. Clicking the menu command opens the MAP for MindManager Download URL.</summary>
     Public Sub cMapUpdateAvailable_Click() Handles cmd_MapCheckForUpdates.Click
         Try
-            System.Diagnostics.Process.Start(My.Resources.Download_URL)
+            System.Diagnostics.Process.Start("xdg-open", My.Resources.Download_URL)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

@@ -32,7 +32,7 @@ Module MFirstInstallOrUpdate
 
                 If reply = MsgBoxResult.Yes Then
                     Try
-                        System.Diagnostics.Process.Start(My.Resources.Download_URL)
+                        System.Diagnostics.Process.Start("xdg-open", My.Resources.Download_URL)
                     Catch ex As Exception
                         MsgBox(ex.Message)
                     End Try
@@ -54,9 +54,9 @@ Module MFirstInstallOrUpdate
         'Check if versioned updates text file exists
         Dim isTrue As Boolean = True
         Dim updateFound As Boolean
-        Dim versionUpdateFilename As String = "http://www.addin-updates.example/addin_updates/MAP." & Version() & ".txt"
+        Dim versionUpdateFilename As String = My.Settings.settUpdateSiteUrl & "/addin_updates/MAP." & Version() & ".txt"
 
-        Dim webAvailable As Boolean = UrlIsValid("http://www.addin-updates.example")
+        Dim webAvailable As Boolean = UrlIsValid(My.Settings.settUpdateSiteUrl)
 
         If webAvailable = isTrue Then
             ' The site holds a text file for each version that is still current, so a missing file

@@ -6,10 +6,11 @@ Module M_CheckForUpdates
     ''' Runs the check on a background thread so the web requests and the prompt do not block the
     ''' caller.
     ''' </summary>
-    Sub UpdateThread()
-        Dim t As New Threading.Thread(AddressOf CheckForMapUpdate)
+    Function UpdateThread() As Threading.Thread
+        Dim t As New Threading.Thread(AddressOf MFirstInstallOrUpdate.CheckForMapUpdate)
         t.Start()
-    End Sub
+        Return t
+    End Function
     Sub CheckForMapUpdate()
         If CheckUpdates() Then
             If MsgBox("There is a MAP for MindManager update available!" & vbNewLine & vbNewLine & "Do you want to download it now?", MsgBoxStyle.YesNo, "MAP for MindManager Update") = MsgBoxResult.Yes Then

@@ -3,13 +3,13 @@ Imports System.IO
 Imports System.IO.Compression
 
 ''' <summary>
-''' Unpacks the resource package shipped in the install folder's Resources into the host library's
-''' Images\MAP folder, showing the progress. OK when every entry was written.
+''' Unpacks the resource package shipped in the install folder's Resources into the host library
+''' folder (its entries start with Images\MAP), showing the progress. OK when every entry was written.
 ''' </summary>
 Public Class frmZipExtractionProgress
 
     Private ReadOnly s_ZipFile As String = Connect.str_MapAppPath & "\Resources\MAP Resources.zip"
-    Private ReadOnly s_TargetDirectory As String = f_GetMMLocalLibraryDirectory() & "\Images\MAP"
+    Private ReadOnly s_TargetDirectory As String = f_GetMMLocalLibraryDirectory()
 
     Private Sub frmZipExtractionProgress_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         lblStatus.Text = "Unpacking " & Path.GetFileName(s_ZipFile) & "..."
