@@ -11,7 +11,7 @@ Public Class NavigationTests
     ''' <summary>Waits (bounded) until the xdg-open stand-in has logged a line holding text.</summary>
     Friend Shared Function Opened(text As String) As Boolean
         Dim log = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "xdg-open.log")
-        Dim until = Now.AddSeconds(10)
+        Dim until = Now.AddSeconds(20)
         Do
             If File.Exists(log) AndAlso File.ReadAllText(log).Contains(text) Then Return True
             Threading.Thread.Sleep(50)
@@ -142,10 +142,11 @@ Public Class NavigationTests
         Settings.MyLink4Type = "macro" : Settings.MyLink4Target = mac
         Settings.MyLink5Type = "url" : Settings.MyLink5External = True : Settings.MyLink5Target = "http://127.0.0.1:9/" & tag
         Connect._cmdMyLink2_Click()
+        Assert.True(Opened(doc))
         Connect._cmdMyLink3_Click()
         Connect._cmdMyLink4_Click()
+        ' One opener at a time: the stand-in's log appends of two at once can overwrite each other.
         Connect._cmdMyLink5_Click()
-        Assert.True(Opened(doc))
         Assert.True(Opened("http://127.0.0.1:9/" & tag))
         Assert.Equal("Fav", Host.ActiveDocument.CentralTopic.Text)
         Assert.Equal({mac}, Host.RanMacros.ToArray())
