@@ -91,9 +91,6 @@ Public Class StartTests
 
     <Fact>
     Public Sub WhatTheStartWritesIsWhereTheJobsReadIt()
-        ' As on a new machine: earlier tests may have made some of the folders.
-        Dim root = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "Contoso")
-        If Directory.Exists(root) Then Directory.Delete(root, True)
         StartAddin(New Connect())
         For Each d In {Connect.str_GeneralTempFolder, Connect.str_QuickPDFTempFolder, Connect.str_ImageExportPath, MtMVariables.mMUserDocsPath & "\TEMP"}
             Assert.True(Directory.Exists(d), d)

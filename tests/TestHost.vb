@@ -15,11 +15,20 @@ Public MustInherit Class HostTest
     Protected MessageAnswer As DialogResult = DialogResult.OK
     Private ReadOnly Answers As New List(Of KeyValuePair(Of Type, Action(Of Form)))
     Private ReadOnly Seen As New Dictionary(Of Form, Integer)
+    ' A throw inside an answer (e.g. a failed Assert) fails the test when it ends.
+    Private AnswerError As Exception
     Private WithEvents Poll As New Timer With {.Interval = 100}
 
     Protected Sub New()
         Directory.CreateDirectory(Folder)
         Connect.OMapMm = Host
+        ' Each test starts as on a new machine: default settings, no document folders of the add-in.
+        For Each p As Configuration.SettingsProperty In Settings.Properties
+            Settings(p.Name) = ComponentModel.TypeDescriptor.GetConverter(p.PropertyType).ConvertFromInvariantString(CStr(p.DefaultValue))
+        Next
+        Dim docs = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "Contoso")
+        System.Data.SQLite.SQLiteConnection.ClearAllPools()
+        If Directory.Exists(docs) Then Directory.Delete(docs, True)
         Poll.Start()
     End Sub
 
@@ -57,7 +66,13 @@ Public MustInherit Class HostTest
                 Dim a = Answers(i).Value
                 Answers.RemoveAt(i)
                 ' Run after this tick, so a dialog the answer opens is answered by later ticks.
-                f.BeginInvoke(a, f)
+                f.BeginInvoke(Sub()
+                                  Try
+                                      a(f)
+                                  Catch ex As Exception
+                                      AnswerError = If(AnswerError, ex)
+                                  End Try
+                              End Sub)
                 Return
             End If
             If Not f.Modal Then Continue For
@@ -81,6 +96,7 @@ Public MustInherit Class HostTest
         For Each f In Application_OpenForms()
             f.Dispose()
         Next
+        If AnswerError IsNot Nothing Then Throw New Exception("A dialog's answer failed", AnswerError)
     End Sub
 End Class
 
