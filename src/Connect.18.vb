@@ -220,6 +220,7 @@ Partial Public Class Connect
         ary_Properties.Clear()
         ary_Formulas.Clear()
         ary_ExcelProperties.Clear()
+        ary_ExcelPropertiesMindManager.Clear()
     End Sub
     ''' <summary>
     ''' The first true setting wins, and the sort handlers keep exactly one Qs flag true. If none is

@@ -2218,7 +2218,7 @@ Module m_Main
                                 Select Case m_Flag1
                                     Case False
                                         'delete the excel property attributes
-                                        OMapMm.ActiveDocument.Selection.PrimaryTopic(String.Concat("http://www.norritro-limited.co.uk/MAP/ExcelProperty/", attrValues)).DeleteAll()
+                                        OMapMm.ActiveDocument.Selection.PrimaryTopic(String.Concat("http://www.brimevia.co.uk/MAP/ExcelProperty/", attrValues)).DeleteAll()
                                     Case True
                                 End Select
                             End If
@@ -2238,12 +2238,12 @@ Module m_Main
     ''' </summary>
     Public Sub SyncExcelTopic(ByRef oTopic As Topic)
         For Each p As CustomProperty In oTopic.DataContainer.CustomProperties.CustomPropertyCollection
-            If oTopic.ContainsAttributesNamespace(String.Concat("http://www.norritro-limited.co.uk/MAP/ExcelProperty/", p.Uri)) Then
-                Dim m_file = oTopic(String.Concat("http://www.norritro-limited.co.uk/MAP/ExcelProperty/", p.Uri)).GetAttributeValue("ExcelPropertyFile")
-                Dim m_sheet = oTopic(String.Concat("http://www.norritro-limited.co.uk/MAP/ExcelProperty/", p.Uri)).GetAttributeValue("ExcelPropertySheet")
-                Dim m_range = oTopic(String.Concat("http://www.norritro-limited.co.uk/MAP/ExcelProperty/", p.Uri)).GetAttributeValue("ExcelPropertyRange")
-                Dim m_type = oTopic(String.Concat("http://www.norritro-limited.co.uk/MAP/ExcelProperty/", p.Uri)).GetAttributeValue("ExcelPropertyType")
-                Dim m_currency = oTopic(String.Concat("http://www.norritro-limited.co.uk/MAP/ExcelProperty/", p.Uri)).GetAttributeValue("ExcelCurrencyType")
+            If oTopic.ContainsAttributesNamespace(String.Concat("http://www.brimevia.co.uk/MAP/ExcelProperty/", p.Uri)) Then
+                Dim m_file = oTopic(String.Concat("http://www.brimevia.co.uk/MAP/ExcelProperty/", p.Uri)).GetAttributeValue("ExcelPropertyFile")
+                Dim m_sheet = oTopic(String.Concat("http://www.brimevia.co.uk/MAP/ExcelProperty/", p.Uri)).GetAttributeValue("ExcelPropertySheet")
+                Dim m_range = oTopic(String.Concat("http://www.brimevia.co.uk/MAP/ExcelProperty/", p.Uri)).GetAttributeValue("ExcelPropertyRange")
+                Dim m_type = oTopic(String.Concat("http://www.brimevia.co.uk/MAP/ExcelProperty/", p.Uri)).GetAttributeValue("ExcelPropertyType")
+                Dim m_currency = oTopic(String.Concat("http://www.brimevia.co.uk/MAP/ExcelProperty/", p.Uri)).GetAttributeValue("ExcelCurrencyType")
 
                 ' The format type is set before any value is read, so a property changes format
                 ' even when its file is missing. Types other than Number, Currency and Percentage

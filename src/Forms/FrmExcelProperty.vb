@@ -35,7 +35,7 @@ Public Class FrmExcelProperty
         Try
             Dim refcount As Integer = 0
             Do
-                refcount = System.Runtime.InteropServices.Marshal.ReleaseComObject(obj)
+                If System.Runtime.InteropServices.Marshal.IsComObject(obj) Then refcount = System.Runtime.InteropServices.Marshal.ReleaseComObject(obj)
             Loop While refcount > 0
         Catch ex As Exception
             MsgBox("Error releasing object" + ex.ToString)
@@ -164,6 +164,7 @@ Public Class FrmExcelProperty
         Dim arrayFileNames() As String = oKeyExcelFileList.GetValueNames
 
         For Each fileName In arrayFileNames
+            cboSpreadsheetFile.Items.Add(fileName)
         Next
 
     End Sub

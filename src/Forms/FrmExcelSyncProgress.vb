@@ -13,7 +13,7 @@ Partial Public Class FrmExcelSyncProgress
         Try
             Dim intReferenceCount As Integer = 0
             Do
-                intReferenceCount = Runtime.InteropServices.Marshal.ReleaseComObject(obj)
+                If Runtime.InteropServices.Marshal.IsComObject(obj) Then intReferenceCount = Runtime.InteropServices.Marshal.ReleaseComObject(obj)
             Loop While intReferenceCount > 0
         Catch ex As Exception
             MsgBox("Error releasing object" & ex.ToString)
@@ -155,7 +155,10 @@ Partial Public Class FrmExcelSyncProgress
     Public Sub New()
         InitializeComponent()
         Me.BackgroundWorker1.WorkerSupportsCancellation = True
-        ' The sync starts as soon as the form is constructed, before it is shown.
+    End Sub
+
+    ' The sync starts when the dialog loads, after the caller has set the flag pair.
+    Private Sub FrmExcelSyncProgress_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If BackgroundWorker1.IsBusy <> True Then
             ' Start the asynchronous operation.  
             BackgroundWorker1.RunWorkerAsync()

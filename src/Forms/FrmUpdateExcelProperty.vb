@@ -41,7 +41,7 @@ Public Class FrmUpdateExcelProperty
             Dim ref_count As Integer = 0
 
             Do
-                ref_count = System.Runtime.InteropServices.Marshal.ReleaseComObject(obj)
+                If System.Runtime.InteropServices.Marshal.IsComObject(obj) Then ref_count = System.Runtime.InteropServices.Marshal.ReleaseComObject(obj)
             Loop While (ref_count > 0)
 
         Catch ex As Exception

@@ -135,7 +135,7 @@ Namespace Mindjet.MindManager.Interop
         End Function
         Public ReadOnly Property AllSubTopics As Topics
             Get
-                Return New Topics(Nothing, Descendants.Where(Function(t) Not t.IsCallout).ToList())
+                Return New Topics(Me, Descendants.Where(Function(t) Not t.IsCallout).ToList())
             End Get
         End Property
         Public ReadOnly Property AllCalloutTopics As Topics
@@ -345,7 +345,8 @@ Namespace Mindjet.MindManager.Interop
             For Each x In {t}.Concat(t.Descendants)
                 x.Doc = Owner.Doc
             Next
-            If index < 1 OrElse index > L.Count Then L.Add(t) Else L.Insert(index - 1, t)
+            Dim k = If(AsCallout, Owner.Callouts, Owner.Kids)
+            If index < 1 OrElse index > k.Count Then k.Add(t) Else k.Insert(index - 1, t)
             Owner.Changed()
             Return t
         End Function
