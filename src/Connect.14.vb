@@ -58,7 +58,7 @@ Partial Public Class Connect
                 SlidesToImage()
 
                 If MsgBox("Images created!" & vbNewLine & vbNewLine & "Do you want to view the image folder contents now?", MsgBoxStyle.YesNo, "Image Export to (Folder) Complete") = MsgBoxResult.Yes Then
-                    Process.Start(str_ImageExportPath.ToString())
+                    Process.Start("xdg-open", """" & str_ImageExportPath.ToString() & """")
                 Else
                     Exit Sub
                 End If
@@ -149,6 +149,8 @@ Partial Public Class Connect
                 OMapMm.ActiveDocument.Selection.Copy()
 
                 Dim image As System.Drawing.Image = System.Windows.Forms.Clipboard.GetImage()
+                ' Mono's clipboard carries no pictures: the host's export of the map gives the picture instead.
+                If image Is Nothing AndAlso OMapMm.ActiveDocument.GraphicExport.ExportSized(IO.Path.GetTempPath & "SlideExport.bmp", Mindjet.MindManager.Interop.MmGraphicType.mmGraphicTypeBmp, 1024, 768, True, False) Then image = System.Drawing.Image.FromStream(New MemoryStream(File.ReadAllBytes(IO.Path.GetTempPath & "SlideExport.bmp")))
 
                 Dim strTopicText As String = slide.RootTopic.Text
 
@@ -163,7 +165,7 @@ Partial Public Class Connect
 
                 ' The path has the form folder\101-Title.bmp. Two slides whose shortened titles
                 ' come out alike still differ by prefix, so neither overwrites the other.
-                Dim strImagePath As String = str_ImageExportPath & "\" + int_FileCount.ToString + "-" + strImagePrepared + ".bmp"
+                Dim strImagePath As String = (str_ImageExportPath & "\" + int_FileCount.ToString + "-" + strImagePrepared + ".bmp").Replace("\", IO.Path.DirectorySeparatorChar)
 
                 Try
                     image.Save(strImagePath, System.Drawing.Imaging.ImageFormat.Bmp)
