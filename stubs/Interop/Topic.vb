@@ -145,7 +145,7 @@ Namespace Mindjet.MindManager.Interop
         End Property
         Public ReadOnly Property AllCalloutTopics As Topics
             Get
-                Return New Topics(Nothing, Descendants.Where(Function(t) t.IsCallout).ToList())
+                Return New Topics(Me, Descendants.Where(Function(t) t.IsCallout).ToList(), True)
             End Get
         End Property
         Public Function AddSubTopic(text As String) As Topic
@@ -340,7 +340,7 @@ Namespace Mindjet.MindManager.Interop
         End Sub
         Public Function Add(Optional text As String = "") As Topic
             Dim t As New Topic(If(Owner?.Doc, D), Owner) With {.IsCallout = AsCallout, .TextValue = If(text, "")}
-            L.Add(t)
+            If Owner Is Nothing Then L.Add(t) Else Call If(AsCallout, Owner.Callouts, Owner.Kids).Add(t)
             Owner?.Changed()
             Return t
         End Function
