@@ -3,7 +3,7 @@ Imports System.Reflection
 ''' <summary>
 ''' What every test shares: a stand-in host with a map written by the test, and the one helper that answers
 ''' the dialogs a job opens (a timer on the UI thread finds the open form, fills it and presses its button).
-''' A modal window nobody answers is closed after a few seconds (message boxes with MessageAnswer), so no test hangs.
+''' A message box is answered at once with MessageAnswer; any other modal window nobody answers is cancelled after a minute (a progress window closes itself well before), so no test hangs.
 ''' </summary>
 Public MustInherit Class HostTest
     Implements IDisposable
@@ -27,6 +27,10 @@ Public MustInherit Class HostTest
             Settings(p.Name) = ComponentModel.TypeDescriptor.GetConverter(p.PropertyType).ConvertFromInvariantString(CStr(p.DefaultValue))
         Next
         Dim docs = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "Contoso")
+        ' The registry keys the start makes (Connect.23.vb) before anything opens them; the handles stay open.
+        For Each k In {"TaskPaneDisplay", "ExcelFileList"}
+            Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Olympic Limited\MAPforMindManager\Settings\" & k)
+        Next
         System.Data.SQLite.SQLiteConnection.ClearAllPools()
         If Directory.Exists(docs) Then Directory.Delete(docs, True)
         Poll.Start()
@@ -83,7 +87,7 @@ Public MustInherit Class HostTest
                 f.DialogResult = MessageAnswer
                 Return
             End If
-            If Seen(f) > 50 Then Messages.Add("unanswered: " & f.GetType().Name) : f.DialogResult = DialogResult.Cancel : Return
+            If Seen(f) > 600 Then Messages.Add("unanswered: " & f.GetType().Name) : f.DialogResult = DialogResult.Cancel : Return
         Next
     End Sub
 

@@ -48,10 +48,7 @@ Public Class TopicPropertiesTests
     <Fact>
     Public Sub ExcelPropertyBindsACellAndMovesValuesBothWaysPerTopicAndPerMap()
         Book("B3", 42)
-        Dim key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Olympic Limited\MAPforMindManager\Settings\ExcelFileList")
-        key.SetValue("book.xlsx", Path.Combine(Folder, "book.xlsx"))
-        ' The start makes the key before MMapSettings opens it; an earlier test may have opened it first.
-        GetType(Connect).Assembly.GetType("MAPforMindManager.MMapSettings").GetField("oKeyExcelFileList", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, key)
+        Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Olympic Limited\MAPforMindManager\Settings\ExcelFileList", True).SetValue("book.xlsx", Path.Combine(Folder, "book.xlsx"))
         Settings.SettExtendedPropertiesEnabled = False
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""A""/><topic text=""B""/></topic></map>")
         Dim a = Sel(doc, "A", "B"), b = FindTopic(doc.CentralTopic, "B")
