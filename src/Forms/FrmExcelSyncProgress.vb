@@ -50,8 +50,8 @@ Partial Public Class FrmExcelSyncProgress
 
         ' Topics are gathered before any work so the bar maximum equals the topic count; each
         ' topic then adds exactly one step.
-        ProgressBar1.Value = 0
-        ProgressBar1.Maximum = int_count
+        Me.Invoke(Sub() ProgressBar1.Value = 0)
+        Me.Invoke(Sub() ProgressBar1.Maximum = int_count)
 
         ' One hidden Excel instance serves the whole run and is quit at the end.
         Dim obj_Excel As New Microsoft.Office.Interop.Excel.Application
@@ -124,7 +124,7 @@ Partial Public Class FrmExcelSyncProgress
                     End If
                 End If
             Next
-            ProgressBar1.Value += 1
+            Me.Invoke(Sub() ProgressBar1.Value += 1)
         Next m_topic
         obj_Excel.Quit()
         ReleaseObject(obj_Excel)

@@ -19,7 +19,7 @@ Public Class F_Html5ExportProgress
     Private Sub bgw_DoWOrk(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         ' Do some time-consuming work on this thread.
 
-        pb1.Value = 0
+        Me.Invoke(Sub() pb1.Value = 0)
 
         Try
 
@@ -30,22 +30,22 @@ Public Class F_Html5ExportProgress
             i_MapsToProcess = aryLstTargetMaps.Count
             ' One step per linked map in each of the first two passes, one for the top map and one
             ' for the whole restore pass; 3 linked maps give 3 + 3 + 1 + 1 = 8.
-            pb1.Maximum = i_MapsToProcess * 2 + 2
+            Me.Invoke(Sub() pb1.Maximum = i_MapsToProcess * 2 + 2)
 
             ' Only the paths are kept from here on; every later pass reopens each map by path.
             For Each subMap As Document In aryLstTargetMaps
                 subMap.Close()
             Next
 
-            Me.Label1.Text = "Opening and analyzing Maps"
+            Me.Invoke(Sub() Me.Label1.Text = "Opening and analyzing Maps")
             For Each mapPath As String In aryLstTargetMapPaths
 
                 Try
                     Dim subMapDoc As Document = Connect.OMapMm.Documents.Open(mapPath, , False)
 
                     'exchnage the hyperlinks pointing to MindManager maps with attachments
-                    Me.Label2.Text = "Analyzing Attachments"
-                    Me.Label5.Text = "Processing : " & subMapDoc.Name
+                    Me.Invoke(Sub() Me.Label2.Text = "Analyzing Attachments")
+                    Me.Invoke(Sub() Me.Label5.Text = "Processing : " & subMapDoc.Name)
                     Try
                         convertHyperlinksToAttachments(subMapDoc)
                     Catch ex As Exception
@@ -64,17 +64,17 @@ Public Class F_Html5ExportProgress
                 End Try
 
                 ' Advances even when the map failed, so the bar still reaches its maximum.
-                pb1.Value = pb1.Value + 1
+                Me.Invoke(Sub() pb1.Value = pb1.Value + 1)
 
             Next
 
-            Label1.Text = "Removing temp. attachments"
+            Me.Invoke(Sub() Label1.Text = "Removing temp. attachments")
 
             For Each mapPath As String In aryLstTargetMapPaths
                 Try
                     Dim subMapDoc As Document = Connect.OMapMm.Documents.Open(mapPath, , False)
-                    Me.Label2.Text = "Updating attachments"
-                    Me.Label5.Text = "Processing : " & subMapDoc.Name
+                    Me.Invoke(Sub() Me.Label2.Text = "Updating attachments")
+                    Me.Invoke(Sub() Me.Label5.Text = "Processing : " & subMapDoc.Name)
 
                     Try
                         For Each topic As Topic In subMapDoc.Range(MmRange.mmRangeAllTopics)
@@ -112,25 +112,25 @@ Public Class F_Html5ExportProgress
                     MsgBox(ex.Message)
                 End Try
 
-                pb1.Value = pb1.Value + 1
+                Me.Invoke(Sub() pb1.Value = pb1.Value + 1)
             Next
             Dim r As String = "Hallo"
-            Label1.Text = "Preparing Top int_Level Map"
-            Me.Label2.Text = "Processing :" & r
+            Me.Invoke(Sub() Label1.Text = "Preparing Top int_Level Map")
+            Me.Invoke(Sub() Me.Label2.Text = "Processing :" & r)
 
-            Me.Label2.Text = "Processing :" & o_MapToExportToHtml5.Name
-            Me.Label1.Text = "Adding qualified attachments"
+            Me.Invoke(Sub() Me.Label2.Text = "Processing :" & o_MapToExportToHtml5.Name)
+            Me.Invoke(Sub() Me.Label1.Text = "Adding qualified attachments")
             ' The top map is neither saved nor restored here, so its added attachments remain in
             ' the open document.
             convertHyperlinksToAttachments(o_MapToExportToHtml5)
-            pb1.Value = pb1.Value + 1
+            Me.Invoke(Sub() pb1.Value = pb1.Value + 1)
 
 
-            Label1.Text = "Restoring Maps to original status"
+            Me.Invoke(Sub() Label1.Text = "Restoring Maps to original status")
             ' Also removes any attachment, generated or not, whose file name appears in one of the
             ' topic's hyperlinks.
             For Each mapPath As String In aryLstTargetMapPaths
-                Label5.Text = "Please wait..."
+                Me.Invoke(Sub() Label5.Text = "Please wait...")
                 Try
                     Dim subMapDoc As Document = Connect.OMapMm.Documents.Open(mapPath, , False)
                     'remove all generated Attachments that are also referenced by Hyperlinks
@@ -154,7 +154,7 @@ Public Class F_Html5ExportProgress
                     MsgBox(ex.Message)
                 End Try
             Next
-            pb1.Value = pb1.Value + 1
+            Me.Invoke(Sub() pb1.Value = pb1.Value + 1)
             aryLstTargetMaps = Nothing
 
             o_MapToExportToHtml5 = Nothing
@@ -198,6 +198,8 @@ Public Class F_Html5ExportProgress
 
         Me.BackgroundWorker1.WorkerSupportsCancellation = True
         ' The worker starts from the constructor, before the form is shown.
+        ' The worker hands its control updates to this form's thread (Invoke), which needs the handle.
+        Me.CreateHandle()
         If Not Me.BackgroundWorker1.IsBusy Then
             ' Start the asynchronous operation.
             Me.BackgroundWorker1.RunWorkerAsync()
@@ -216,7 +218,7 @@ Public Class F_Html5ExportProgress
             'get all links to other Mm maps and add them as Attachment
             Try
                 If activeTopic.Hyperlinks.Count > 0 Then
-                    Me.Label5.Text = "Processing : " & activeTopic.Text
+                    Me.Invoke(Sub() Me.Label5.Text = "Processing : " & activeTopic.Text)
                     addAttachmentToTopic(activeTopic)
                 End If
             Catch ex As Exception
@@ -277,7 +279,7 @@ Public Class F_Html5ExportProgress
                                 If Not aryLstTargetMaps.Contains(o_targetMap) Then
                                     aryLstTargetMaps.Add(o_targetMap)
                                     aryLstTargetMapPaths.Add(o_targetMap.FullName)
-                                    Label1.Text = "Processing: " & o_targetMap.Name
+                                    Me.Invoke(Sub() Label1.Text = "Processing: " & o_targetMap.Name)
                                     collectAllTargetMaps(o_targetMap)
                                 End If
 

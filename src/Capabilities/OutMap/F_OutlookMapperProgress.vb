@@ -13,12 +13,12 @@ Public Class F_OutlookMapperProgress
     ''' </summary>
     Private Sub bgw_DoWOrk(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Try
-            Label4.Text = "Preparing Items... Please Wait!"
-            Label3.Text = "Calculating"
-            Label6.Text = "Calculating"
+            Me.Invoke(Sub() Label4.Text = "Preparing Items... Please Wait!")
+            Me.Invoke(Sub() Label3.Text = "Calculating")
+            Me.Invoke(Sub() Label6.Text = "Calculating")
 
-            ProgressBarAdv1.Value = 0
-            ProgressBarAdv1.Maximum = 0
+            Me.Invoke(Sub() ProgressBarAdv1.Value = 0)
+            Me.Invoke(Sub() ProgressBarAdv1.Maximum = 0)
             ItemCount = 0
 
             'Count elements 
@@ -26,8 +26,8 @@ Public Class F_OutlookMapperProgress
             ' Maximum equals the number of MailItems, and ExecuteMailItem steps the bar once per
             ' mail. Counting and mapping both skip other item types and read the same recursion
             ' setting, so the two totals agree.
-            ProgressBarAdv1.Maximum = ItemCount
-            Label4.Text = "Processing Items... Please Wait!"
+            Me.Invoke(Sub() ProgressBarAdv1.Maximum = ItemCount)
+            Me.Invoke(Sub() Label4.Text = "Processing Items... Please Wait!")
 
             Dim tw As New clsTransactionWrapper("OutMap")
             tw.Execute(oMap, AddressOf p_Callback, False, "", "")
@@ -101,8 +101,8 @@ Public Class F_OutlookMapperProgress
     Public Sub ProcessSelectedFolderToMap(ByRef folderToProcessToMap As Outlook.Folder, ByRef parentTopic As Mindjet.MindManager.Interop.Topic)
 
         For Each folderObject As Object In folderToProcessToMap.Items
-            Label3.Text = folderToProcessToMap.Name
-            Label6.Text = ""
+            Me.Invoke(New Action(Of String)(Sub(n) Label3.Text = n), folderToProcessToMap.Name)
+            Me.Invoke(Sub() Label6.Text = "")
             Try
                 If TypeOf folderObject Is Outlook.MailItem Then
                     ExecuteMailItem(folderObject, parentTopic)
@@ -148,7 +148,7 @@ Public Class F_OutlookMapperProgress
         Dim strsubject As String
         If Not oMail.Subject Is Nothing Then
             strsubject = oMail.Subject
-            Label6.Text = strsubject
+            Me.Invoke(Sub() Label6.Text = strsubject)
 
             ' Long subjects are cut to 37 characters plus "...", so a 55-character subject becomes
             ' 40 characters. A subject of exactly 40 characters is kept whole.
@@ -286,7 +286,7 @@ Public Class F_OutlookMapperProgress
 
         End If
 
-        ProgressBarAdv1.Increment()
+        Me.Invoke(Sub() ProgressBarAdv1.Increment())
 
 
     End Sub
@@ -342,6 +342,8 @@ Public Class F_OutlookMapperProgress
         ' Starts the asynchronous operation.
         Me.BackgroundWorker1.WorkerSupportsCancellation = True
 
+        ' The worker hands its control updates to this form's thread (Invoke), which needs the handle.
+        Me.CreateHandle()
         If (Not Me.BackgroundWorker1.IsBusy) Then
             Me.BackgroundWorker1.RunWorkerAsync()
         End If

@@ -62,7 +62,7 @@ Public Class F_TopicTrackerLERefresh
                     Dim map_ThatContainsSourceTopicToUpdate As Mindjet.MindManager.Interop.Document = Connect.OMapMm.Documents(False).Open(str_Path, "", False)
 
                     'Update label to indicate which Map is being processed
-                    Label3.Text = "Processing Map: " & map_ThatContainsSourceTopicToUpdate.Name
+                    Me.Invoke(Sub() Label3.Text = "Processing Map: " & map_ThatContainsSourceTopicToUpdate.Name)
                     ' SpinWait counts loop iterations, not milliseconds, so 500 is a very short
                     ' busy wait.
                     System.Threading.Thread.SpinWait(500)
@@ -73,7 +73,7 @@ Public Class F_TopicTrackerLERefresh
                         ' it keeps its current content and markers rather than being marked
                         ' disconnected.
                         If topic_ToUpdate.Item(uri_TopicTrackerLE).GetAttributeValue("TTLESourceMapPath") = str_Path Then
-                            Label5.Text = "Processing Topic: " & topic_ToUpdate.Text
+                            Me.Invoke(Sub() Label5.Text = "Processing Topic: " & topic_ToUpdate.Text)
                             sub_RefreshTrackedTopics(topic_ToUpdate, map_ThatContainsSourceTopicToUpdate)
                         End If
                     Next
@@ -223,6 +223,8 @@ Public Class F_TopicTrackerLERefresh
         BackgroundWorker1.WorkerSupportsCancellation = True
 
         ' The work starts in the constructor, before the form is shown.
+        ' The worker hands its control updates to this form's thread (Invoke), which needs the handle.
+        Me.CreateHandle()
         If BackgroundWorker1.IsBusy <> True Then
             ' Start Async operations.
             BackgroundWorker1.RunWorkerAsync()
