@@ -60,12 +60,7 @@ Namespace Microsoft.Office.Interop.Word
     End Class
 
     Public Class PageSetup
-        Public Property PageWidth As Single = 612
         Public Property PageHeight As Single = 792
-        Public Property LeftMargin As Single = 72
-        Public Property RightMargin As Single = 72
-        Public Property TopMargin As Single = 72
-        Public Property BottomMargin As Single = 72
     End Class
 
     ' The whole document's content; text is added at its end.
@@ -74,22 +69,12 @@ Namespace Microsoft.Office.Interop.Word
         Friend Sub New(d As Document)
             doc = d
         End Sub
-        Public ReadOnly Property Text As String
-            Get
-                Return String.Concat(doc.parts.OfType(Of String))
-            End Get
-        End Property
         Public Sub InsertAfter(Text As String)
             If TypeOf doc.parts.Last Is String Then doc.parts(doc.parts.Count - 1) &= Text Else doc.parts.Add(Text)
         End Sub
         Public Sub InsertParagraphAfter()
             InsertAfter(vbCr)
         End Sub
-        Public ReadOnly Property InlineShapes As InlineShapes
-            Get
-                Return doc.InlineShapes
-            End Get
-        End Property
     End Class
 
     Public Class InlineShapes
@@ -97,11 +82,6 @@ Namespace Microsoft.Office.Interop.Word
         Friend Sub New(d As Document)
             doc = d
         End Sub
-        Public ReadOnly Property Count As Integer
-            Get
-                Return doc.parts.OfType(Of InlineShape).Count
-            End Get
-        End Property
         ' The picture's bytes are kept and it goes at the end of the document, in its own paragraph.
         Public Function AddPicture(FileName As String, Optional LinkToFile As Object = False, Optional SaveWithDocument As Object = True, Optional Range As Object = Nothing) As InlineShape
             Dim s As New InlineShape With {.data = File.ReadAllBytes(FileName)}
