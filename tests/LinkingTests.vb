@@ -189,16 +189,10 @@ Public Class LinkingTests
         Assert.Equal(expected, If(callout, t.CalloutTopics, t.SubTopics).Single().Text)
     End Sub
 
-    ''' <summary>Clicks cmd in the stand-in programs' folder (Mono starts a bare program name only from the working
-    ''' directory); gives the child processes started, once each runs exe.</summary>
-    Private Shared Function RunInTools(cmd As Command, exe As String) As List(Of Process)
-        Dim before = Process.GetProcesses().Select(Function(p) p.Id).ToList(), cwd = Environment.CurrentDirectory
-        Environment.CurrentDirectory = Environment.GetEnvironmentVariable("PATH").Split(":"c).First(Function(p) File.Exists(Path.Combine(p, "charmap.exe")))
-        Try
-            cmd.DoClick()
-        Finally
-            Environment.CurrentDirectory = cwd
-        End Try
+    ''' <summary>Clicks cmd; gives the child processes started, once each runs exe.</summary>
+    Private Shared Function ChildProcessesOf(cmd As Command, exe As String) As List(Of Process)
+        Dim before = Process.GetProcesses().Select(Function(p) p.Id).ToList()
+        cmd.DoClick()
         Dim id = Process.GetCurrentProcess().Id.ToString()
         Dim kids = Process.GetProcesses().Where(Function(p) Not before.Contains(p.Id) AndAlso File.Exists("/proc/" & p.Id & "/stat") AndAlso File.ReadAllText("/proc/" & p.Id & "/stat").Split(")"c).Last().Split(" "c)(2) = id).ToList()
         Threading.SpinWait.SpinUntil(Function() kids.All(Function(p) p.HasExited OrElse File.ReadAllText("/proc/" & p.Id & "/cmdline").Contains(exe)), 3000)
@@ -209,7 +203,7 @@ Public Class LinkingTests
     Public Sub CharacterMapStartsCharmap()
         Map("")
         Connect.cmd_CharacterMap = New Command()
-        Dim p = RunInTools(Connect.cmd_CharacterMap, "charmap.exe").Single()
+        Dim p = ChildProcessesOf(Connect.cmd_CharacterMap, "charmap.exe").Single()
         Dim line = File.ReadAllText("/proc/" & p.Id & "/cmdline")
         p.Kill() : p.WaitForExit(1000)
         Assert.Contains("charmap.exe", line)
@@ -229,7 +223,7 @@ Public Class LinkingTests
             f.rbBoth.Checked = True : f.cbxOpenOnExtraction.Checked = True : f.btnExtract.PerformClick()
         End Sub)
         Connect.cmd_ImageExtractor = New Command()
-        For Each p In RunInTools(Connect.cmd_ImageExtractor, "xdg-open")
+        For Each p In ChildProcessesOf(Connect.cmd_ImageExtractor, "xdg-open")
             p.WaitForExit(30000)
         Next
         Using img = Drawing.Image.FromFile(Directory.GetFiles(Path.Combine(outDir, "ImageExtractor", "Images")).Single())
