@@ -303,10 +303,8 @@ Partial Public Class Connect
                 ' User presses the ok on the frmT2Date form.
                 If (form.ShowDialog = DialogResult.OK) Then
 
-                    ' Both bounds are converted to UTC the same way, so the comparison that ends
-                    ' the loop compares values on one time base.
-                    dtSepDate1 = form.DateTimePicker1.Value.ToUniversalTime
-                    dtSepDate2 = form.DateTimePicker2.Value.ToUniversalTime
+                    dtSepDate1 = form.DateTimePicker1.Value
+                    dtSepDate2 = form.DateTimePicker2.Value
 
                     'Checks if the user would like to use the range check-box.
                     If (form.CheckBox2.Checked) Then

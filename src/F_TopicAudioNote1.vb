@@ -63,6 +63,7 @@ Public Class F_TopicAudioNote1
                 elapsedStopWatch.Reset()
                 Label1.Text = "00:00:00"
 
+                Directory.CreateDirectory(Connect.str_AudioTempFolder)
                 ' The alias recsound is shared by the record, save and close commands.
                 Try : mciSendString("open new Type waveaudio Alias recsound", "", 0, 0) : Catch ex As DllNotFoundException : Return : End Try
                 ' 11025 samples per second × 2 channels × 2 bytes (16 bits) gives an alignment of

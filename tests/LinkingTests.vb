@@ -238,5 +238,7 @@ Public Class LinkingTests
         Assert.Equal(2, Directory.GetFiles(Path.Combine(outDir, "ImageExtractor", "Icons")).Length)
         Assert.Equal({"Extraction complete!"}, Messages)
         Assert.Equal(Path.Combine(outDir, "ImageExtractor"), File.ReadAllLines(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "xdg-open.log")).Last())
+        Capabilities.ImageExtractor.M_ImageExtractor.sub_Extraction()
+        Assert.Equal(2, Directory.GetFiles(Path.Combine(outDir, "ImageExtractor", "Images")).Length)
     End Sub
 End Class

@@ -168,11 +168,15 @@ Public Class TopicActions2Tests
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""Week""/></topic></map>")
         Dim w = Sel(doc, "Week")
         Answer(Of frmT2Date)(Sub(f)
-                                 f.DateTimePicker1.Value = #3/4/2024 12:00# : f.DateTimePicker2.Value = #3/6/2024 12:00#
+                                 f.DateTimePicker1.Value = #3/4/2024 23:00# : f.DateTimePicker2.Value = #3/6/2024 23:00#
                                  f.CheckBox2.Checked = range : f.CheckBox1.Checked = dayName
                                  f.btnOK.PerformClick()
                              End Sub)
+        ' Away from UTC (New York): 23:00 local is already the next day in UTC.
+        Dim tz = Environment.GetEnvironmentVariable("TZ")
+        Environment.SetEnvironmentVariable("TZ", "America/New_York") : TimeZoneInfo.ClearCachedData()
         Connect.cmd_MapTopicToDate = New Command() : Connect.cmd_MapTopicToDate.DoClick()
+        Environment.SetEnvironmentVariable("TZ", tz) : TimeZoneInfo.ClearCachedData()
         Dim d = Function(x As Date) If(dayName, x.ToString("dddd") & " ", "") & x.ToString("d")
         If range Then
             Assert.Equal({#3/4/2024#, #3/5/2024#, #3/6/2024#}.Select(d), w.SubTopics.Select(Function(t) t.Text))

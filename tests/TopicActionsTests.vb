@@ -26,7 +26,6 @@ Public Class TopicActionsTests
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""Idea""/></topic></map>")
         Tp(doc, "Idea").SelectOnly()
         Dim dir = Connect.str_AudioTempFolder.Replace("\", "/")
-        Directory.CreateDirectory(dir)
         Click("cmd_TopicAudioNote")
         Dim f = System.Windows.Forms.Application.OpenForms.OfType(Of F_TopicAudioNote1).Single()
         f.btnRecord.PerformClick()

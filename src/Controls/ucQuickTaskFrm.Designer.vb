@@ -199,7 +199,7 @@ Partial Class UcQuickTaskFrm
         'ComboBox3
         '
         Me.ComboBox3.FormattingEnabled = True
-        Me.ComboBox3.Items.AddRange(New Object() {"None", "0 %", "10 %", "25 %", "35%", "50%", "60%", "75%", "90%", "100 % - finished"})
+        Me.ComboBox3.Items.AddRange(New Object() {"None", "0 %", "10 %", "25 %", "35%", "50%", "65%", "75%", "90%", "100 % - finished"})
         Me.ComboBox3.Location = New System.Drawing.Point(129, 168)
         Me.ComboBox3.Margin = New System.Windows.Forms.Padding(4, 4, 4, 4)
         Me.ComboBox3.Name = "ComboBox3"

@@ -52,7 +52,7 @@ Namespace Capabilities.ImageExtractor
 
             If Not System.IO.Directory.Exists(s_ExtractDirectory & "\ImageExtractor\Images\") Then
                 Directory.CreateDirectory(s_ExtractDirectory & "\ImageExtractor\Images\")
-            Else
+            ElseIf My.Settings.SettImgExtractorClearDirectory Then
                 Dim o_DirectoryInfo As New System.IO.DirectoryInfo(s_ExtractDirectory & "\ImageExtractor\Images\")
                 For Each fileToDelete As IO.FileInfo In o_DirectoryInfo.GetFiles
                     fileToDelete.Delete()

@@ -67,7 +67,7 @@ Module M_TopicTrackeLEControlStrips
         ' The folder is the Location saved at tracking time. The file name is rebuilt from the
         ' topic's current text, not from the stored attributes.
         Dim folder As String = OMapMm.ActiveDocument.Selection.PrimaryTopic.Custom(uri_TopicTrackerLE).GetAttributeValue("TTLEMapPartPath")
-        Dim filename As String = OMapMm.ActiveDocument.Selection.PrimaryTopic.Text & ".mmmp"
+        Dim filename As String = MakeValidFilename(OMapMm.ActiveDocument.Selection.PrimaryTopic.Text) & ".mmmp"
         ' Builds the path the same way as Sub_TrackTopic, so the two must stay in step. If no file
         ' exists at this path, only the topic is removed.
         If IO.File.Exists(OMapMm.Path(MmDirectory.mmDirectoryMapParts) & folder & "\" & filename) Then
