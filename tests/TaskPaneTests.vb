@@ -41,21 +41,37 @@ Public Class TaskPaneTests
 
     <Fact>
     Public Sub RibbonFlagFavouriteGroupViewsAndHelpMapFromThePane()
+        Dim doc = OpenMap("<map><topic text=""C""/></map>")
         Dim f = MainPane()
         Connect.cmd_TopicCount = New Command()
+        Connect.cmd_SelectTopicByLevel = New Command()
+        Connect.cmd_MultiFileLinker = New Command()
+        For Each vis In {False, True}
+            f.tsSelectTopicByLevelEnabledInRibbon.PerformClick()
+            f.MultiFileLinkerEnabledInRibbon.PerformClick()
+            Assert.Equal({vis, vis}, {Connect.cmd_SelectTopicByLevel.VisibleInRibbon, Connect.cmd_MultiFileLinker.VisibleInRibbon})
+        Next
+        doc.CentralTopic.SelectOnly()
+        f.InsertYouTubeReaderTopicToolStripMenuItem.PerformClick()
+        Assert.Equal("YouTube Map" & vbLf & "Reader Downloads", doc.CentralTopic.SubTopics(False)(1).Text)
         Settings.SettTopicCountEnabled = True
         Settings.SettTopicCountQL = False
         f.TopicCountEnabledInRibbon.PerformClick()
         Assert.False(Settings.SettTopicCountEnabled)
         Assert.False(Connect.cmd_TopicCount.VisibleInRibbon)
         f.TopicCountFavorite.PerformClick()
-        Assert.True(Settings.SettTopicCountQL)
+        f.QuickPdfFavorite.PerformClick()
+        f.TopicLinkedFavorite.PerformClick()
+        Assert.True(Settings.SettTopicCountQL AndAlso Settings.SettQuickPdfQL AndAlso Settings.SettQuickPdfEnabled)
+        Assert.Equal("Topic Actions*", CStr(f.btnTopicLinker.Tag))
+        f.TopicLinkedFavorite.PerformClick()
         f.tsbtnFavorites.PerformClick()
         Dim shown = f.FlowLayoutPanel1.Controls.Cast(Of Control).Where(Function(b) b.Visible).ToList()
         Assert.Contains(f.btnTopicCount, shown)
         Assert.All(shown, Sub(b) Assert.Contains("*", CStr(b.Tag)))
         f.TopicActionGroupToolStripMenuItem.PerformClick()
         Assert.False(f.btnTopicCount.Visible)
+        Assert.True(f.btnTopicLinker.Visible)
         Assert.True(f.btnTopicDuplicator.Visible = (CStr(f.btnTopicDuplicator.Tag) = "Topic Actions"))
         f.tsbtnShowAll.PerformClick()
         Assert.All(f.FlowLayoutPanel1.Controls.Cast(Of Control), Sub(b) Assert.True(b.Visible))

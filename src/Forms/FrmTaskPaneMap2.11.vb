@@ -153,13 +153,13 @@ Partial Public Class FrmTaskPaneMap2
             My.Settings.settTopic2TopicFav = False
             TopicLinkedFavorite.Image = My.Resources.pin_red
             TopicLinkedFavorite.Text = "Add to My Favorites"
-            btnTopicLinker.Tag = "Tpic Actions"
+            btnTopicLinker.Tag = "Topic Actions"
             btnTopicLinker.ForeColor = SystemColors.ControlText
         ElseIf My.Settings.settTopic2TopicFav = False Then
             My.Settings.settTopic2TopicFav = True
             TopicLinkedFavorite.Image = My.Resources.pin_green
             TopicLinkedFavorite.Text = "Remove from My Favorites"
-            btnTopicLinker.Tag = "Tpic Actions*"
+            btnTopicLinker.Tag = "Topic Actions*"
             btnTopicLinker.ForeColor = Color.RoyalBlue
         End If
         My.Settings.Save()

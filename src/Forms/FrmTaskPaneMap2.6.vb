@@ -407,11 +407,11 @@ Partial Public Class FrmTaskPaneMap2
     End Sub
 
     ''' <summary>
-    ''' Calls the same handler as a left click on the media button.
+    ''' Runs the Insert YouTube Reader Topic command's handler.
     ''' </summary>
     Private Sub InsertYouTubeReaderTopicToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles InsertYouTubeReaderTopicToolStripMenuItem.Click
-        'Reroute Click to the main Media Player ribbon button
-        MAPforMindManager.Connect.cmd_MediaPlayerTopic_Click()
+        'Reroute Click to the Insert YouTube Reader Topic ribbon button
+        MAPforMindManager.Connect.cmd_MediaPlayerInsertReaderTopic_Click()
     End Sub
 
 #End Region
@@ -546,7 +546,7 @@ Partial Public Class FrmTaskPaneMap2
     End Sub
 
     ''' <summary>
-    ''' Same four-way toggle, but the ribbon command it drives is cmd_MapHomeTopicMain.
+    ''' Same four-way toggle, driving the cmd_MultiFileLinker ribbon command.
     ''' </summary>
     Private Sub MultiFileLinkerEnabledInRibbon_Click(sender As System.Object, e As System.EventArgs) Handles MultiFileLinkerEnabledInRibbon.Click
         'Toggle the visibility of this option in the Ribbon Menu
@@ -557,7 +557,7 @@ Partial Public Class FrmTaskPaneMap2
             btnMultiFileLinker.FlatAppearance.BorderColor = Drawing.Color.Red
             btnMultiFileLinker.FlatAppearance.BorderSize = 2
 
-            Connect.cmd_MapHomeTopicMain.VisibleInRibbon = False
+            Connect.cmd_MultiFileLinker.VisibleInRibbon = False
         Else
             My.Settings.SettMultiFileLinkerEnabled = True
             MultiFileLinkerEnabledInRibbon.Image = My.Resources.flag_green
@@ -565,7 +565,7 @@ Partial Public Class FrmTaskPaneMap2
             btnMultiFileLinker.FlatAppearance.BorderColor = Drawing.Color.Olive
             btnMultiFileLinker.FlatAppearance.BorderSize = 2
 
-            Connect.cmd_MapHomeTopicMain.VisibleInRibbon = True
+            Connect.cmd_MultiFileLinker.VisibleInRibbon = True
         End If
 
         My.Settings.Save()

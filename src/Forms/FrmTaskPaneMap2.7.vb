@@ -336,14 +336,14 @@ Partial Public Class FrmTaskPaneMap2
     End Sub
 
     Private Sub QuickPdfFavorite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuickPdfFavorite.Click
-        If My.Settings.SettQuickPdfEnabled Then
-            My.Settings.SettQuickPdfEnabled = False
+        If My.Settings.SettQuickPdfQL Then
+            My.Settings.SettQuickPdfQL = False
             QuickPdfFavorite.Image = My.Resources.flag_red
             QuickPdfFavorite.Text = "Add to My Favorites"
             btnQuickPdf.Tag = "Exports"
             btnQuickPdf.ForeColor = SystemColors.ControlText
-        ElseIf Not My.Settings.SettQuickPdfEnabled Then
-            My.Settings.SettQuickPdfEnabled = True
+        ElseIf Not My.Settings.SettQuickPdfQL Then
+            My.Settings.SettQuickPdfQL = True
             QuickPdfFavorite.Image = My.Resources.flag_green
             QuickPdfFavorite.Text = "Remove from My Favorites"
             btnQuickPdf.Tag = "Exports*"

@@ -361,14 +361,14 @@ Partial Public Class FrmTaskPaneMap2
             tsSelectTopicByLevelEnabledInRibbon.Text = "Show in Ribbon Menu (Disabled)"
             btnSelectByLevel.FlatAppearance.BorderColor = Color.Red
             btnSelectByLevel.FlatAppearance.BorderSize = 2
-            cmd_PropertyManager.VisibleInRibbon = False
+            cmd_SelectTopicByLevel.VisibleInRibbon = False
         ElseIf My.Settings.TopicSelectByLevelEnabled = False Then
             My.Settings.TopicSelectByLevelEnabled = True
             tsSelectTopicByLevelEnabledInRibbon.Image = My.Resources.flag_green
             tsSelectTopicByLevelEnabledInRibbon.Text = "Show in Ribbon Menu (Enabled)"
             btnSelectByLevel.FlatAppearance.BorderColor = Color.Olive
             btnSelectByLevel.FlatAppearance.BorderSize = 2
-            cmd_TopicPrefix.VisibleInRibbon = True
+            cmd_SelectTopicByLevel.VisibleInRibbon = True
         End If
         My.Settings.Save()
     End Sub
