@@ -135,9 +135,9 @@ Partial Public Class Connect
 #End Region
 
     '##########################
-    '# Created by = #MCB
+    '# Created by = #MCN
     '##########################
-#Region "Created by = #MCB"
+#Region "Created by = #MCN"
     ''' <summary>
     ''' Same enable rule as the #MUE command. The Click handler below relies on it only for the menu
     ''' state; it checks each item's Type again itself.
@@ -160,8 +160,8 @@ Partial Public Class Connect
 
     End Sub
     ''' <summary>
-    ''' Like the #MUN command, but after adding the #MCB field it also calls
-    ''' m_Main.AddMindManagerCreatedBy for that topic. A topic that already carries a #MCB field
+    ''' Like the #MUN command, but after adding the #MCN field it also calls
+    ''' m_Main.AddMindManagerCreatedBy for that topic. A topic that already carries a #MCN field
     ''' gets neither the field nor the call.
     ''' </summary>
     Public Shared Sub cmd_MapCreatedBy_Click() Handles cmd_MapCreatedBy.Click
@@ -179,14 +179,14 @@ Partial Public Class Connect
                     'Iterate through existing Table Fields to check if item is present
                     bCustPropItemExists = False
                     For Each oCustomProp As Mindjet.MindManager.Interop.CustomProperty In oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection
-                        If oCustomProp.CustomPropertyName.Contains("#MCB") Then
+                        If oCustomProp.CustomPropertyName.Contains("#MCN") Then
                             bCustPropItemExists = True
                         End If
                     Next
 
                     If bCustPropItemExists = False Then
                         'Add Custom Property now its not present
-                        oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(Guid.NewGuid.ToString, "Creator (#MCB)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeText)
+                        oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(Guid.NewGuid.ToString, "Creator (#MCN)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeText)
                         m_Main.AddMindManagerCreatedBy(oTopicItem)
                     End If
 
@@ -194,9 +194,9 @@ Partial Public Class Connect
                     'If no data Container currently exists 
                     oTopicItem.DataContainer.InsertCustomProperties()
                     ' This label differs from the one used in the other branch, but both contain
-                    ' "#MCB". The scan therefore finds either one, and a second click adds
+                    ' "#MCN". The scan therefore finds either one, and a second click adds
                     ' nothing.
-                    oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(Guid.NewGuid.ToString, "Creator By (#MCB)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeText)
+                    oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(Guid.NewGuid.ToString, "Creator By (#MCN)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeText)
                     m_Main.AddMindManagerCreatedBy(oTopicItem)
 
                 Else
@@ -231,7 +231,7 @@ Partial Public Class Connect
 
     End Sub
     ''' <summary>
-    ''' Same steps as the #MCB command, using the #MCE tag and m_Main.AddMindManagerCreatedByEmail.
+    ''' Same steps as the #MCN command, using the #MCE tag and m_Main.AddMindManagerCreatedByEmail.
     ''' The call happens only on a topic that just received the field.
     ''' </summary>
     Public Shared Sub cmd_MapCreatedEmail_Click() Handles cmd_MapCreatedEmail.Click
@@ -510,13 +510,13 @@ Partial Public Class Connect
                     Next
 
                     If bCustPropItemExists = False Then
-                        oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(Guid.NewGuid.ToString, "Map Author (#MAN)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeText)
+                        oCustPropertyItem = oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(Guid.NewGuid.ToString, "Map Author (#MAN)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeText)
                         oCustPropertyItem.Value = OMapMm.ActiveDocument.Properties.AuthorName
                     End If
                 ElseIf oTopicItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeNone Then
 
                     oTopicItem.DataContainer.InsertCustomProperties()
-                    oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(Guid.NewGuid.ToString, "Map Author (#MAN)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeText)
+                    oCustPropertyItem = oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(Guid.NewGuid.ToString, "Map Author (#MAN)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeText)
                     oCustPropertyItem.Value = OMapMm.ActiveDocument.Properties.AuthorName
 
                 Else
@@ -529,9 +529,9 @@ Partial Public Class Connect
 #End Region
 
     '##########################
-    '#  Map Company Name = #MCN
+    '#  Map Company Name = #MCo
     '##########################
-#Region "  Map Company Name = #MCN"
+#Region "  Map Company Name = #MCo"
 
     ''' <summary>
     ''' Same enable rule as the other commands: enabled only when every selected item is a topic.

@@ -24,8 +24,8 @@ Partial Public Class Connect
     Private WithEvents cmd_MapExtendedPropertiesReadOnly As Mindjet.MindManager.Interop.Command
 
     ''' <summary>
-    ''' Adds a text property "Company (#MCN)", holding the document's company name, to each selected
-    ''' topic. A topic is skipped if any existing property name contains "#MCN", so repeated clicks
+    ''' Adds a text property "Company (#MCo)", holding the document's company name, to each selected
+    ''' topic. A topic is skipped if any existing property name contains "#MCo", so repeated clicks
     ''' do not add a second one. Each new property gets a fresh GUID as its key.
     ''' </summary>
     Public Shared Sub cmd_MapCompanyName_Click() Handles cmd_MapCompanyName.Click
@@ -40,13 +40,13 @@ Partial Public Class Connect
 
                     For Each customprop In t.DataContainer.CustomProperties.CustomPropertyCollection
 
-                        If customprop.CustomPropertyName.Contains("#MCN") Then custompropertyExists = True
+                        If customprop.CustomPropertyName.Contains("#MCo") Then custompropertyExists = True
 
                     Next
 
                     If custompropertyExists = False Then
 
-                        customprop = t.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(System.Guid.NewGuid.ToString, "Company (#MCN)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeText)
+                        customprop = t.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(System.Guid.NewGuid.ToString, "Company (#MCo)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeText)
                         customprop.Value = OMapMm.ActiveDocument.Properties.CompanyName
 
                     End If
@@ -55,7 +55,7 @@ Partial Public Class Connect
                     ' A topic with no data container gets a custom-properties container before the
                     ' property is added.
                     t.DataContainer.InsertCustomProperties()
-                    customprop = t.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(System.Guid.NewGuid.ToString, "Company (#MCN)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeText)
+                    customprop = t.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(System.Guid.NewGuid.ToString, "Company (#MCo)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeText)
                     customprop.Value = OMapMm.ActiveDocument.Properties.CompanyName
 
                 Else

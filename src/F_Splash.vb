@@ -88,7 +88,7 @@ Partial Public Class F_Splash
         p_Resize()
     End Sub
     Private Sub p_Purchase_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnPurchase.Click
-        System.Diagnostics.Process.Start(My.Resources.Buy_URL)
+        System.Diagnostics.Process.Start("xdg-open", My.Resources.Buy_URL)
         p_SaveAndClose()
     End Sub
     Private Sub frmSplash_KeyDown(ByVal oSender As Object, ByVal oKeyEventArgs As KeyEventArgs) Handles Me.KeyDown
@@ -109,7 +109,7 @@ Partial Public Class F_Splash
         p_SaveAndClose()
     End Sub
     Private Sub p_MyHelp()
-        System.Diagnostics.Process.Start(Connect.str_MapAppPath & "\Resources\MAP for MindManager.mmap")
+        System.Diagnostics.Process.Start("xdg-open", """" & (Connect.str_MapAppPath & "\Resources\MAP for MindManager.mmap").Replace("\", IO.Path.DirectorySeparatorChar) & """")
     End Sub
     Private Sub p_Continue_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnContinue.Click
         p_SaveAndClose()

@@ -357,6 +357,7 @@ Module m_Main
                         If My.Settings.SettCopyPropertyValues = True Then d.Value = p.Value
                         ' Only Excel-linked properties carry over their read-only flag.
                         d.ReadOnly = p.ReadOnly
+                        oTopic.AddControlStripType("cs_ExcelTopic")
                         ' Writes the link details into an attribute namespace on the topic. The
                         ' attribute names must match the ones read by SyncExcelTopic and
                         ' CleanExcelTopics.
@@ -503,6 +504,7 @@ Module m_Main
                         End Select
                         If My.Settings.SettCopyPropertyValues = True Then d.Value = p.Value
                         d.ReadOnly = p.ReadOnly
+                        oTopic.AddControlStripType("cs_ExcelTopic")
                         For Each m_mp As MapClass.ExcelProperty In ary_ExcelProperties
                             If m_mp.Guid = d.Uri Then
                                 oTopic(m_mp.Uri).SetAttributeValue("ExcelPropertyName", m_mp.Name)
@@ -849,6 +851,7 @@ Module m_Main
                             ' The read-only flag is copied, so a linked property stays locked on
                             ' the target topic.
                             d.ReadOnly = p.ReadOnly
+                            oTopic.AddControlStripType("cs_ExcelTopic")
                             For Each m_mp As MapClass.ExcelProperty In ary_ExcelProperties
                                 If m_mp.Guid = d.Uri Then
                                     oTopic(m_mp.Uri).SetAttributeValue("ExcelPropertyName", m_mp.Name)
@@ -887,6 +890,7 @@ Module m_Main
                     End Select
                     If My.Settings.SettCopyPropertyValues = True Then d.Value = p.Value
                     d.ReadOnly = p.ReadOnly
+                    oTopic.AddControlStripType("cs_ExcelTopic")
                     For Each m_mp As MapClass.ExcelProperty In ary_ExcelProperties
                         If m_mp.Guid = d.Uri Then
                             oTopic(m_mp.Uri).SetAttributeValue("ExcelPropertyName", m_mp.Name)
@@ -2189,9 +2193,7 @@ Module m_Main
 
                 End Select
                 Dim m_exTopic As New XmlDocument
-                ' The XML parsed here, and the properties compared below, come from the document's
-                ' primary selected topic, not from oTopic.
-                m_exTopic.LoadXml(OMapMm.ActiveDocument.Selection.PrimaryTopic.Xml)
+                m_exTopic.LoadXml(oTopic.Xml)
                 Dim m_exXmlNode As XmlNode
                 For Each n As XmlNode In m_exTopic.ChildNodes
                     If n.Name.Contains("ap:Topic") Then
@@ -2209,7 +2211,7 @@ Module m_Main
                             If att.Name.Contains("ExcelPropertyGuid") Then
                                 Dim attrValues = att.Value
                                 Dim m_Flag1 As Boolean = False
-                                For Each prop As CustomProperty In OMapMm.ActiveDocument.Selection.PrimaryTopic.DataContainer.CustomProperties.CustomPropertyCollection
+                                For Each prop As CustomProperty In oTopic.DataContainer.CustomProperties.CustomPropertyCollection
                                     If prop.Uri = attrValues Then
                                         m_Flag1 = True
                                         Exit For
@@ -2218,7 +2220,7 @@ Module m_Main
                                 Select Case m_Flag1
                                     Case False
                                         'delete the excel property attributes
-                                        OMapMm.ActiveDocument.Selection.PrimaryTopic(String.Concat("http://www.brimevia.co.uk/MAP/ExcelProperty/", attrValues)).DeleteAll()
+                                        oTopic(String.Concat("http://www.brimevia.co.uk/MAP/ExcelProperty/", attrValues)).DeleteAll()
                                     Case True
                                 End Select
                             End If

@@ -57,10 +57,12 @@ Public Class StartTests
         GetType(Connect).GetProperty("cmd_MapAbout", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(addin, cmd)
         Answer(Of F_Splash)(Sub(f)
                                 seen = f.btnContinue.Text & "|" & f.lblLicenseStatus.Text & "|" & f.btnEnter.Visible
-                                f.btnContinue.PerformClick()
+                                f.btnHelp.PerformClick()
                             End Sub)
+        File.Delete(Path.Combine(Environment.GetEnvironmentVariable("HOME"), "xdg-open.log"))
         cmd.DoClick()
         Assert.Equal("&OK|No licence key entered|True", seen)
+        Assert.True(NavigationTests.Opened("/Resources/MAP for MindManager.mmap"))
     End Sub
 
     <Fact>

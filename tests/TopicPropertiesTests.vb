@@ -48,7 +48,8 @@ Public Class TopicPropertiesTests
     <Fact>
     Public Sub ExcelPropertyBindsACellAndMovesValuesBothWaysPerTopicAndPerMap()
         Book("B3", 42)
-        Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Olympic Limited\MAPforMindManager\Settings\ExcelFileList", True).SetValue("book.xlsx", Path.Combine(Folder, "book.xlsx"))
+        Dim list = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Olympic Limited\MAPforMindManager\Settings\ExcelFileList", True)
+        list.SetValue("book.xlsx", Path.Combine(Folder, "book.xlsx"))
         Settings.SettExtendedPropertiesEnabled = False
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""A""/><topic text=""B""/></topic></map>")
         Dim a = Sel(doc, "A", "B"), b = FindTopic(doc.CentralTopic, "B")
@@ -59,6 +60,7 @@ Public Class TopicPropertiesTests
             d.btnInsert.PerformClick()
         End Sub)
         Click("cmd_MapInsertExcelProperty")
+        Assert.DoesNotContain("", list.GetValueNames())
         Dim p = Prop(a, "Cost (xls)")
         Assert.Equal({"$42.00", "$42.00"}, {p.DisplayValue, Prop(b, "Cost (xls)").DisplayValue})
         Assert.Equal("B3", a(Xns & p.Uri).GetAttributeValue("ExcelPropertyRange"))
@@ -98,11 +100,14 @@ Public Class TopicPropertiesTests
     <Fact>
     Public Sub ExtendedPropertyTagIsFilledWhenTheCommandTurnsThemOn()
         Settings.SettExtendedPropertiesEnabled = False : Settings.SettExtendedPropertiesReadOnly = True : Settings.SettAutoRemoveExtendedProperties = False
-        Dim doc = OpenMap("<map><topic text=""C""><topic text=""A""><task priority=""2"" complete=""40""/></topic></topic></map>")
+        Dim doc = OpenMap("<map authorName=""Ann"" createdBy=""Cy"" companyName=""Co""><topic text=""C""><topic text=""A""><task priority=""2"" complete=""40""/></topic></topic></map>")
         Dim a = Sel(doc, "A")
         Click("cmd_MapTaskPriority")
         Click("cmd_MapTaskProgress")
+        Click("cmd_MapAuthorName") : Click("cmd_MapCreatedBy") : Click("cmd_MapCompanyName")
+        Assert.Equal("Ann", CStr(Prop(a, "Map Author (#MAN)").Value))
         Click("cmd_MapExtendedProperties")
+        Assert.Equal({"Cy", "Co"}, {CStr(Prop(a, "Creator (#MCN)").Value), CStr(Prop(a, "Company (#MCo)").Value)})
         Assert.True(Settings.SettExtendedPropertiesEnabled)
         Assert.Equal({2.0, 0.4}, {V(a, "Priority (#TPy)"), V(a, "Progress (#TPs)")})
         Assert.True(Prop(a, "Priority (#TPy)").ReadOnly)
@@ -122,14 +127,22 @@ Public Class TopicPropertiesTests
     <Fact>
     Public Sub TopicChangeStampIsWrittenOnModifyAndShownByTcd()
         Settings.SettExtendedPropertiesEnabled = True
-        Dim doc = OpenMap("<map><topic text=""C""><topic text=""A""><prop uri=""u"" name=""Changed (#TCD)""/></topic></topic></map>")
+        Book("B3", 42)
+        Dim doc = OpenMap("<map><topic text=""C""><topic text=""A""><prop uri=""u"" name=""Changed (#TCD)""/><prop uri=""x"" name=""X (xls)"" value=""0""/>" &
+            XAttr("x", "ExcelPropertyFile", Path.Combine(Folder, "book.xlsx"), "ExcelPropertySheet", "Costs", "ExcelPropertyRange", "B3", "ExcelPropertyGuid", "x") & XAttr("gone", "ExcelPropertyGuid", "gone") &
+            "<strip name=""cs_ExcelTopic""/></topic></topic></map>")
         Dim a = FindTopic(doc.CentralTopic, "A"), before = Date.Now.AddSeconds(-1)
         Events.MEventDocumentModifiedAfter.EventInit()
+        ' A pull with nothing selected, then a change of the topic: both are stamped.
+        doc.Selection.RemoveAll()
+        Click("cmd_MapSyncExcelProperties")
+        Assert.False(a.HasAttributesNamespace(Xns & "gone"))
         a.Text = "A2"
         Events.MEventDocumentModifiedAfter.EventDeInit()
         Assert.InRange(m_Main.GetNorritroTopicChangeDateAndTime(a), before, Date.Now.AddSeconds(1))
         m_Main.UpdateExtendedProperties()
         Assert.Equal(m_Main.GetNorritroTopicChangeDateAndTime(a), CDate(Prop(a, "Changed (#TCD)").Value))
+        Assert.Empty(Messages)
     End Sub
 
     <Fact>
@@ -137,13 +150,14 @@ Public Class TopicPropertiesTests
         Connect.cMapClearProperties_Click()
         Settings.SettCopyPropertyValues = True
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""A""><prop uri=""u"" name=""Cost"" value=""5"" formatType=""mmCustomPropertyFormatTypeCurrency""/>" &
-            "<prop uri=""v"" name=""Owner"" value=""Ann""/></topic><topic text=""B""/><topic text=""D""><prop uri=""w"" name=""Owner"" value=""Bob""/></topic></topic></map>")
+            "<prop uri=""x"" name=""X (xls)"" value=""1""/>" & XAttr("x", "ExcelPropertyGuid", "x", "ExcelPropertyValue", "1") & "<prop uri=""v"" name=""Owner"" value=""Ann""/></topic><topic text=""B""/><topic text=""D""><prop uri=""w"" name=""Owner"" value=""Bob""/></topic></topic></map>")
         Sel(doc, "A")
         Click("cmd_MapPropertyPainterDefault")
         Dim b = Sel(doc, "B", "D"), d = FindTopic(doc.CentralTopic, "D")
         Click("cmd_MapPropertyPainterDefault")
         Assert.Equal({"5", "Ann", "Bob"}, {CStr(Prop(b, "Cost").Value), CStr(Prop(b, "Owner").Value), CStr(Prop(d, "Owner").Value)})
         Assert.Equal(MmCustomPropertyFormatType.mmCustomPropertyFormatTypeCurrency, Prop(d, "Cost").CustomPropertyFormat.FormatType)
+        Assert.True(d.ContainsControlStripType("cs_ExcelTopic"))
         Assert.False(Connect.bool_DefaultPainterLoaded)
     End Sub
 
@@ -151,7 +165,7 @@ Public Class TopicPropertiesTests
     Public Sub ClearingTheClipboardLetsTheNextExcelCopyPaste()
         Connect.cMapClearProperties_Click()
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""A""><prop uri=""u"" name=""X (xls)"" value=""4""/>" & XAttr("u", "ExcelPropertyRange", "A1", "ExcelPropertyGuid", "u", "ExcelPropertyValue", "4") &
-            "</topic><topic text=""B""/></topic></map>")
+            "</topic><topic text=""B""><prop uri=""o"" name=""Owner""/></topic></topic></map>")
         Sel(doc, "A")
         Click("cmd_MapPropertyPainterExcel")
         Click("cmd_MapClearProperties")

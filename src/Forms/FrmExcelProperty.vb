@@ -309,7 +309,7 @@ Public Class FrmExcelProperty
     Private Sub btnInsert_Clicked(sender As Object, e As EventArgs) Handles btnInsert.Click
 
         ' Adds this file to the saved spreadsheet list.
-        MAPforMindManager.MMapSettings.CreateExcelPropertyFileListRegistryKeys(strExcelFileName, strExcelFilePath)
+        MAPforMindManager.MMapSettings.CreateExcelPropertyFileListRegistryKeys(cboSpreadsheetFile.Text, strExcelFilePath)
 
         'Populate the property variables
         excelPropertyName = txtPropertyName.Text
