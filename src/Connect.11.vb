@@ -329,13 +329,13 @@ Partial Public Class Connect
                     Next
 
                     If bCustPropItemExists = False Then
-                        oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(Guid.NewGuid.ToString, "Created date && Time (#MCT)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeDateAndTime)
+                        oCustPropertyItem = oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(Guid.NewGuid.ToString, "Created date && Time (#MCT)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeDateAndTime)
                         oCustPropertyItem.Value = OMapMm.ActiveDocument.Properties.CreatedTime
                     End If
                 ElseIf oTopicItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeNone Then
 
                     oTopicItem.DataContainer.InsertCustomProperties()
-                    oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(Guid.NewGuid.ToString, "Created date && Time (#MCT)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeDateAndTime)
+                    oCustPropertyItem = oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(Guid.NewGuid.ToString, "Created date && Time (#MCT)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeDateAndTime)
                     oCustPropertyItem.Value = OMapMm.ActiveDocument.Properties.CreatedTime
 
                 Else
@@ -390,14 +390,14 @@ Partial Public Class Connect
                     Next
 
                     If bCustPropItemExists = False Then
-                        oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(Guid.NewGuid.ToString, "Last Modified Date && Time (#MMT)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeDateAndTime)
+                        oCustPropertyItem = oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(Guid.NewGuid.ToString, "Last Modified Date && Time (#MMT)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeDateAndTime)
                         oCustPropertyItem.Value = OMapMm.ActiveDocument.Properties.ModifiedTime
 
                     End If
                 ElseIf oTopicItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeNone Then
 
                     oTopicItem.DataContainer.InsertCustomProperties()
-                    oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(Guid.NewGuid.ToString, "Last Modified Date && Time (#MMT)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeDateAndTime)
+                    oCustPropertyItem = oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(Guid.NewGuid.ToString, "Last Modified Date && Time (#MMT)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeDateAndTime)
                     oCustPropertyItem.Value = OMapMm.ActiveDocument.Properties.ModifiedTime
                 Else
                     MsgBox("The Topic must not contain an existing Data Table type such as a Spreadsheet or Database table.", MsgBoxStyle.Critical, "Extended Properties - Data Table Detected")
@@ -452,13 +452,13 @@ Partial Public Class Connect
                     Next
 
                     If bCustPropItemExists = False Then
-                        oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(Guid.NewGuid.ToString, "Map File Size (#MFS)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeInteger)
+                        oCustPropertyItem = oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(Guid.NewGuid.ToString, "Map File Size (#MFS)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeInteger)
                         oCustPropertyItem.Value = OMapMm.ActiveDocument.Properties.Size
                     End If
                 ElseIf oTopicItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeNone Then
 
                     oTopicItem.DataContainer.InsertCustomProperties()
-                    oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(Guid.NewGuid.ToString, "Map File Size (#MFS)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeInteger)
+                    oCustPropertyItem = oTopicItem.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(Guid.NewGuid.ToString, "Map File Size (#MFS)", MmCustomPropertyFormatType.mmCustomPropertyFormatTypeInteger)
                     oCustPropertyItem.Value = OMapMm.ActiveDocument.Properties.Size
                 Else
                     MsgBox("The Topic must not contain an existing Data Table type such as a Spreadsheet or Database table.", MsgBoxStyle.Critical, "Extended Properties - Data Table Detected")
