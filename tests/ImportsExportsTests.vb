@@ -198,5 +198,8 @@ Public Class ImportsExportsTests
         Assert.Contains("/Subtype/Image", raw)
         Assert.Contains("DejaVu#20Sans", raw)
         Assert.True(Opened(pdf))
+        Using bmp As New Bitmap(Directory.GetFiles(Connect.str_QuickPDFTempFolder.Replace("\", "/")).Single())
+            Assert.Equal(Color.White.ToArgb(), bmp.GetPixel(1, 1).ToArgb())
+        End Using
     End Sub
 End Class

@@ -135,7 +135,7 @@ Public Class MapActionsTests
         End Sub)
         Comment("first draft")
         Click("MapSnap")
-        Dim snap = Directory.GetFiles(Path.Combine(Snaps, "Plan"), "Plan_Rev__*.mmap").Single()
+        Dim snap = Directory.GetFiles(Path.Combine(Snaps, "Plan"), "Plan_Rev_1_*.mmap").Single()
         Assert.True(File.Exists(Path.ChangeExtension(snap, ".png")) AndAlso Clipboard.ContainsImage())
         Assert.Contains("first draft", File.ReadAllText(snap))
         Assert.Equal(0, doc.CentralTopic.ReviewComments.Count)
@@ -143,6 +143,9 @@ Public Class MapActionsTests
         Comment("second")
         Connect.cmd_MapSnap.DoClick()
         Assert.Contains("second", File.ReadAllText(Directory.GetFiles(Path.Combine(Snaps, "Plan"), "Plan_Rev_2_*.mmap").Single()))
+        doc.Save()
+        Assert.Contains("version=""3""", File.ReadAllText(Path.Combine(Folder, "Plan.mmap")))
+        Assert.Equal(2, Directory.GetFiles(Path.Combine(Snaps, "Plan"), "*.mmap").Length)
         Assert.Empty(Messages)
     End Sub
 

@@ -109,7 +109,7 @@ Public Class MapTrackerTests
     <InlineData(DialogResult.Yes, 1)>
     <InlineData(DialogResult.No, 0)>
     Public Sub ReadOnlyMapIsAddedOnlyWithItsCurrentPropertiesAfterAYes(reply As DialogResult, rowsAfter As Integer)
-        Dim doc = OpenMap("<map version=""4"" subject=""Fixed""><topic text=""Plan""/></map>")
+        Dim doc = OpenMap("<map subject=""Fixed""><topic text=""Plan""/></map>")
         doc.IsReadOnly = True
         MessageAnswer = reply
         Answer(Of MtFrmMapProperties)(Sub(f)
@@ -122,7 +122,7 @@ Public Class MapTrackerTests
         Assert.Contains("Read-only", Messages.Single())
         Assert.Equal(rowsAfter, MapRows(doc).Length)
         Assert.Equal("Fixed", doc.Properties.Subject)
-        If rowsAfter = 1 Then Assert.Equal("Fixed", MapRows(doc).Single()("MapSubject"))
+        If rowsAfter = 1 Then Assert.Equal({"Fixed", Folder & Path.DirectorySeparatorChar}, {MapRows(doc).Single()("MapSubject"), MapRows(doc).Single()("MapLocation")})
     End Sub
 
     <Fact>
@@ -154,7 +154,7 @@ Public Class MapTrackerTests
     <InlineData(True, 1)>
     <InlineData(False, 0)>
     Public Sub AutoModeAsksBeforeAddingAnOpenedMap(yes As Boolean, rowsAfter As Integer)
-        Dim file = WriteFile("Opened.mmap", "<map version=""2"" category=""Docs" & U & """><topic text=""Opened""/></map>")
+        Dim file = WriteFile("Opened.mmap", "<map category=""Docs" & U & """><topic text=""Opened""/></map>")
         Connect._cMtAutoToggle = New Command()
         Connect._cMtAutoToggle.DoClick()
         Answer(Of MtFrmConfirmationBox)(Sub(f) CType(If(yes, f.btnYes, f.btnNo), Button).PerformClick())
@@ -176,6 +176,7 @@ Public Class MapTrackerTests
         Assert.Equal("2", tile.lblMapCount.Text)
         tile.btnImage.PerformClick()
         Assert.Equal({"One.mmap", "Two.mmap"}, Tiles(Of MapDocumentButton)(m).Select(Function(b) b.MapTitle).OrderBy(Function(s) s))
+        Assert.True(Tiles(Of MapDocumentButton)(m).All(Function(b) b.pbOpen.Enabled))
         m.txtKeywordsData.Text = "BETA" & U
         m.tsBtnKeywordSearch.PerformClick()
         Assert.Equal("Two.mmap", Tiles(Of MapDocumentButton)(m).Single().MapTitle)

@@ -167,6 +167,7 @@ Public Class NavigationTests
 
     <Fact>
     Public Sub BiggerplateUploadSavesTheMapPutsItsPathOnTheClipboardAndShowsTheUploadDialog()
+        Connect._cmdMapsForThatWeb_Click()
         Dim d = Host.Documents.Add()
         d.CentralTopic.Text = "Shared"
         Answer(Of frmMftUpload)(Sub(f) f.btnClose.PerformClick())

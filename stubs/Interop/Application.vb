@@ -79,6 +79,13 @@ Namespace Mindjet.MindManager.Interop
                 If e.Enabled AndAlso (e.Flags And flag) <> 0 AndAlso If(before, e.Before, e.After) Then e.DoFire(flag, If(before, MmEventTime.mmEventTimeBefore, MmEventTime.mmEventTimeAfter), source)
             Next
         End Sub
+        ' A map window comes to the front: the custom windows are no longer the active window.
+        Friend Sub Show(d As Document)
+            Active = d
+            For Each w In CustomMdiWindows.L
+                w.IsActive = False
+            Next
+        End Sub
         ' Windows-style paths from the add-in, made usable on this machine.
         Friend Shared Function Fs(p As String) As String
             Return If(p, "").Replace("\"c, IO.Path.DirectorySeparatorChar)
@@ -116,11 +123,13 @@ Namespace Mindjet.MindManager.Interop
             Dim d = App.Docs.FirstOrDefault(Function(x) x.FullName = f)
             If d IsNot Nothing Then
                 d.Visible = d.Visible Or visible
-                If visible Then App.Active = d
+                If visible Then App.Show(d)
                 Return d
             End If
             d = New Document(App) With {.Visible = visible, .FullName = f}
             MapFile.Load(d, f)
+            d.Properties.Location = d.Path & IO.Path.DirectorySeparatorChar
+            If d.Properties.Version = "" Then d.Properties.Version = "1"
             Return Register(d, 16)
         End Function
         Public Function OpenExternalFromPath(fileName As String, visible As Boolean) As Document
@@ -133,7 +142,7 @@ Namespace Mindjet.MindManager.Interop
         End Function
         Private Function Register(d As Document, flag As Integer) As Document
             App.Docs.Add(d)
-            If d.Visible Then App.Active = d
+            If d.Visible Then App.Show(d)
             App.Raise(flag, False, d)
             Return d
         End Function

@@ -67,7 +67,7 @@ Namespace Mindjet.MindManager.Interop
         End Function
         Public Sub Activate()
             Visible = True
-            App.Active = Me
+            App.Show(Me)
         End Sub
         Public Sub Save()
             If FullName = "" Then FullName = IO.Path.Combine(App.Path(MmDirectory.mmDirectoryMyMaps), Name)
@@ -75,10 +75,14 @@ Namespace Mindjet.MindManager.Interop
             Properties.ModifiedTime = Now
             Properties.Version = CStr(Val(Properties.Version) + 1)
             MapFile.Save(Me, FullName)
+            Properties.Location = Path & IO.Path.DirectorySeparatorChar
             App.Raise(32, False, Me)
         End Sub
-        Public Sub SaveAs(fileName As String, Optional overwrite As Boolean = True)
-            FullName = IO.Path.GetFullPath(Application.Fs(fileName))
+        ' With copy, writes the map to fileName only; the document stays its own file.
+        Public Sub SaveAs(fileName As String, Optional copy As Boolean = False)
+            Dim f = IO.Path.GetFullPath(Application.Fs(fileName))
+            If copy Then MapFile.Save(Me, f) : Return
+            FullName = f
             Save()
         End Sub
         Public Sub Close()
@@ -169,7 +173,7 @@ Namespace Mindjet.MindManager.Interop
         End Sub
         Public Function ExportSized(fileName As String, type As MmGraphicType, width As Integer, height As Integer, Optional keepAspect As Boolean = True, Optional transparent As Boolean = False) As Boolean
             Using bmp As New Bitmap(width, height), g = Graphics.FromImage(bmp), f As New Font(FontFamily.GenericSansSerif, 9)
-                g.Clear(If(transparent, Drawing.Color.Transparent, Drawing.Color.White))
+                g.Clear(If(transparent AndAlso type <> MmGraphicType.mmGraphicTypeBmp, Drawing.Color.Transparent, Drawing.Color.White)) ' a BMP holds no alpha
                 Dim y = 10
                 DrawTopic(g, f, Doc.CentralTopic, 10, y)
                 Dim p = Application.Fs(fileName)

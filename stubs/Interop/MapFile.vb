@@ -72,7 +72,6 @@ Namespace Mindjet.MindManager.Interop
             Directory.CreateDirectory(Path.GetDirectoryName(f))
             m.Save(f)
             d.Properties.Size = CInt(New FileInfo(f).Length)
-            d.Properties.Location = Path.GetDirectoryName(f)
         End Sub
 
         Private Function At(e As XElement, n As String) As String
