@@ -96,12 +96,12 @@ Public Class LinkingTests
         Dim a = MapA("<topic text=""A""><link address=""" & Path.Combine(Folder, "D") & """/><attach path=""a.txt""/></topic>")
         Answer(Of FrmMultiFileLinker)(Sub(f)
             Assert.True(f.rbFolder.Checked)
-            f.rbBoth.Checked = True : f.cbAllFiles.Checked = False : f.cbTxt.Checked = True : f.cbOverwriteExisting.Checked = overwrite
+            f.rbBoth.Checked = True : f.cbAllFiles.Checked = False : f.cbTxt.Checked = True : f.cbPdf.Checked = True : f.cbOverwriteExisting.Checked = overwrite
             f.btnLinkFiles.PerformClick()
         End Sub)
         Connect.cmd_MultiFileLinker = New Command() : Connect.cmd_MultiFileLinker.DoClick()
-        Assert.Equal({Path.Combine("D", "a.txt")}, Links(a))
-        Assert.Equal(If(overwrite, {"a.txt"}, {"a.txt", "a.txt"}), Attached(a))
+        Assert.Equal(If(overwrite, New String() {}, {Path.Combine(Folder, "D")}).Concat({Path.Combine("D", "b.pdf"), Path.Combine("D", "a.txt")}), Links(a))
+        Assert.Equal(If(overwrite, {"a.txt", "b.pdf"}, {"a.txt", "a.txt", "b.pdf"}), Attached(a))
         Assert.Equal(If(overwrite, "a.txt", "old"), AttachedText(a, "a.txt"))
     End Sub
 

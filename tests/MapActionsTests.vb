@@ -96,9 +96,11 @@ Public Class MapActionsTests
 
     <Fact>
     Public Sub LeftMapGrowsLeft()
-        Dim doc = OpenMap("<map><topic text=""C""><xml>&lt;ap:SubTopicsShape xmlns:ap=""urn:maphost:ap"" SubTopicsGrowthDirection=""urn:mindjet:Right""/&gt;</xml></topic></map>")
+        Dim doc = OpenMap(Rel.Replace("<topic text=""B""", "<callout text=""N""/><topic text=""B"""))
         Click("MapLeftMap")
-        Assert.Contains("SubTopicsGrowthDirection=""urn:mindjet:Left""", doc.CentralTopic.Xml)
+        Assert.Equal({"urn:mindjet:Left"}, Text.RegularExpressions.Regex.Matches(doc.CentralTopic.Xml, "SubTopicsGrowthDirection=""([^""]*)""").Cast(Of Text.RegularExpressions.Match).Select(Function(m) m.Groups(1).Value))
+        Assert.Same(T("B1"), T("A1").Relationships(1).ConnectedObject2)
+        Assert.Equal("N", doc.CentralTopic.CalloutTopics()(1).Text)
     End Sub
 
     <Theory>

@@ -127,7 +127,7 @@ Public Class TopicActionsTests
         t.SelectOnly()
         Settings.settFixedWidthMarginAdjust = False
         Click("cmd_MapTopicLength100")
-        Assert.Equal((100 - 28) * 0.265, t.Image.Width, 2)
+        Assert.Equal(100 * 0.265, t.Image.Width, 2)
         Assert.Contains("TopicLayout", t.Xml)
         Answer(Of FrmCustomFixedWidth)(Sub(f)
             f.numUpDownPixels.Value = 180 : f.btnClose.PerformClick()
@@ -144,7 +144,7 @@ Public Class TopicActionsTests
         Dim t = Tp(doc, "T")
         t.SelectOnly()
         Click("cmd_MapTopicLength100")
-        Assert.Equal((100 - 48 - 24 - 21) * 0.265, t.Image.Width, 2)
+        Assert.Equal((100 - 28 - 24 - 21) * 0.265, t.Image.Width, 2)
         t.Image.Delete()
         Click("cmd_MapTopicLength50")
         Assert.False(t.HasImage)

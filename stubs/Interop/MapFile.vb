@@ -15,8 +15,9 @@
 '     <floating text="..."/>  <relation from="{guid}" to="{guid}" dependencyType="..."/>  <slide topic="{guid}"/>
 '   </map>
 ' Durations and efforts are in minutes; enums by name or number; dates in ISO form.
-' Topic.Xml gives <ap:Topic OId=".."><ap:SubTopics>..</ap:SubTopics><ap:Text PlainText=".."/><cor:Custom Uri="ns" cst0:name="v"/>
-' ..kept elements..<ap:Data><topic ../></ap:Data></ap:Topic>; setting it reads the same back.
+' Topic.Xml gives <ap:Topic OId=".."><ap:SubTopics>..</ap:SubTopics><ap:Callouts>..</ap:Callouts><ap:SubTopicsShape SubTopicsGrowthDirection=".."/>
+' (central topic)<ap:Text PlainText=".."/><cor:Custom Uri="ns" cst0:name="v"/>..kept elements..<ap:Data><topic ../></ap:Data></ap:Topic>;
+' setting it reads the same back, keeping the subtopics and call-outs whose OId it already has.
 Imports System.Globalization
 Imports System.IO
 Imports System.Reflection
@@ -136,9 +137,9 @@ Namespace Mindjet.MindManager.Interop
                   t.Formulas.L.Select(Function(f) New XElement("formula", New XAttribute("text", f.Text), New XAttribute("output", f.OutputProperty.Uri))),
                   t.ReviewComments.L.Select(Function(c) New XElement("comment", Props(c, New ReviewComment))),
                   t.Strips.Select(Function(s) New XElement("strip", New XAttribute("name", s))),
-                  If(t.HasBoundary, New XElement("boundary", New XAttribute("shape", t.Boundary.Shape)), Nothing),
-                  t.Extra.Select(Function(x) New XElement("xml", x)))
-            If full Then e.Add(WriteAttrs(t.Attrs), t.Kids.Select(Function(k) WriteTopic(k, "topic", True)), t.Callouts.Select(Function(k) WriteTopic(k, "callout", True)))
+                  If(t.HasBoundary, New XElement("boundary", New XAttribute("shape", t.Boundary.Shape)), Nothing))
+            If full Then e.Add(WriteAttrs(t.Attrs), t.Extra.Select(Function(x) New XElement("xml", x)), t.Kids.Select(Function(k) WriteTopic(k, "topic", True)), t.Callouts.Select(Function(k) WriteTopic(k, "callout", True)))
+            If full AndAlso t.IsCentralTopic AndAlso t.SubTopicsLayout.Growth <> SubTopicsLayout.Dirs(0) Then e.Add(New XElement("xml", Growth(t).ToString()))
             Return e
         End Function
 
@@ -176,7 +177,9 @@ Namespace Mindjet.MindManager.Interop
                         Dim p As New CustomProperty With {.T = t, .Uri = If(At(x, "uri") = "", At(x, "name"), At(x, "uri")), .CustomPropertyName = At(x, "name"), .ReadOnly = At(x, "readOnly") = "true"}
                         ReadProps(p.CustomPropertyFormat, x)
                         If At(x, "options") <> "" Then p.CustomPropertyFormat.Options.AddRange(At(x, "options").Split("|"c))
-                        p.Value = At(x, "value")
+                        Dim d As Double
+                        If {MmCustomPropertyFormatType.mmCustomPropertyFormatTypeReal, MmCustomPropertyFormatType.mmCustomPropertyFormatTypeCurrency, MmCustomPropertyFormatType.mmCustomPropertyFormatTypePercentage}.Contains(p.CustomPropertyFormat.FormatType) AndAlso
+                            Double.TryParse(At(x, "value"), NumberStyles.Float, Inv, d) Then p.Value = d Else p.Value = At(x, "value")
                         dc.CustomProperties.CustomPropertyCollection.L.Add(p)
                         If dc.DataContainerType = 0 Then dc.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties
                     Case "formula"
@@ -184,7 +187,7 @@ Namespace Mindjet.MindManager.Interop
                     Case "comment" : ReadProps(t.ReviewComments.Add(""), x)
                     Case "strip" : t.Strips.Add(At(x, "name"))
                     Case "boundary" : t.CreateBoundary().Shape = [Enum].Parse(GetType(MmBoundaryShape), At(x, "shape"), True)
-                    Case "xml" : t.Extra.Add(x.Value)
+                    Case "xml" : Keep(t, XElement.Parse(x.Value))
                     Case "topic", "callout"
                         If Not full Then Continue For
                         Dim k As New Topic(t.Doc, t) With {.IsCallout = x.Name.LocalName = "callout"}
@@ -202,11 +205,9 @@ Namespace Mindjet.MindManager.Interop
             Return e.ToString(SaveOptions.DisableFormatting)
         End Function
         Private Sub AddApBody(e As XElement, t As Topic)
-            If t.Kids.Count > 0 Then e.Add(New XElement(Ap + "SubTopics", t.Kids.Select(Function(k)
-                                                                                          Dim x As New XElement(Ap + "Topic", New XAttribute("OId", k.Guid))
-                                                                                          AddApBody(x, k)
-                                                                                          Return x
-                                                                                      End Function)))
+            If t.Kids.Count > 0 Then e.Add(New XElement(Ap + "SubTopics", t.Kids.Select(AddressOf ApTopic)))
+            If t.Callouts.Count > 0 Then e.Add(New XElement(Ap + "Callouts", t.Callouts.Select(AddressOf ApTopic)))
+            If t.IsCentralTopic Then e.Add(Growth(t))
             e.Add(New XElement(Ap + "Text", New XAttribute("PlainText", t.Text)))
             For Each ns In t.Attrs
                 e.Add(New XElement(Cor + "Custom", New XAttribute(XNamespace.Xmlns + "cst0", ns.Key), New XAttribute("Uri", ns.Key),
@@ -217,14 +218,26 @@ Namespace Mindjet.MindManager.Interop
             Next
             e.Add(New XElement(Ap + "Data", WriteTopic(t, "topic", False)))
         End Sub
+        Private Function ApTopic(k As Topic) As XElement
+            Dim x As New XElement(Ap + "Topic", New XAttribute("OId", k.Guid))
+            AddApBody(x, k)
+            Return x
+        End Function
+        Private Function Growth(t As Topic) As XElement
+            Return New XElement(Ap + "SubTopicsShape", New XAttribute("SubTopicsGrowthDirection", t.SubTopicsLayout.Growth))
+        End Function
+        ' A kept element of the host's topic XML; the central topic's ap:SubTopicsShape gives its growth direction.
+        Private Sub Keep(t As Topic, x As XElement)
+            If x.Name = Ap + "SubTopicsShape" AndAlso t.IsCentralTopic Then t.SubTopicsLayout.Growth = At(x, "SubTopicsGrowthDirection") Else t.Extra.Add(x.ToString(SaveOptions.DisableFormatting))
+        End Sub
 
         ' Replaces the topic's content (text, attributes, subtopics, data, kept elements) with what the XML holds.
         Friend Sub SetTopicXml(t As Topic, s As String)
             Dim e = XElement.Parse(s)
             If e.Name.LocalName <> "Topic" Then e = e.Descendants().First(Function(x) x.Name.LocalName = "Topic")
             Dim dt = e.Element(Ap + "Data")?.Element("topic")
-            Dim dc = t.DataContainer
-            t.Kids.Clear() : t.Attrs.Clear() : t.Extra.Clear() : t.UserIcons.L.Clear() : t.TextLabels.L.Clear() : t.Hyperlinks.L.Clear()
+            Dim dc = t.DataContainer, old = t.Kids.Concat(t.Callouts).ToList()
+            t.Kids.Clear() : t.Callouts.Clear() : t.Attrs.Clear() : t.Extra.Clear() : t.UserIcons.L.Clear() : t.TextLabels.L.Clear() : t.Hyperlinks.L.Clear()
             t.Attachments.L.Clear() : t.Formulas.L.Clear() : t.ReviewComments.L.Clear() : t.Strips.Clear() : t.ImageFile = Nothing
             dc.CustomProperties.CustomPropertyCollection.L.Clear() : dc.DataContainerType = 0 : dc.Table.Xml = ""
             If dt IsNot Nothing Then ReadTopic(t, dt, Nothing, False)
@@ -236,13 +249,14 @@ Namespace Mindjet.MindManager.Interop
                 Next
                 t.Attrs(ns) = d
             Next
-            For Each k In If(e.Element(Ap + "SubTopics")?.Elements(Ap + "Topic"), Enumerable.Empty(Of XElement))
-                Dim n As New Topic(t.Doc, t)
-                t.Kids.Add(n)
+            For Each k In e.Elements(Ap + "SubTopics").Concat(e.Elements(Ap + "Callouts")).Elements(Ap + "Topic")
+                Dim n = If(old.FirstOrDefault(Function(o) o.Guid = At(k, "OId")), New Topic(t.Doc, t))
+                n.IsCallout = k.Parent.Name = Ap + "Callouts"
+                Call If(n.IsCallout, t.Callouts, t.Kids).Add(n)
                 SetTopicXml(n, k.ToString())
             Next
-            For Each x In e.Elements().Where(Function(y) y.Name <> Ap + "SubTopics" AndAlso y.Name <> Ap + "Text" AndAlso y.Name <> Cor + "Custom" AndAlso y.Name <> Ap + "Data")
-                t.Extra.Add(x.ToString(SaveOptions.DisableFormatting))
+            For Each x In e.Elements().Where(Function(y) y.Name <> Ap + "SubTopics" AndAlso y.Name <> Ap + "Callouts" AndAlso y.Name <> Ap + "Text" AndAlso y.Name <> Cor + "Custom" AndAlso y.Name <> Ap + "Data")
+                Keep(t, x)
             Next
         End Sub
     End Module

@@ -270,7 +270,6 @@ Namespace Mindjet.MindManager.Interop
             End Get
         End Property
         Public Function CreateHyperlink(address As String) As Hyperlink
-            Hyperlinks.L.Clear()
             Return Hyperlinks.AddHyperlink(address)
         End Function
         Public Function CreateHyperlinkToTopicByGuid(guid As String, Optional documentPath As String = "") As Hyperlink
@@ -411,8 +410,19 @@ Namespace Mindjet.MindManager.Interop
         End Sub
     End Class
 
+    ' The central topic's growth direction is kept as its XML gives it (ap:SubTopicsShape SubTopicsGrowthDirection);
+    ' a direction with no member here (urn:mindjet:Left) reads as the plain map.
     Public Class SubTopicsLayout
+        Friend Shared ReadOnly Dirs As String() = {"urn:mindjet:Map", "urn:mindjet:Right", "urn:mindjet:Tree"}
+        Friend Growth As String = Dirs(0)
         Public Property CentralTopicGrowthDirection As MmCentralTopicGrowthDirection
+            Get
+                Return CType(Math.Max(0, Array.IndexOf(Dirs, Growth)), MmCentralTopicGrowthDirection)
+            End Get
+            Set(value As MmCentralTopicGrowthDirection)
+                Growth = Dirs(value)
+            End Set
+        End Property
         Public Property TopicGrowthDirection As MmTopicGrowthDirection
     End Class
 
@@ -471,7 +481,9 @@ Namespace Mindjet.MindManager.Interop
 
     Public Class TopicTask
         Private ReadOnly T As Topic
-        Private S, D As Date, Pc As Integer, Pr As MmTaskPriority, Res As String = "", Ms As Boolean
+        ' No date is the host's zero date, 30 December 1899 (setting it, or Nothing, clears the date); no progress is -1.
+        Private Shared ReadOnly NoDate As New Date(1899, 12, 30)
+        Private S As Date = NoDate, D As Date = NoDate, Pc As Integer = -1, Pr As MmTaskPriority, Res As String = "", Ms As Boolean
         Friend DurMin, EffMin As Double
         Friend Sub New(o As Topic)
             T = o
@@ -486,7 +498,7 @@ Namespace Mindjet.MindManager.Interop
                 Return S
             End Get
             Set(value As Date)
-                Chg(S, value)
+                Chg(S, If(value = Date.MinValue, NoDate, value))
             End Set
         End Property
         Public Property DueDate As Date
@@ -494,7 +506,7 @@ Namespace Mindjet.MindManager.Interop
                 Return D
             End Get
             Set(value As Date)
-                Chg(D, value)
+                Chg(D, If(value = Date.MinValue, NoDate, value))
             End Set
         End Property
         Public Property Complete As Integer
@@ -533,12 +545,12 @@ Namespace Mindjet.MindManager.Interop
         Public Property EffortUnit As MmDurationUnit = MmDurationUnit.mmDurationUnitHour
         Public ReadOnly Property HasStartDate As Boolean
             Get
-                Return S <> Date.MinValue
+                Return S <> NoDate
             End Get
         End Property
         Public ReadOnly Property HasDueDate As Boolean
             Get
-                Return D <> Date.MinValue
+                Return D <> NoDate
             End Get
         End Property
         Public ReadOnly Property HasEffort As Boolean
@@ -553,7 +565,7 @@ Namespace Mindjet.MindManager.Interop
         End Property
         Public ReadOnly Property IsEmpty As Boolean
             Get
-                Return Not HasStartDate AndAlso Not HasDueDate AndAlso Pc = 0 AndAlso Pr = 0 AndAlso Res = "" AndAlso DurMin = 0 AndAlso EffMin = 0 AndAlso Not Ms
+                Return Not HasStartDate AndAlso Not HasDueDate AndAlso Pc = -1 AndAlso Pr = 0 AndAlso Res = "" AndAlso DurMin = 0 AndAlso EffMin = 0 AndAlso Not Ms
             End Get
         End Property
         Public ReadOnly Property DurationInHours As Double
