@@ -140,7 +140,7 @@ Public Class TaskPaneTests
 
     <Fact>
     Public Sub TaskChangesAreLoggedAsReviewComments()
-        Dim doc = OpenMap("<map><topic text=""C""><topic text=""Job""><task priority=""3"" complete=""40"" dueDate=""2024-05-03""/>" &
+        Dim doc = OpenMap("<map><topic text=""C""><topic text=""Job""><task priority=""3"" complete=""40""/>" &
                           "<data type=""mmDataContainerTypeCustomProperties""/><prop uri=""u"" name=""Changed #TCD"" value=""""/></topic></topic></map>")
         Settings.settLogTopicChnageToReview = True
         Settings.SettExtendedPropertiesEnabled = False
@@ -159,7 +159,7 @@ Public Class TaskPaneTests
         Assert.Equal(3, c.Count)
         Assert.Equal("▲ Task Priority increased to 1", c(0))
         Assert.Equal("Task Progress marked complete", c(1))
-        Assert.StartsWith("◄◄ Task Due Date was moved back to ", c(2))
+        Assert.StartsWith("+ Task Due Date was added: ", c(2))
         Assert.Equal(Host.Options.UserName, t("Norritro.Topic.Properties").GetAttributeValue("MindManagerUserName"))
     End Sub
 End Class

@@ -139,10 +139,10 @@ Namespace Events
                                                     If Not Connect.SelectedTopicStartDate = mDocumentObject.Task.StartDate Then
                                                         Dim TaskStartDate As Date
                                                         Dim DateForComment As String = ""
-                                                        ' A stored date whose text is 30/12/1899 00:00:00
-                                                        ' counts as no previous date, so the change is
-                                                        ' logged as an addition.
-                                                        If Connect.SelectedTopicStartDate.ToString = "30/12/1899 00:00:00" Then
+                                                        ' A stored date of 30 December 1899 (the host's
+                                                        ' "no date") counts as no previous date, so the
+                                                        ' change is logged as an addition.
+                                                        If Connect.SelectedTopicStartDate = #12/30/1899# Then
                                                             ' Comparisons use the task date as returned; only
                                                             ' the text written into the comment goes through
                                                             ' ToLocalTime.
@@ -150,7 +150,7 @@ Namespace Events
                                                             DateForComment = TaskStartDate.ToString
                                                             mDocumentObject.ReviewComments.Add("+ Task Start Date was added: " & DateForComment, Connect.OMapMm.Options.UserName, Date.Now)
                                                         Else
-                                                            If mDocumentObject.Task.StartDate.ToString = "30/12/1899 00:00:00" Then
+                                                            If mDocumentObject.Task.StartDate = #12/30/1899# Then
                                                                 'This is to get the ABBB remove icon in
                                                                 DateForComment = ""
                                                                 mDocumentObject.ReviewComments.Add("- Task Start Date was removed" & DateForComment, Connect.OMapMm.Options.UserName, Date.Now)
@@ -185,14 +185,14 @@ Namespace Events
                                                         Dim TaskDueDate As Date
                                                         Dim DateForComment As String = ""
                                                         ' Follows the same rules as the start date block:
-                                                        ' the zero-date text means added, and a later date
+                                                        ' the zero date means added, and a later date
                                                         ' is logged as moved back.
-                                                        If Connect.SelectedTopicDueDate.ToString = "30/12/1899 00:00:00" Then
+                                                        If Connect.SelectedTopicDueDate = #12/30/1899# Then
                                                             TaskDueDate = mDocumentObject.Task.DueDate.ToLocalTime()
                                                             DateForComment = TaskDueDate.ToString
                                                             mDocumentObject.ReviewComments.Add("+ Task Due Date was added: " & DateForComment, Connect.OMapMm.Options.UserName, Date.Now)
                                                         Else
-                                                            If mDocumentObject.Task.DueDate.ToString = "30/12/1899 00:00:00" Then
+                                                            If mDocumentObject.Task.DueDate = #12/30/1899# Then
                                                                 'This is to get the ABBB remove icon in
                                                                 DateForComment = ""
                                                                 mDocumentObject.ReviewComments.Add("- Task Due Date was removed" & DateForComment, Connect.OMapMm.Options.UserName, Date.Now)
