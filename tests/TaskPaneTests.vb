@@ -156,7 +156,7 @@ Public Class TaskPaneTests
 
     <Fact>
     Public Sub TaskChangesAreLoggedAsReviewComments()
-        Dim doc = OpenMap("<map><topic text=""C""><topic text=""Job""><task priority=""3"" complete=""40""/>" &
+        Dim doc = OpenMap("<map><topic text=""C""><topic text=""Job""><task priority=""3"" complete=""40"" startDate=""2024-05-01""/>" &
                           "<data type=""mmDataContainerTypeCustomProperties""/><prop uri=""u"" name=""Changed #TCD"" value=""""/></topic></topic></map>")
         Settings.settLogTopicChnageToReview = True
         Settings.SettExtendedPropertiesEnabled = False
@@ -167,15 +167,17 @@ Public Class TaskPaneTests
         t.Task.Priority = MmTaskPriority.mmTaskPriority1
         t.Task.Complete = 100
         t.Task.DueDate = New Date(2024, 5, 10)
+        t.Task.StartDate = #12/30/1899#
         Settings.settLogTopicChnageToReview = False
         t.Task.Priority = MmTaskPriority.mmTaskPriority5
         Events.MEventDocumentModifiedAfter.EventDeInit()
         Events.MEventDocumentSelectionChanged.EventDeInitDocumentSelectionChanged()
         Dim c = t.ReviewComments.Cast(Of ReviewComment).Select(Function(x) x.Text).ToList()
-        Assert.Equal(3, c.Count)
+        Assert.Equal(4, c.Count)
         Assert.Equal("▲ Task Priority increased to 1", c(0))
         Assert.Equal("Task Progress marked complete", c(1))
         Assert.StartsWith("+ Task Due Date was added: ", c(2))
+        Assert.Equal("- Task Start Date was removed", c(3))
         Assert.Equal(Host.Options.UserName, t("Norritro.Topic.Properties").GetAttributeValue("MindManagerUserName"))
     End Sub
 End Class

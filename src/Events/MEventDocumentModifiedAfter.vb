@@ -133,9 +133,6 @@ Namespace Events
 
                                             'Log Start date change
                                             If My.Settings.settLogTopicChnageToReview Then
-                                                ' Only tasks that currently have a start date are
-                                                ' compared.
-                                                If mDocumentObject.Task.HasStartDate Then
                                                     If Not Connect.SelectedTopicStartDate = mDocumentObject.Task.StartDate Then
                                                         Dim TaskStartDate As Date
                                                         Dim DateForComment As String = ""
@@ -175,12 +172,10 @@ Namespace Events
                                                         ' comment.
                                                         Connect.SelectedTopicStartDate = mDocumentObject.Task.StartDate
                                                     End If
-                                                End If
                                             End If
 
                                             'Log Due date change
                                             If My.Settings.settLogTopicChnageToReview Then
-                                                If mDocumentObject.Task.HasDueDate Then
                                                     If Not Connect.SelectedTopicDueDate = mDocumentObject.Task.DueDate Then
                                                         Dim TaskDueDate As Date
                                                         Dim DateForComment As String = ""
@@ -212,7 +207,6 @@ Namespace Events
                                                         ' Stored even when no comment was added.
                                                         Connect.SelectedTopicDueDate = mDocumentObject.Task.DueDate
                                                     End If
-                                                End If
                                             End If
                                         End If
                                     End If

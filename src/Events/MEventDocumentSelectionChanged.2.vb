@@ -32,8 +32,8 @@ Namespace Events
                             'Every time the selection changes, update the priority, progress and dates
                             Connect.SelectedTopicPriority = mDocument.Selection.PrimaryTopic.Task.Priority
                             Connect.SelectedTopicProgress = mDocument.Selection.PrimaryTopic.Task.Complete
-                            Connect.SelectedTopicStartDate = mDocument.Selection.PrimaryTopic.Task.StartDate.ToLocalTime
-                            Connect.SelectedTopicDueDate = mDocument.Selection.PrimaryTopic.Task.DueDate.ToLocalTime
+                            Connect.SelectedTopicStartDate = mDocument.Selection.PrimaryTopic.Task.StartDate
+                            Connect.SelectedTopicDueDate = mDocument.Selection.PrimaryTopic.Task.DueDate
 
                             ' The helpers run in a fixed order, each gated by its own setting.
                             ' They share one Try, so an exception in one skips all later ones.
