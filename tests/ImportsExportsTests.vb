@@ -91,18 +91,22 @@ Public Class ImportsExportsTests
         Assert.Equal(0, a.Attachments.Count)
     End Sub
 
-    Private Function Search(todaysDate As String, quota As Integer) As Topic
-        WriteFile("web/a.html", "<html><title>Mind maps</title><body>Mind mapping with topics, mind maps everywhere.</body></html>")
-        WriteFile("web/b.txt", "Mapping notes" & vbLf & "mind mapping tips")
+    Private Function Search(todaysDate As String, quota As Integer, Optional results As Integer = 10) As Topic
+        WriteFile("web/a.html", "<html><title>Mind maps</title><body>R&D: mind mapping with topics, mind maps everywhere.</body></html>")
+        WriteFile("web/b.txt", "Mapping notes" & vbLf & "mind mapping tips for R&D")
+        For i = 1 To 10
+            WriteFile("web/p" & i.ToString("00") & ".txt", "Page " & i & vbLf & "R&D mind mapping")
+        Next
         WriteFile("web/c.html", "<title>Other</title>unrelated")
         Dim server As New WebServer.LoopbackServer(Path.Combine(Folder, "web"))
         Settings.settCustomSearchUrl = server.Start() & "customsearch/v1?"
         Settings.settGoogleApiKey = "key" : Settings.settCustomSearchEngineId = "engine"
         Settings.settTodaysDate = todaysDate : Settings.settQuota = quota
-        Dim doc = OpenMap("<map><topic text=""mind mapping""/></map>")
+        Dim doc = OpenMap("<map><topic text=""R&amp;D mind mapping""/></map>")
         doc.CentralTopic.SelectOnly()
         Answer(Of frm_GoogleWebSearch)(Sub(f)
                                            f.cbxDateResult.Checked = True
+                                           f.NoOfResults.Value = results
                                            f.btnSearch.PerformClick()
                                        End Sub)
         Connect.cmd_GoogleSearchPlus = New Command() : Connect.cmd_GoogleSearchPlus.DoClick()
@@ -112,15 +116,15 @@ Public Class ImportsExportsTests
 
     <Fact>
     Public Sub GoogleSearchPlusAddsTheHitsAsLinkedTopicsWithTheDatedMarker()
-        Dim results = FindTopic(Search("", 7), "Google Results")
+        Dim results = FindTopic(Search("", 7, 12), "Google Results")
         Dim label = "Returned on: " & Date.Now.ToShortDateString
-        Assert.Equal({"Mind maps", "Mapping notes"}, results.SubTopics.Cast(Of Topic).Select(Function(t) t.Text))
+        Assert.Equal({"Mind maps", "Mapping notes"}.Concat(Enumerable.Range(1, 10).Select(Function(i) "Page " & i)), results.SubTopics.Cast(Of Topic).Select(Function(t) t.Text))
         Dim hit = FindTopic(results, "Mind maps")
         Assert.EndsWith("/a.html", hit.Hyperlinks(1).Address)
-        Assert.Contains("Mind mapping with topics", hit.Notes.Text)
+        Assert.Contains("mind mapping with topics", hit.Notes.Text)
         Assert.Equal(label, FindTopic(results, "Mapping notes").TextLabels(1).Name)
         Assert.Equal(label, Host.ActiveDocument.MapMarkerGroups.Cast(Of MapMarkerGroup).Single(Function(g) g.Name = "GSP").Single().Label)
-        Assert.Equal(1, Settings.settQuota)
+        Assert.Equal(2, Settings.settQuota)
     End Sub
 
     <Theory>

@@ -87,7 +87,7 @@ Public Module m_GoogleWebSearch
             If i_Start = 0 Then
                 wr_WebRequest = CType(HttpWebRequest.Create(My.Settings.settCustomSearchUrl & "key=" & s_ApiKey & "&cx=" & s_SearchEngineId & "&num=" & i_NumberOfResultsToReturn & s_DateRestrict & "&q=" & s_SearchTerm), HttpWebRequest)
             Else
-                wr_WebRequest = CType(HttpWebRequest.Create(My.Settings.settCustomSearchUrl & "key=" & s_ApiKey & "&cx=" & s_SearchEngineId & "&start=" & i_Start & "&num=" & i_NumberOfResultsToReturn & s_DateRestrict & "&q=" & s_SearchTerm), HttpWebRequest)
+                wr_WebRequest = CType(HttpWebRequest.Create(My.Settings.settCustomSearchUrl & "key=" & s_ApiKey & "&cx=" & s_SearchEngineId & "&start=" & i_Start + 1 & "&num=" & i_NumberOfResultsToReturn & s_DateRestrict & "&q=" & s_SearchTerm), HttpWebRequest)
             End If
 
             wr_WebResponse = CType(wr_WebRequest.GetResponse(), HttpWebResponse)

@@ -65,7 +65,7 @@ Public Class frm_GoogleWebSearch
         'Add custom attributes about these search paramters
         m_GoogleWebSearch.o_Topic(m_GoogleWebSearch.s_CustomAttributeUri).SetAttributeValue("GoogleSearchQuery", CStr(txtSearchTerm.Text))
         ' The search term is also kept current on every edit in txtSearchTerm_TextChanged.
-        m_GoogleWebSearch.s_SearchTerm = CStr(txtSearchTerm.Text)
+        m_GoogleWebSearch.s_SearchTerm = Uri.EscapeDataString(txtSearchTerm.Text)
 
         'Number of results
         m_GoogleWebSearch.o_Topic(m_GoogleWebSearch.s_CustomAttributeUri).SetAttributeValue("GoogleSearchResultsNumber", CStr(NoOfResults.Value))
