@@ -88,6 +88,7 @@ Partial Public Class Connect
 
             ReDim ArrSlideExport(OMapMm.ActiveDocument.Slides.Count - 1, 1)
             int_FileCount = 100
+            str_ImageExportPath = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Contoso\MAP\TempFolderImageExport"
             SlidesToImage()
             ImageExportIntoWord()
         Else
@@ -113,6 +114,7 @@ Partial Public Class Connect
 
             ReDim ArrSlideExport(OMapMm.ActiveDocument.Slides.Count - 1, 1)
             int_FileCount = 100
+            str_ImageExportPath = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\Contoso\MAP\TempFolderImageExport"
             SlidesToImage()
             ImageExportIntoPowerPoint()
         Else

@@ -138,16 +138,18 @@ Public Class ImportsExportsTests
 
     <Fact>
     Public Sub ImageExportWritesEachSlideAsAnImageIntoTheChosenFolder()
-        Dim saved = Connect.str_ImageExportPath, target = Path.Combine(Folder, "images")
+        Dim target = Path.Combine(Folder, "images")
         Directory.CreateDirectory(target)
+        TempFolders()
         OpenMap(SlideMap)
         AnswerDialog(target)
         MessageAnswer = DialogResult.Yes
-        Try
-            Connect.cmd_MapImageExport = New Command() : Connect.cmd_MapImageExport.DoClick()
-        Finally
-            Connect.str_ImageExportPath = saved
-        End Try
+        Connect.cmd_MapImageExport = New Command() : Connect.cmd_MapImageExport.DoClick()
+        ' A PowerPoint export after it works in the temp folder and leaves the chosen folder's files.
+        MessageAnswer = DialogResult.No
+        Microsoft.Office.Interop.PowerPoint.Application.SaveFolder = Folder
+        Connect.cmd_MapImageExportPowerPoint = New Command() : Connect.cmd_MapImageExportPowerPoint.DoClick()
+        Assert.True(File.Exists(Path.Combine(Folder, "Presentation1", "slides.txt")))
         Assert.Equal({"101-Alpha.bmp", "102-Beta.bmp"}, Directory.GetFiles(target).Select(AddressOf Path.GetFileName).OrderBy(Function(x) x))
         Using a = Image.FromFile(Path.Combine(target, "101-Alpha.bmp"))
             Assert.Equal(1024, a.Width)
