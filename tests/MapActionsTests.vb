@@ -139,6 +139,7 @@ Public Class MapActionsTests
         Assert.True(File.Exists(Path.ChangeExtension(snap, ".png")) AndAlso Clipboard.ContainsImage())
         Assert.Contains("first draft", File.ReadAllText(snap))
         Assert.Equal(0, doc.CentralTopic.ReviewComments.Count)
+        GetType(M_MapSnap).GetField("s_MapName", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, "") ' a new session
         doc.Properties.Version = "2"
         Comment("second")
         Connect.cmd_MapSnap.DoClick()

@@ -57,6 +57,8 @@ Module M_MapSnap
 
         'First check if the map has already been snapped previously i.e. has auto snap info been added as attributes already
         If Connect.OMapMm.ActiveDocument.CentralTopic.ContainsAttributesNamespace(s_MapSnapUri) Then
+            s_MapName = CleanInput(Connect.OMapMm.ActiveDocument.Name)
+            s_MapName = s_MapName.Substring(0, s_MapName.Length - 5)
             sub_CreateMapSnap(Connect.OMapMm.ActiveDocument)
         Else 'MapSnap hasn't been specified for this file yet
 
@@ -154,7 +156,7 @@ Module M_MapSnap
     ''' <summary>
     ''' Ensures the per-map folder exists and optionally adds a review comment. It then saves a copy
     ''' named with the revision and time, and optionally exports a PNG and copies it to the
-    ''' clipboard. The folder comes from s_MapName as set earlier in this session.
+    ''' clipboard. The folder comes from s_MapName, which sub_MapSnap takes from the active map.
     ''' </summary>
     Public Sub sub_CreateMapSnap(ByRef o_Document As Document)
 
