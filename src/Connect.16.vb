@@ -393,13 +393,16 @@ Partial Public Class Connect
         End If
       End If
 
+      'Properties
+      If My.Settings.MsProperties = bPropertySet Then
+        SweepProperties(oTopic)
+      End If
+
       'Relationship
       If My.Settings.MsRelationships = bPropertySet Then
-        If oTopic.Relationships.Count > 0 Then
-          ' Each call deletes at most one relationship. In a whole-map sweep a topic with
-          ' relationships is swept twice, once in the first pass and again in the all-topics pass.
+        While oTopic.Relationships.Count > 0
           oTopic.AllRelationships(1).Delete()
-        End If
+        End While
       End If
 
       'Resources
@@ -411,11 +414,9 @@ Partial Public Class Connect
 
       'Reviews
       If My.Settings.MsReviews = bPropertySet Then
-        If oTopic.ReviewComments.Count > 0 Then
-          ' Only the first review comment is deleted per call, unlike SweepReviews, which loops
-          ' until none remain.
+        While oTopic.ReviewComments.Count > 0
           oTopic.ReviewComments(1).Delete()
-        End If
+        End While
       End If
 
       'Tasks
@@ -646,9 +647,9 @@ Partial Public Class Connect
   Public Shared Sub SweepRelationships(ByRef oTopic As Topic)
     'All Relationships
     Try
-      If oTopic.Relationships.Count > 0 Then
+      While oTopic.Relationships.Count > 0
         oTopic.AllRelationships(1).Delete()
-      End If
+      End While
     Catch ex As Exception
     End Try
   End Sub

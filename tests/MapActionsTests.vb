@@ -202,7 +202,7 @@ Public Class MapActionsTests
 
     Private Shared ReadOnly Kinds As String() = {"Attachments", "Boundary", "Bullets", "CallOuts", "Formulas", "Hyperlinks", "Icons", "Images", "Notes", "Properties", "Relationships", "Resources", "Reviews", "Tasks"}
     Private Const Full = "<notes text=""n""/><icon stock=""1""/><link address=""http://x""/><attach path=""f.txt""/><image path=""p.png""/><task priority=""2"" resources=""Ann""/>" &
-        "<comment text=""r""/><boundary shape=""1""/><prop uri=""u"" name=""Cost"" value=""1""/><formula text=""x""/><callout text=""K""/>"
+        "<comment text=""r""/><comment text=""r""/><comment text=""r""/><boundary shape=""1""/><prop uri=""u"" name=""Cost"" value=""1""/><formula text=""x""/><callout text=""K""/>"
 
     Private Shared Function Has(t As Topic, kind As String) As Boolean
         Select Case kind
@@ -228,8 +228,8 @@ Public Class MapActionsTests
         For Each k In Kinds
             Settings("Ms" & k) = True
         Next
-        Dim doc = OpenMap("<map><topic text=""C""><notes text=""c""/><topic text=""• A"" guid=""{A}"">" & Full & "</topic><topic text=""• B"" guid=""{B}"">" & Full &
-            "</topic><topic text=""D"" guid=""{D}""><icon stock=""1""/></topic></topic><relation from=""{A}"" to=""{B}""/><relation from=""{B}"" to=""{D}""/></map>")
+        Dim doc = OpenMap("<map><topic text=""C"" guid=""{C}""><notes text=""c""/><topic text=""• A"" guid=""{A}"">" & Full & "</topic><topic text=""• B"" guid=""{B}"">" & Full &
+            "</topic><topic text=""D"" guid=""{D}""><icon stock=""1""/></topic></topic><relation from=""{A}"" to=""{B}""/><relation from=""{B}"" to=""{D}""/><relation from=""{A}"" to=""{D}""/><relation from=""{A}"" to=""{C}""/></map>")
         Dim ts = {"• A", "• B", "C", "D"}.Select(Function(n) T(n)).ToArray()
         doc.Selection.RemoveAll()
         For Each n In selected
@@ -243,7 +243,7 @@ Public Class MapActionsTests
         Dim ts = SweepMap("C")
         Click("MaspSweepMain")
         Assert.Equal({"A", "B"}, {ts(0).Text, ts(1).Text})
-        Assert.All(ts, Sub(x) Assert.Empty(Kinds.Where(Function(k) k <> "Properties" AndAlso Has(x, k))))
+        Assert.All(ts, Sub(x) Assert.Empty(Kinds.Where(Function(k) Has(x, k))))
         Assert.Empty(Messages)
     End Sub
 
