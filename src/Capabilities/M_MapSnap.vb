@@ -55,10 +55,15 @@ Module M_MapSnap
             Exit Sub
         End If
 
+        'Get Map Name and strip off last 5 characters which are the file extension -".mmap"
+        s_MapName = CleanInput(Connect.OMapMm.ActiveDocument.Name)
+        ' This assumes the ".mmap" extension. CleanInput keeps dots, so "My Map.mmap"
+        ' becomes "MyMap.mmap" and then "MyMap". The cleaned name must have at least 5
+        ' characters or Substring throws.
+        s_MapName = s_MapName.Substring(0, s_MapName.Length - 5)
+
         'First check if the map has already been snapped previously i.e. has auto snap info been added as attributes already
         If Connect.OMapMm.ActiveDocument.CentralTopic.ContainsAttributesNamespace(s_MapSnapUri) Then
-            s_MapName = CleanInput(Connect.OMapMm.ActiveDocument.Name)
-            s_MapName = s_MapName.Substring(0, s_MapName.Length - 5)
             sub_CreateMapSnap(Connect.OMapMm.ActiveDocument)
         Else 'MapSnap hasn't been specified for this file yet
 
@@ -68,13 +73,6 @@ Module M_MapSnap
             frm_MapSnap.Location = Connect.NewFormScreenPosition(frm_MapSnap)
 
             If frm_MapSnap.ShowDialog() = DialogResult.OK Then
-
-                'Get Map Name and strip off last 5 characters which are the file extension -".mmap"
-                s_MapName = CleanInput(Connect.OMapMm.ActiveDocument.Name)
-                ' This assumes the ".mmap" extension. CleanInput keeps dots, so "My Map.mmap"
-                ' becomes "MyMap.mmap" and then "MyMap". The cleaned name must have at least 5
-                ' characters or Substring throws.
-                s_MapName = s_MapName.Substring(0, s_MapName.Length - 5)
 
 
                 'Get "Snap Map when Map Saved" setting

@@ -79,8 +79,6 @@ Public Module m_GoogleWebSearch
 
             o_Topic = o_Map.Selection.PrimaryTopic
 
-            s_SearchTerm = s_SearchTerm.Replace(" ", "+")
-
             s_ApiKey = My.Settings.settGoogleApiKey
             s_SearchEngineId = My.Settings.settCustomSearchEngineId
 
