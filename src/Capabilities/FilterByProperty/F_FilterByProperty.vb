@@ -52,6 +52,7 @@ Public Class F_FilterByProperty
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
+        cbxIgnoreCase.Checked = bool_FilterByPropertyIgnoreCase
         Call PopulateProperties()
 
     End Sub
