@@ -146,8 +146,9 @@ Public Class frm_GoogleWebSearch
     End Sub
 
     Private Sub llSettings_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles llSettings.LinkClicked
-        Dim frm_Settings As New frm_GoogleWebSearchSettings
-        frm_Settings.ShowDialog()
+        Using frm_Settings As New frm_GoogleWebSearchSettings
+            frm_Settings.ShowDialog()
+        End Using
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
