@@ -19,6 +19,7 @@ Module F_Html5Export
         End If
 
         frmHtml5Export.ShowDialog()
+        frmHtml5Export.Dispose()
 
     End Sub
 
