@@ -15,6 +15,7 @@ Public Class F_ImageExtractor
                 txtPathToExtract.Text = fbd.SelectedPath
                 My.Settings.SettImgExtractorPath = txtPathToExtract.Text
                 My.Settings.Save()
+                fbd.Dispose()
             Case Else
                 fbd.Dispose()
         End Select
@@ -40,11 +41,14 @@ Public Class F_ImageExtractor
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        rbImages.Checked = My.Settings.SettImgExtractorIncludeImages
-        ' The earlier assignment can raise CheckChanged, which rewrites all three settings, so
-        ' this reads the value just stored.
-        rbIcons.Checked = My.Settings.SettImgExtractorIncludeIcons
-        rbBoth.Checked = My.Settings.SettImgExtractorIncludeBoth
+        Dim includeImages As Boolean = My.Settings.SettImgExtractorIncludeImages
+        Dim includeIcons As Boolean = My.Settings.SettImgExtractorIncludeIcons
+        Dim includeBoth As Boolean = My.Settings.SettImgExtractorIncludeBoth
+        rbImages.Checked = includeImages
+        ' Each assignment can raise CheckChanged, which rewrites all three settings, so the saved
+        ' values are read first.
+        rbIcons.Checked = includeIcons
+        rbBoth.Checked = includeBoth
 
         If My.Settings.SettImgExtractorClearDirectory = True Then
             cbxDeleteExisting.CheckState = Windows.Forms.CheckState.Checked
