@@ -16,6 +16,7 @@ Namespace Capabilities.ImageExtractor
             Dim f_ImageExtractor As New F_ImageExtractor
             f_ImageExtractor.Location = Connect.NewFormScreenPosition(f_ImageExtractor)
             If f_ImageExtractor.ShowDialog = Windows.Forms.DialogResult.OK Then
+                f_ImageExtractor.Dispose()
                 Call sub_Extraction()
                 If My.Settings.SettImgExtractorOpenFolderOnExtraction Then
                     ' s_ExtractDirectory was filled by sub_Extraction just above, and the folder
