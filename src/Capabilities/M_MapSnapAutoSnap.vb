@@ -150,11 +150,14 @@ Module M_MapSnapAutoSnap
     End Sub
 
     ''' <summary>
-    ''' Left empty, so e.Error from a failed DoWork is never shown.
+    ''' Shows e.Error from a failed DoWork.
     ''' </summary>
     Private Sub bgw_Completed(sender As Object, _
                               e As System.ComponentModel.AsyncCompletedEventArgs) _
                               Handles _backgoundWorkerWorkerRefresh.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MsgBox(e.Error.Message & vbNewLine & e.Error.ToString)
+        End If
     End Sub
 
 
@@ -164,9 +167,11 @@ Module M_MapSnapAutoSnap
     Public Sub sub_CreateAutoMapSnap(ByRef o_Document As Mindjet.MindManager.Interop.Document)
 
         s_MapName = CleanInput(o_Document.Name)
-        ' Drops the last five characters, the length of ".mmap". A cleaned name shorter than five
-        ' characters throws ArgumentOutOfRangeException.
-        s_MapName = s_MapName.Substring(0, s_MapName.Length - 5)
+        ' Drops the last five characters, the length of ".mmap", when the name ends in that
+        ' extension.
+        If o_Document.Name.EndsWith(".mmap", StringComparison.OrdinalIgnoreCase) AndAlso s_MapName.Length >= 5 Then
+            s_MapName = s_MapName.Substring(0, s_MapName.Length - 5)
+        End If
 
         ' The default directory is joined without a separator, so it must already end in one.
         s_SnapDirectory = M_MapSnap.s_MapSnapDefaultDirectory & s_MapName
