@@ -23,6 +23,8 @@ Module MultiDependency
             End If
 
             bool_OneToMany = frm_MulDep.rbOneToMany.Checked
+            frm_MulDep.Close()
+            frm_MulDep.Dispose()
 
             sub_MultiDependency()
         Else
