@@ -29,6 +29,7 @@ Public Class F_MyMapsPlusTaskPane2
     End Structure
     Public Shared _rect As RECT
     Public Declare Function GetWindowRect Lib "user32" (ByVal hWnd As IntPtr, ByRef lpRect As RECT) As Boolean
+    Private Declare Function DestroyMenu Lib "user32" (ByVal hMenu As IntPtr) As Boolean
     Public Shared FormScreenPosition As Point
 
     '=================== Code for ExpTree =================================
@@ -38,6 +39,11 @@ Public Class F_MyMapsPlusTaskPane2
         ' handler stays registered after close, and the form's controls keep being updated.
         RemoveHandler CShItem.CShItemUpdate, AddressOf UpdateInvoke
 
+        If BGW2 IsNot Nothing Then
+            BGW2.CancelAsync()
+            Event2.WaitOne()
+            BGW2 = Nothing
+        End If
         Event2.Close()
     End Sub
 
@@ -55,6 +61,7 @@ Public Class F_MyMapsPlusTaskPane2
         DW = New CDragWrapper(lv1)
         DropWrap = New ClvDropWrapper(lv1)
         '********** Shell Update support ****************
+        RemoveHandler CShItem.CShItemUpdate, AddressOf UpdateInvoke
         AddHandler CShItem.CShItemUpdate, AddressOf UpdateInvoke
     End Sub
 
@@ -73,7 +80,7 @@ Public Class F_MyMapsPlusTaskPane2
 
         'Set the Favorite Add and Remove Button Enabled Status
         If ExpTree1.SelectedItem.IsFolder Then 'Only enable the Add Button for folders not in the favorites drop down
-            If My.Settings.SettMyMapsFavorites.Contains(ExpTree1.SelectedItem.Path) Then
+            If ("," & My.Settings.SettMyMapsFavorites).Contains("," & ExpTree1.SelectedItem.Path & ",") Then
                 TsBtnAddFavorite.Enabled = False
                 TsBtnRemoveFavorite.Enabled = True
             Else
@@ -676,16 +683,16 @@ Public Class F_MyMapsPlusTaskPane2
                                     SelectedFilePath = IO.Path.GetDirectoryName(ci.Path)
                                     SelectedFileNameWithoutExtension = IO.Path.GetFileNameWithoutExtension(ci.Path)
                                     ' The stamp is 8 date digits, an underscore and 6 time digits,
-                                    ' 15 characters in all. It is read from Now twice, so the date
-                                    ' and time parts come from separate calls.
-                                    TimeStampDateTime = DateTime.Now.ToString("yyyyMMdd") & "_" & DateTime.Now.ToString("HHmmss")
+                                    ' 15 characters in all. It is read from Now once, so the date
+                                    ' and time parts come from the same moment.
+                                    TimeStampDateTime = DateTime.Now.ToString("yyyyMMdd_HHmmss")
                                     ' The original is opened and then saved under the new name.
                                     ' From then on, the open document is the stamped copy, and the
                                     ' original file is left as it was.
                                     MindManagerMap = Connect.OMapMm.Documents.Open(ci.Path.ToString)
                                     'Save with current Date and Time
                                     If SelectedFileNameWithoutExtension.Contains(" - TS(") Then 'Check to see if time stamp already has been added.
-                                        SelectedFileNameWithoutExtension = SelectedFileNameWithoutExtension.Remove(SelectedFileNameWithoutExtension.Length - 21, 21)
+                                        SelectedFileNameWithoutExtension = SelectedFileNameWithoutExtension.Remove(SelectedFileNameWithoutExtension.Length - 22, 22)
                                         MindManagerMap.SaveAs(SelectedFilePath & "\" & SelectedFileNameWithoutExtension & " - TS(" & TimeStampDateTime & ").mmap")
                                     Else
                                         MindManagerMap.SaveAs(SelectedFilePath & "\" & SelectedFileNameWithoutExtension & " - TS(" & TimeStampDateTime & ").mmap")
@@ -1106,13 +1113,15 @@ Public Class F_MyMapsPlusTaskPane2
                 m_WindowsContextMenu.winMenu = DirectCast(Runtime.InteropServices.Marshal.GetObjectForIUnknown(ppT), ShellDll.IContextMenu)
                 m_WindowsContextMenu.winMenu.InvokeCommand(cmii)
                 m_WindowsContextMenu.ReleaseMenu()
+                Runtime.InteropServices.Marshal.FreeHGlobal(cmii.lpVerb)
+                Runtime.InteropServices.Marshal.FreeHGlobal(cmii.lpVerbW)
             End If
         End If
 
         m_WindowsContextMenu.ReleaseNewMenu()
-        Runtime.InteropServices.Marshal.Release(X)
+        ' Destroying the top menu also destroys the View submenu attached to it.
+        Try : DestroyMenu(X) : Catch ex As Exception When TypeOf ex Is DllNotFoundException OrElse TypeOf ex Is EntryPointNotFoundException : End Try
         X = IntPtr.Zero
-        Runtime.InteropServices.Marshal.Release(lvPopup)
         lvPopup = IntPtr.Zero
     End Sub
 
@@ -1157,6 +1166,7 @@ Public Class F_MyMapsPlusTaskPane2
         Dim iCount As Integer = 0
         Dim ppT As IntPtr = IntPtr.Zero
         Dim parent As ShellDll.IShellFolder = LastSelectedCSI.Folder
+        If lv1.SelectedItems.Count < 1 Then Exit Sub
         Dim arPIDL(lv1.SelectedItems.Count - 1) As IntPtr
 
         '  make all selected objects, check they can be deleted before
@@ -1186,6 +1196,8 @@ Public Class F_MyMapsPlusTaskPane2
         m_WindowsContextMenu.winMenu.InvokeCommand(cmii)
 
         m_WindowsContextMenu.ReleaseMenu()
+        Runtime.InteropServices.Marshal.FreeHGlobal(cmii.lpVerb)
+        Runtime.InteropServices.Marshal.FreeHGlobal(cmii.lpVerbW)
     End Sub
 
     '=================== End Code for ExpTree =================================
@@ -1479,8 +1491,8 @@ Public Class F_MyMapsPlusTaskPane2
         FoptionsDialog.Location = Connect.NewFormScreenPosition(FoptionsDialog)
         If FoptionsDialog.ShowDialog <> DialogResult.OK Then
             FoptionsDialog.Close()
-            FoptionsDialog.Dispose()
         End If
+        FoptionsDialog.Dispose()
     End Sub
 
 
