@@ -30,6 +30,7 @@ Public Class F_PdfLinkToPage
             ' Cancelling clears the path, and TextChanged then disables Link.
             Me.txtPdfPath.Clear()
         End If
+        dlgOpen.Dispose()
 
     End Sub
 
