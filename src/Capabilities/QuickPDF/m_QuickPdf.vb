@@ -69,11 +69,11 @@ Module M_QuickPDF
         Dim str_CopyMmOriginal As String = Connect.str_QuickPDFTempFolder & "\QuickPDFTempImage - " & str_Date & "- .png" '(temp image)
 
         Try ' Export image of active document to a specific destination
-            ' An export error is only shown; the code carries on and loads the image from this
-            ' path regardless.
+            ' An export error is shown and the export is abandoned.
             Connect.OMapMm.ActiveDocument.GraphicExport.ExportSized(str_CopyMmOriginal, MmGraphicType.mmGraphicTypeBmp, 2000, 1500, True, True)
         Catch ex As Exception
             MsgBox(ex.ToString)
+            Exit Sub
         End Try
 
 
@@ -99,10 +99,10 @@ Module M_QuickPDF
         ' A square image (width equal to height) takes the portrait branch.
         If b_LandScape = True Then
             page.Orientation = PageOrientation.Landscape
-            ' calculate a scale factor for stretching to width
+            ' calculate a scale factor for stretching to width, limited so the height still fits above the footer
             ' if there is a border on the mindmap then reduce by precentage the A4 size (842) eg: - (%=10 of A4 size 80)
 
-            dbl_ScaleFactor = ((842 - 20) / myImage.Width)
+            dbl_ScaleFactor = Min((842 - 20) / myImage.Width, (595 - 40) / myImage.Height)
         Else
             page.Orientation = PageOrientation.Portrait
             ' calculate a scale factor for fitting to the page depth
@@ -110,12 +110,13 @@ Module M_QuickPDF
 
             dbl_ScaleFactor = ((595 - 20) / myImage.Height)
         End If
+        myImage.Dispose()
 
         Using xImage As XImage = XImage.FromFile(str_CopyMmOriginal)
             Dim dblXPlacement As Double
             Dim dblYPlacement As Double
             If b_LandScape = True Then
-                ' Centres the scaled image. With the 822 point width above, (842 - 822) / 2 = 10
+                ' Centres the scaled image. When the 822 point width applies, (842 - 822) / 2 = 10
                 ' points on each side.
                 dblXPlacement = (842 - (xImage.PixelWidth * dbl_ScaleFactor)) / 2
                 dblYPlacement = (595 - (xImage.PixelHeight * dbl_ScaleFactor)) / 2
