@@ -52,7 +52,7 @@ Module M_CompareProperties
             ' differently.
             Select Case Me.CompareType
                 Case TopicPropertyCompareType.TextType
-                    Dim tX As String
+                    Dim tX As String = "zzz"
                     ' Only a container of the custom-properties type is searched. Any other
                     ' container type gets the sentinel straight away.
                     If tpx.DataContainer.DataContainerType = Mindjet.MindManager.Interop.MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -73,7 +73,7 @@ Finshed_TextX:
                     Else
                         tX = "zzz"
                     End If
-                    Dim tY As String
+                    Dim tY As String = "zzz"
                     If tpy.DataContainer.DataContainerType = Mindjet.MindManager.Interop.MmDataContainerType.mmDataContainerTypeCustomProperties Then
                         For Each c As Mindjet.MindManager.Interop.CustomProperty In tpy.DataContainer.CustomProperties.CustomPropertyCollection
                             If c.CustomPropertyName = M_SortByProperty.s_Property Then
@@ -93,7 +93,7 @@ Finshed_TextY:
                     retVal = String.Compare(tX, tY)
 
                 Case TopicPropertyCompareType.IntegerType
-                    Dim nX As Integer
+                    Dim nX As Integer = 99999999
                     If tpx.DataContainer.DataContainerType = Mindjet.MindManager.Interop.MmDataContainerType.mmDataContainerTypeCustomProperties Then
                         For Each c As Mindjet.MindManager.Interop.CustomProperty In tpx.DataContainer.CustomProperties.CustomPropertyCollection
                             If c.CustomPropertyName = M_SortByProperty.s_Property Then
@@ -110,7 +110,7 @@ Finshed_IntegerX:
                     Else
                         nX = 99999999
                     End If
-                    Dim nY As Integer
+                    Dim nY As Integer = 99999999
                     If tpy.DataContainer.DataContainerType = Mindjet.MindManager.Interop.MmDataContainerType.mmDataContainerTypeCustomProperties Then
                         For Each c As Mindjet.MindManager.Interop.CustomProperty In tpy.DataContainer.CustomProperties.CustomPropertyCollection
                             If c.CustomPropertyName = M_SortByProperty.s_Property Then
@@ -127,7 +127,7 @@ Finshed_IntegerY:
                     retVal = nX.CompareTo(nY)
 
                 Case TopicPropertyCompareType.RealType
-                    Dim rX As Double
+                    Dim rX As Double = 99999999
                     If tpx.DataContainer.DataContainerType = Mindjet.MindManager.Interop.MmDataContainerType.mmDataContainerTypeCustomProperties Then
                         For Each c As Mindjet.MindManager.Interop.CustomProperty In tpx.DataContainer.CustomProperties.CustomPropertyCollection
                             If c.CustomPropertyName = M_SortByProperty.s_Property Then
@@ -143,7 +143,7 @@ Finshed_RealX:
                     Else
                         rX = 99999999
                     End If
-                    Dim rY As Double
+                    Dim rY As Double = 99999999
                     If tpy.DataContainer.DataContainerType = Mindjet.MindManager.Interop.MmDataContainerType.mmDataContainerTypeCustomProperties Then
                         For Each c As Mindjet.MindManager.Interop.CustomProperty In tpy.DataContainer.CustomProperties.CustomPropertyCollection
                             If c.CustomPropertyName = M_SortByProperty.s_Property Then
@@ -160,7 +160,7 @@ Finshed_RealY:
                     retVal = rX.CompareTo(rY)
 
                 Case TopicPropertyCompareType.DateType
-                    Dim dtX As Date
+                    Dim dtX As Date = New Date(2200, 1, 1)
                     If tpx.DataContainer.DataContainerType = Mindjet.MindManager.Interop.MmDataContainerType.mmDataContainerTypeCustomProperties Then
                         For Each c As Mindjet.MindManager.Interop.CustomProperty In tpx.DataContainer.CustomProperties.CustomPropertyCollection
                             If c.CustomPropertyName = M_SortByProperty.s_Property Then
@@ -170,99 +170,98 @@ Finshed_RealY:
                                 dtX = c.DisplayValue
                                 GoTo Finshed_DateX
                             Else
-                                ' Date.Parse reads this text with the current culture. The
-                                ' far-future date sorts missing values after any earlier date.
-                                dtX = Date.Parse("01 January 2200")
+                                ' The far-future date sorts missing values after any earlier date.
+                                dtX = New Date(2200, 1, 1)
                             End If
                         Next
 Finshed_DateX:
                     Else
-                        dtX = Date.Parse("01 January 2200")
+                        dtX = New Date(2200, 1, 1)
                     End If
-                    Dim dtY As Date
+                    Dim dtY As Date = New Date(2200, 1, 1)
                     If tpy.DataContainer.DataContainerType = Mindjet.MindManager.Interop.MmDataContainerType.mmDataContainerTypeCustomProperties Then
                         For Each c As Mindjet.MindManager.Interop.CustomProperty In tpy.DataContainer.CustomProperties.CustomPropertyCollection
                             If c.CustomPropertyName = M_SortByProperty.s_Property Then
                                 dtY = c.DisplayValue
                                 GoTo Finshed_DateY
                             Else
-                                dtY = Date.Parse("01 January 2200")
+                                dtY = New Date(2200, 1, 1)
                             End If
                         Next
 Finshed_DateY:
                     Else
-                        dtY = Date.Parse("01 January 2200")
+                        dtY = New Date(2200, 1, 1)
                     End If
                     retVal = dtX.CompareTo(dtY)
 
                 ' This case reads the value exactly as the Date case does, and uses the same
                 ' sentinel.
                 Case TopicPropertyCompareType.DateTimeType
-                    Dim dtX As Date
+                    Dim dtX As Date = New Date(2200, 1, 1)
                     If tpx.DataContainer.DataContainerType = Mindjet.MindManager.Interop.MmDataContainerType.mmDataContainerTypeCustomProperties Then
                         For Each c As Mindjet.MindManager.Interop.CustomProperty In tpx.DataContainer.CustomProperties.CustomPropertyCollection
                             If c.CustomPropertyName = M_SortByProperty.s_Property Then
                                 dtX = c.DisplayValue
                                 GoTo Finshed_DateTimeX
                             Else
-                                dtX = Date.Parse("01 January 2200")
+                                dtX = New Date(2200, 1, 1)
                             End If
                         Next
 Finshed_DateTimeX:
                     Else
-                        dtX = Date.Parse("01 January 2200")
+                        dtX = New Date(2200, 1, 1)
                     End If
-                    Dim dtY As Date
+                    Dim dtY As Date = New Date(2200, 1, 1)
                     If tpy.DataContainer.DataContainerType = Mindjet.MindManager.Interop.MmDataContainerType.mmDataContainerTypeCustomProperties Then
                         For Each c As Mindjet.MindManager.Interop.CustomProperty In tpy.DataContainer.CustomProperties.CustomPropertyCollection
                             If c.CustomPropertyName = M_SortByProperty.s_Property Then
                                 dtY = c.DisplayValue
                                 GoTo Finshed_DateTimeY
                             Else
-                                dtY = Date.Parse("01 January 2200")
+                                dtY = New Date(2200, 1, 1)
                             End If
                         Next
 Finshed_DateTimeY:
                     Else
-                        dtY = Date.Parse("01 January 2200")
+                        dtY = New Date(2200, 1, 1)
                     End If
                     retVal = dtX.CompareTo(dtY)
 
                 ' Time values are also read as Date through the display text. Comparison is on the
                 ' whole resulting Date, not only on its time of day.
                 Case TopicPropertyCompareType.TimeType
-                    Dim dtX As Date
+                    Dim dtX As Date = New Date(2200, 1, 1)
                     If tpx.DataContainer.DataContainerType = Mindjet.MindManager.Interop.MmDataContainerType.mmDataContainerTypeCustomProperties Then
                         For Each c As Mindjet.MindManager.Interop.CustomProperty In tpx.DataContainer.CustomProperties.CustomPropertyCollection
                             If c.CustomPropertyName = M_SortByProperty.s_Property Then
                                 dtX = c.DisplayValue
                                 GoTo Finshed_TimeX
                             Else
-                                dtX = Date.Parse("01 January 2200")
+                                dtX = New Date(2200, 1, 1)
                             End If
                         Next
 Finshed_TimeX:
                     Else
-                        dtX = Date.Parse("01 January 2200")
+                        dtX = New Date(2200, 1, 1)
                     End If
-                    Dim dtY As Date
+                    Dim dtY As Date = New Date(2200, 1, 1)
                     If tpy.DataContainer.DataContainerType = Mindjet.MindManager.Interop.MmDataContainerType.mmDataContainerTypeCustomProperties Then
                         For Each c As Mindjet.MindManager.Interop.CustomProperty In tpy.DataContainer.CustomProperties.CustomPropertyCollection
                             If c.CustomPropertyName = M_SortByProperty.s_Property Then
                                 dtY = c.DisplayValue
                                 GoTo Finshed_TimeY
                             Else
-                                dtY = Date.Parse("01 January 2200")
+                                dtY = New Date(2200, 1, 1)
                             End If
                         Next
 Finshed_TimeY:
                     Else
-                        dtY = Date.Parse("01 January 2200")
+                        dtY = New Date(2200, 1, 1)
                     End If
                     retVal = dtX.CompareTo(dtY)
 
                 Case TopicPropertyCompareType.PercentageType
-                    Dim percX As Double
+                    Dim percX As Double = 101
                     If tpx.DataContainer.DataContainerType = Mindjet.MindManager.Interop.MmDataContainerType.mmDataContainerTypeCustomProperties Then
                         For Each c As Mindjet.MindManager.Interop.CustomProperty In tpx.DataContainer.CustomProperties.CustomPropertyCollection
                             If c.CustomPropertyName = M_SortByProperty.s_Property Then
@@ -280,7 +279,7 @@ Finshed_PercentageX:
                         percX = 101
                     End If
 
-                    Dim percY As Double
+                    Dim percY As Double = 101
                     If tpy.DataContainer.DataContainerType = Mindjet.MindManager.Interop.MmDataContainerType.mmDataContainerTypeCustomProperties Then
                         For Each c As Mindjet.MindManager.Interop.CustomProperty In tpy.DataContainer.CustomProperties.CustomPropertyCollection
                             If c.CustomPropertyName = M_SortByProperty.s_Property Then
@@ -298,7 +297,7 @@ Finshed_PercentageY:
                     retVal = percX.CompareTo(percY)
 
                 Case TopicPropertyCompareType.CurrencyType
-                    Dim currencyX As Double
+                    Dim currencyX As Double = 9999999999
                     If tpx.DataContainer.DataContainerType = Mindjet.MindManager.Interop.MmDataContainerType.mmDataContainerTypeCustomProperties Then
                         For Each c As Mindjet.MindManager.Interop.CustomProperty In tpx.DataContainer.CustomProperties.CustomPropertyCollection
                             If c.CustomPropertyName = M_SortByProperty.s_Property Then
@@ -317,7 +316,7 @@ Finshed_CurrencyX:
                         currencyX = 9999999999
                     End If
 
-                    Dim currencyY As Double
+                    Dim currencyY As Double = 9999999999
                     If tpy.DataContainer.DataContainerType = Mindjet.MindManager.Interop.MmDataContainerType.mmDataContainerTypeCustomProperties Then
                         For Each c As Mindjet.MindManager.Interop.CustomProperty In tpy.DataContainer.CustomProperties.CustomPropertyCollection
                             If c.CustomPropertyName = M_SortByProperty.s_Property Then
@@ -335,7 +334,7 @@ Finshed_CurrencyY:
                     retVal = currencyX.CompareTo(currencyY)
 
                 Case TopicPropertyCompareType.BooleanType
-                    Dim bX As String
+                    Dim bX As String = "zzzzz"
                     If tpx.DataContainer.DataContainerType = Mindjet.MindManager.Interop.MmDataContainerType.mmDataContainerTypeCustomProperties Then
                         For Each c As Mindjet.MindManager.Interop.CustomProperty In tpx.DataContainer.CustomProperties.CustomPropertyCollection
                             If c.CustomPropertyName = M_SortByProperty.s_Property Then
@@ -351,7 +350,7 @@ Finished_BooleanX:
                     Else
                         bX = "zzzzz"
                     End If
-                    Dim bY As String
+                    Dim bY As String = "zzzzz"
                     If tpy.DataContainer.DataContainerType = Mindjet.MindManager.Interop.MmDataContainerType.mmDataContainerTypeCustomProperties Then
                         For Each c As Mindjet.MindManager.Interop.CustomProperty In tpy.DataContainer.CustomProperties.CustomPropertyCollection
                             If c.CustomPropertyName = M_SortByProperty.s_Property Then
