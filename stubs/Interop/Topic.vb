@@ -343,7 +343,7 @@ Namespace Mindjet.MindManager.Interop
             Owner?.Changed()
             Return t
         End Function
-        ' Moves an existing topic (from wherever it is) under the owner.
+        ' Moves an existing topic (from wherever it is) under the owner, at the index counted from 0 (at the end when left out).
         Public Function Insert(t As Topic, Optional index As Integer = -1) As Topic
             t.Detach()
             t.Parent = Owner : t.IsCallout = AsCallout
@@ -351,7 +351,7 @@ Namespace Mindjet.MindManager.Interop
                 x.Doc = Owner.Doc
             Next
             Dim k = If(AsCallout, Owner.Callouts, Owner.Kids)
-            If index < 1 OrElse index > k.Count Then k.Add(t) Else k.Insert(index - 1, t)
+            If index < 0 OrElse index > k.Count Then k.Add(t) Else k.Insert(index, t)
             Owner.Changed()
             Return t
         End Function

@@ -121,7 +121,8 @@ EXPRESS:
 
 
             ' Runs even when no sort took place; every sub-topic is re-inserted at index 0 in
-            ' myCollection's order.
+            ' reverse of myCollection's order, so the topic list ends in myCollection's order.
+            myCollection.Reverse()
             For Each Topicx In myCollection
                 sortTopic.AllSubTopics.Insert(Topicx, 0)
             Next
