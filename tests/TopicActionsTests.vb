@@ -176,7 +176,7 @@ Public Class TopicActionsTests
 
     <Fact>
     Public Sub TopicCountOptionsAddACallOutAndPropertiesToASubTopic()
-        Dim doc = OpenMap("<map><topic text=""C""><topic text=""P""><callout text=""old""/><topic text=""A""><topic text=""A1""/><topic text=""A2""/></topic><topic text=""B""/></topic></topic></map>")
+        Dim doc = OpenMap("<map><topic text=""C""><topic text=""P""><callout text=""old""/><callout text=""Kids (1) | All(1)""/><topic text=""A""><topic text=""A1""/><topic text=""A2""/></topic><topic text=""B""/></topic></topic></map>")
         Dim p = Tp(doc, "P")
         p.SelectOnly()
         Settings.SettTopicCountDefaultOn = False
@@ -185,7 +185,7 @@ Public Class TopicActionsTests
         End Sub)
         Click("cmd_TopicCount")
         Assert.Empty(Messages)
-        Assert.Equal("Kids (2) | All(2)", p.CalloutTopics.Cast(Of Topic).Single().Text)
+        Assert.Equal({"old", "Kids (2) | All(2)"}, p.CalloutTopics.Cast(Of Topic).Select(Function(c) c.Text))
         Dim props = p.DataContainer.CustomProperties.CustomPropertyCollection.Cast(Of CustomProperty)
         Assert.Equal("Kids=2,All=2", String.Join(",", props.Select(Function(c) c.CustomPropertyName & "=" & c.Value)))
     End Sub

@@ -71,12 +71,14 @@ Module m_TopicCount
             End If
 
             If My.Settings.SettTopicCountDisplayCallOut = True Then
-                ' Deletes every callout on the topic, not only earlier counts. Index 1 is taken
-                ' each pass because the collection shrinks.
+                ' Deletes only earlier count callouts, matched by the current label. Indexes are
+                ' walked downward because the collection shrinks.
                 If topic.CalloutTopics.Count > 0 Then
-                    Do While topic.CalloutTopics.Count > 0
-                        topic.CalloutTopics()(1).Delete()
-                    Loop
+                    For i As Integer = topic.CalloutTopics.Count To 1 Step -1
+                        If topic.CalloutTopics()(i).Text.StartsWith(My.Settings.SettTopicCountSubTopicLabel & " (") Then
+                            topic.CalloutTopics()(i).Delete()
+                        End If
+                    Next
                 End If
                 topic.AllCalloutTopics.Add("").Text = My.Settings.SettTopicCountSubTopicLabel & " (" & I_ChildTopicCount & ") | " & My.Settings.SettTopicCountDescendantTopicLabel & "(" & I_DescendantTopicCount & ")"
             End If
