@@ -51,7 +51,13 @@ Module M_TopicTrackeLEControlStrips
         Dim sourceFullname As String = OMapMm.ActiveDocument.Selection.PrimaryTopic.Custom(uri_TopicTrackerLE).GetAttributeValue("TTLESourceMapPath")
         ' The source map is opened and focus goes to the first topic whose GUID matches. If none
         ' matches, the map stays open with nothing focused.
-        Dim sourceDoc As Document = OMapMm.Documents.Open(sourceFullname)
+        Dim sourceDoc As Document = Nothing
+        Try
+            sourceDoc = OMapMm.Documents.Open(sourceFullname)
+        Catch ex As Exception
+            MsgBox("The Source Map could not be opened!", MsgBoxStyle.Information, "Topic TrackerLE: Source Map is unreachable!")
+            Exit Sub
+        End Try
         For Each top As Topic In sourceDoc.Range(MmRange.mmRangeAllTopics)
             If top.Guid = sourceTopicGuid Then
                 top.Focus()
