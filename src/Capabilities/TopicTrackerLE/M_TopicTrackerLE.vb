@@ -23,7 +23,7 @@ Module M_TopicTrackerLE
     Public Sub Sub_TrackTopic(ByRef IncludeSubTopics As Boolean, ByRef Location As String)
         Dim IncludeSubTopicsBoolean As Boolean = IncludeSubTopics
         Dim dateNow As DateTime = Date.Now
-        MakeValidFilename(Location)
+        Location = MakeValidFilename(Location)
         If Location.Length < 1 Then Location = "Topic TrackerLE"
         Dim sourceDoc As Document = OMapMm.ActiveDocument
         Dim sourceFullName As String = sourceDoc.FullName
@@ -97,6 +97,8 @@ Module M_TopicTrackerLE
         filename = Replace(filename, "|", "-")
         filename = Replace(filename, "<", "-")
         filename = Replace(filename, ">", "-")
+        filename = Replace(filename, "?", "")
+        filename = Replace(filename, """", "")
         MakeValidFilename = filename
     End Function
 
@@ -110,86 +112,89 @@ Module M_TopicTrackerLE
         Dim success As Boolean = True
         ' Paired with EventInit at the end. Every exit path has to pass through both.
         E_TopicTrackerLEMapPartAdded.EventDeInit()
-        Dim UpdateSuccessful As Boolean = False
-        Dim sourceTopicGuid As String = topic_Selected.Custom(uri_TopicTrackerLE).GetAttributeValue("TTLESourceTopicGUID")
-        Dim sourceFullname As String = topic_Selected.Custom(uri_TopicTrackerLE).GetAttributeValue("TTLESourceMapPath")
-        ' Converts the "True"/"False" text written by Boolean.ToString.
-        Dim includesubtopics As Boolean = topic_Selected.Custom(uri_TopicTrackerLE).GetAttributeValue("TTLETrackSourceSubTopics")
-        Dim mapPartPath As String = topic_Selected.Custom(uri_TopicTrackerLE).GetAttributeValue("TTLEMapPartPath")
-        Dim dateNow As Date = Date.Now
-        Dim sourceDoc As Document
-        Dim sourceWasAlreadyOpen As Boolean = False
-        Dim collapsed As Boolean = False
+        Try
+            Dim UpdateSuccessful As Boolean = False
+            Dim sourceTopicGuid As String = topic_Selected.Custom(uri_TopicTrackerLE).GetAttributeValue("TTLESourceTopicGUID")
+            Dim sourceFullname As String = topic_Selected.Custom(uri_TopicTrackerLE).GetAttributeValue("TTLESourceMapPath")
+            ' Converts the "True"/"False" text written by Boolean.ToString.
+            Dim includesubtopics As Boolean = topic_Selected.Custom(uri_TopicTrackerLE).GetAttributeValue("TTLETrackSourceSubTopics")
+            Dim mapPartPath As String = topic_Selected.Custom(uri_TopicTrackerLE).GetAttributeValue("TTLEMapPartPath")
+            Dim dateNow As Date = Date.Now
+            Dim sourceDoc As Document
+            Dim sourceWasAlreadyOpen As Boolean = False
+            Dim collapsed As Boolean = False
 
-        ' Remembered before the Xml replacement and reapplied after it.
-        If topic_Selected.Collapsed Then collapsed = True Else collapsed = False
-        ' A missing source file marks the topic as disconnected. The Else below the update check
-        ' applies the same marking again, and the Contains checks make that repeat harmless.
-        If IO.File.Exists(sourceFullname) = True Then
-            For Each doc As Document In OMapMm.AllDocuments
-                If doc.FullName = sourceFullname Then
-                    sourceWasAlreadyOpen = False
-                    Exit For
-                Else
-                    sourceWasAlreadyOpen = True
-                End If
-            Next
-            sourceDoc = OMapMm.Documents.Open(sourceFullname)
-            For Each top As Topic In sourceDoc.Range(MmRange.mmRangeAllTopics)
-                If top.Guid = sourceTopicGuid Then
-                    topic_Selected.Xml = top.Xml
-                    ' A central topic copied as a subtopic gets automatic growth direction.
-                    If top.IsCentralTopic Then
-                        topic_Selected.SubTopicsLayout.TopicGrowthDirection = MmTopicGrowthDirection.mmTopicGrowthDirectionAutomatic
+            ' Remembered before the Xml replacement and reapplied after it.
+            If topic_Selected.Collapsed Then collapsed = True Else collapsed = False
+            ' A missing source file marks the topic as disconnected. The Else below the update check
+            ' applies the same marking again, and the Contains checks make that repeat harmless.
+            If IO.File.Exists(sourceFullname) = True Then
+                For Each doc As Document In OMapMm.AllDocuments
+                    If doc.FullName = sourceFullname Then
+                        sourceWasAlreadyOpen = False
+                        Exit For
+                    Else
+                        sourceWasAlreadyOpen = True
                     End If
-                    UpdateSuccessful = True
-                    Exit For
+                Next
+                sourceDoc = OMapMm.Documents.Open(sourceFullname)
+                For Each top As Topic In sourceDoc.Range(MmRange.mmRangeAllTopics)
+                    If top.Guid = sourceTopicGuid Then
+                        topic_Selected.Xml = top.Xml
+                        ' A central topic copied as a subtopic gets automatic growth direction.
+                        If top.IsCentralTopic Then
+                            topic_Selected.SubTopicsLayout.TopicGrowthDirection = MmTopicGrowthDirection.mmTopicGrowthDirectionAutomatic
+                        End If
+                        UpdateSuccessful = True
+                        Exit For
+                    End If
+                Next
+                If sourceWasAlreadyOpen Then
+                    sourceDoc.Close()
                 End If
-            Next
-            If sourceWasAlreadyOpen Then
-                sourceDoc.Close()
+            Else
+                If topic_Selected.ContainsControlStripType("cs_RefreshTrackedTopic") Then topic_Selected.RemoveControlStripType("cs_RefreshTrackedTopic")
+                If Not topic_Selected.ContainsControlStripType("cs_RefreshTrackedTopicDisconnected") Then topic_Selected.AddControlStripType("cs_RefreshTrackedTopicDisconnected")
             End If
-        Else
-            If topic_Selected.ContainsControlStripType("cs_RefreshTrackedTopic") Then topic_Selected.RemoveControlStripType("cs_RefreshTrackedTopic")
-            If Not topic_Selected.ContainsControlStripType("cs_RefreshTrackedTopicDisconnected") Then topic_Selected.AddControlStripType("cs_RefreshTrackedTopicDisconnected")
-        End If
-        If UpdateSuccessful Then
-            If UpdateSuccessful = success Then
-                If collapsed Then
-                    topic_Selected.Collapsed = True
-                Else
-                    topic_Selected.Collapsed = False
-                End If
-                If Not includesubtopics Then
-                    Try
-                        While topic_Selected.SubTopics.Count > 0
-                            topic_Selected.SubTopics.Item(1).Delete()
-                        End While
-                    Catch ex As Exception
-                        MsgBox(ex.Message)
-                    End Try
-                    topic_Selected.IsTaskRollupTopic = False
-                End If
+            If UpdateSuccessful Then
+                If UpdateSuccessful = success Then
+                    If collapsed Then
+                        topic_Selected.Collapsed = True
+                    Else
+                        topic_Selected.Collapsed = False
+                    End If
+                    If Not includesubtopics Then
+                        Try
+                            While topic_Selected.SubTopics.Count > 0
+                                topic_Selected.SubTopics.Item(1).Delete()
+                            End While
+                        Catch ex As Exception
+                            MsgBox(ex.Message)
+                        End Try
+                        topic_Selected.IsTaskRollupTopic = False
+                    End If
 
-                ' Written back from the values read at the start, so the topic keeps its tracking
-                ' data after taking the source topic's Xml.
-                Dim ca As CustomAttributes = topic_Selected.Custom(uri_TopicTrackerLE)
-                ca.SetAttributeValue("TTLESourceTopicGUID", sourceTopicGuid)
-                ca.SetAttributeValue("TTLESourceMapPath", sourceFullname)
-                ca.SetAttributeValue("TTLEMapPartPath", mapPartPath)
-                ca.SetAttributeValue("TTLETrackSourceSubTopics", includesubtopics.ToString)
-                ca.SetAttributeValue("TTLELastUpdateDate", dateNow)
-                If Not topic_Selected.ContainsControlStripType("cs_RefreshTrackedTopic") Then topic_Selected.AddControlStripType("cs_RefreshTrackedTopic")
-                If topic_Selected.ContainsControlStripType("cs_RefreshTrackedTopicDisconnected") Then topic_Selected.RemoveControlStripType("cs_RefreshTrackedTopicDisconnected")
-                My.Computer.Audio.PlaySystemSound(Media.SystemSounds.Asterisk)
+                    ' Written back from the values read at the start, so the topic keeps its tracking
+                    ' data after taking the source topic's Xml.
+                    Dim ca As CustomAttributes = topic_Selected.Custom(uri_TopicTrackerLE)
+                    ca.SetAttributeValue("TTLESourceTopicGUID", sourceTopicGuid)
+                    ca.SetAttributeValue("TTLESourceMapPath", sourceFullname)
+                    ca.SetAttributeValue("TTLEMapPartPath", mapPartPath)
+                    ca.SetAttributeValue("TTLETrackSourceSubTopics", includesubtopics.ToString)
+                    ca.SetAttributeValue("TTLELastUpdateDate", dateNow)
+                    If Not topic_Selected.ContainsControlStripType("cs_RefreshTrackedTopic") Then topic_Selected.AddControlStripType("cs_RefreshTrackedTopic")
+                    If topic_Selected.ContainsControlStripType("cs_RefreshTrackedTopicDisconnected") Then topic_Selected.RemoveControlStripType("cs_RefreshTrackedTopicDisconnected")
+                    My.Computer.Audio.PlaySystemSound(Media.SystemSounds.Asterisk)
+                End If
+            Else
+                ' Reached when the file is missing or when no topic in the source has the stored GUID.
+                If topic_Selected.ContainsControlStripType("cs_RefreshTrackedTopic") Then topic_Selected.RemoveControlStripType("cs_RefreshTrackedTopic")
+                If Not topic_Selected.ContainsControlStripType("cs_RefreshTrackedTopicDisconnected") Then topic_Selected.AddControlStripType("cs_RefreshTrackedTopicDisconnected")
+                My.Computer.Audio.PlaySystemSound(Media.SystemSounds.Exclamation)
             End If
-        Else
-            ' Reached when the file is missing or when no topic in the source has the stored GUID.
-            If topic_Selected.ContainsControlStripType("cs_RefreshTrackedTopic") Then topic_Selected.RemoveControlStripType("cs_RefreshTrackedTopic")
-            If Not topic_Selected.ContainsControlStripType("cs_RefreshTrackedTopicDisconnected") Then topic_Selected.AddControlStripType("cs_RefreshTrackedTopicDisconnected")
-            My.Computer.Audio.PlaySystemSound(Media.SystemSounds.Exclamation)
-        End If
-        E_TopicTrackerLEMapPartAdded.EventInit()
+        Finally
+            E_TopicTrackerLEMapPartAdded.EventInit()
+        End Try
     End Sub
 
 End Module
