@@ -7,9 +7,10 @@ Partial Public Class Connect
     Public Shared Sub cMapTaskEffortDays_Click() Handles cmd_MapTaskEffortDays.Click
         ' ActiveDocument is read directly here, with no check for an open document or a non-empty
         ' selection.
-        For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
+        For Each oSel As Object In OMapMm.ActiveDocument.Selection
+            Dim oItem As Mindjet.MindManager.Interop.Topic = TryCast(oSel, Mindjet.MindManager.Interop.Topic)
             ' This parses as (Type = Topic) = True, so it is a plain type test.
-            If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
+            If oItem IsNot Nothing AndAlso oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 ' Topics whose task has no effort are skipped without any message.
                 If oItem.Task.HasEffort = True Then
                     If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -170,8 +171,8 @@ Partial Public Class Connect
         If OMapMm.Application.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
 
-                If (From oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection _
-             Where oItem.Type <> MmDocumentObjectType.mmDocumentObjectTypeTopic).Any = True Then
+                If (From oItem As Object In OMapMm.ActiveDocument.Selection _
+             Where Not TypeOf oItem Is Mindjet.MindManager.Interop.Topic).Any = True Then
                     ' False here means a non-topic was found, the opposite sense from the effort
                     ' checks.
                     flgQuickCheck = False
@@ -196,10 +197,9 @@ Partial Public Class Connect
                     Dim HasItem As Boolean = False
                     For Each fItem As Mindjet.MindManager.Interop.CustomProperty In oItem.DataContainer.CustomProperties.CustomPropertyCollection
 
-                        ' Any name containing "#ST" matches, which covers "#STc" and also "#STd".
-                        ' A topic that already holds the descendants property is therefore treated
-                        ' as having this one, and nothing is added.
-                        If fItem.CustomPropertyName.Contains("#STc") = True Or fItem.CustomPropertyName.Contains("#ST") = True Then
+                        ' Only a name containing "#STc" matches, so a topic that already holds the
+                        ' descendants property ("#STd") still gets this one added.
+                        If fItem.CustomPropertyName.Contains("#STc") = True Then
                             HasItem = True
                         End If
                     Next
@@ -248,8 +248,7 @@ Partial Public Class Connect
 
                         ' "#STd" does not match a "#STc" property. If the children command ran
                         ' first, this one still adds its property, so the topic holds both counts.
-                        ' In the reverse order the topic ends up with only the descendants
-                        ' property.
+                        ' The reverse order also leaves the topic holding both counts.
                         If fItem.CustomPropertyName.Contains("#STd") = True Then
                             HasItem = True
                         End If
