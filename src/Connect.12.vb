@@ -299,7 +299,7 @@ Partial Public Class Connect
                         hasSubTopicShape = True
                         beforeNode = n
                     End If
-                    If n.Name = "ap:LabelFloatingTopicSHape" Then
+                    If n.Name = "ap:LabelFloatingTopicShape" Then
                         hasLabelFloatingTopicShape = True
                         beforeNode = n
                     End If
