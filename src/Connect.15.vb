@@ -220,18 +220,22 @@ Partial Public Class Connect
     Public Shared Sub OpenBpLink(ByRef url As String)
         Try
             If OMapMm.CustomMdiWindows.Count > 0 Then
+                Dim bFound As Boolean = False
                 For Each window As CustomMdiWindow In OMapMm.CustomMdiWindows
                     ' The window is found by its title, so this text must stay equal to the title
                     ' passed to Add below.
                     If window.Title.ToString() = "MAP Favourites" Then
                         window.Activate()
-                    Else
-                        ' The browser form's window handle is passed as an Int32, so
-                        ' brw_MapBrowser must already be created before any link is opened.
-                        cmw_MapWindow = OMapMm.CustomMdiWindows.Add("BPBrowserWindow", brw_MapBrowser.Handle.ToInt32, "", "MAP Favourites")
-                        cmw_MapWindow.Activate()
+                        bFound = True
+                        Exit For
                     End If
                 Next
+                If Not bFound Then
+                    ' The browser form's window handle is passed as an Int32, so
+                    ' brw_MapBrowser must already be created before any link is opened.
+                    cmw_MapWindow = OMapMm.CustomMdiWindows.Add("BPBrowserWindow", brw_MapBrowser.Handle.ToInt32, "", "MAP Favourites")
+                    cmw_MapWindow.Activate()
+                End If
             Else
                 cmw_MapWindow = OMapMm.CustomMdiWindows.Add("BPBrowserWindow", brw_MapBrowser.Handle.ToInt32, "", "MAP Favourites")
                 cmw_MapWindow.Activate()
@@ -305,23 +309,23 @@ Partial Public Class Connect
                     ' Each found topic is shaded from its parent's fill, not its own. Only
                     ' bTSColR1 is changed; the other three components are copied from the parent
                     ' as read.
-                    topic.ParentTopic.FillColor.GetARGB(bTSColR1, bTSColG1, bTSColB1, bTSColA1)
-                    ' Darkening scales the first component down by the shade percentage of the
+                    topic.ParentTopic.FillColor.GetARGB(bTSColA1, bTSColR1, bTSColG1, bTSColB1)
+                    ' Darkening scales the red component down by the shade percentage of the
                     ' parent's value. For example, 200 at a shade of 20 gives 200 - (200 / 100) *
                     ' 20 = 160. The Double result is converted back to Byte on assignment.
                     bTSColR1 = bTSColR1 - ((bTSColR1 / 100) * dbl_topicShadeValue)
-                    topic.FillColor.SetARGB(bTSColR1, bTSColG1, bTSColB1, bTSColA1)
+                    topic.FillColor.SetARGB(bTSColA1, bTSColR1, bTSColG1, bTSColB1)
                 Else
-                    topic.ParentTopic.FillColor.GetARGB(bTSColR1, bTSColG1, bTSColB1, bTSColA1)
-                    ' Lightening scales up only while the parent's first component is more than 50
+                    topic.ParentTopic.FillColor.GetARGB(bTSColA1, bTSColR1, bTSColG1, bTSColB1)
+                    ' Lightening scales up only while the parent's red component is more than 50
                     ' below 255. For example, 100 at 20 gives 120, while 220 fails the test and is
                     ' set to a flat 50 instead.
                     If 255 - bTSColR1 > 50 Then
-                        bTSColR1 = bTSColR1 + ((bTSColR1 / 100) * dbl_topicShadeValue)
-                        topic.FillColor.SetARGB(bTSColR1, bTSColG1, bTSColB1, bTSColA1)
+                        bTSColR1 = Math.Min(255, bTSColR1 + ((bTSColR1 / 100) * dbl_topicShadeValue))
+                        topic.FillColor.SetARGB(bTSColA1, bTSColR1, bTSColG1, bTSColB1)
                     Else
                         bTSColR1 = 50
-                        topic.FillColor.SetARGB(bTSColR1, bTSColG1, bTSColB1, bTSColA1)
+                        topic.FillColor.SetARGB(bTSColA1, bTSColR1, bTSColG1, bTSColB1)
                     End If
                 End If
             End If

@@ -106,15 +106,16 @@ Public Class MapActionsTests
     <Theory>
     <InlineData("C", "20", True, "C A A1 A2 B", "255 204 163 130 204")>
     <InlineData("A", "", False, "C A A1 A2 B", "255 255 50 60 255")>
-    Public Sub ShaderShadesBelowTheSelectionFromEachParent(selected As String, pct As String, darker As Boolean, names As String, alphas As String)
+    Public Sub ShaderShadesBelowTheSelectionFromEachParent(selected As String, pct As String, darker As Boolean, names As String, reds As String)
         OpenMap("<map><topic text=""C""><topic text=""A""><topic text=""A1""><topic text=""A2""/></topic></topic><topic text=""B""/></topic></map>")
+        For Each n In names.Split(" "c) : T(n).FillColor.SetARGB(255, 255, 255, 255) : Next
         T(selected).SelectOnly()
         Answer(Of frmTopicShader)(Sub(f)
             f.TextBox1.Text = pct : f.RadioButton1.Checked = darker : f.RadioButton2.Checked = Not darker
             f.btnOK.PerformClick()
         End Sub)
         Click("MapMapShader")
-        Assert.Equal(alphas, String.Join(" ", names.Split(" "c).Select(Function(n) Drawing.Color.FromArgb(T(n).FillColor.Value).A)))
+        Assert.Equal(reds, String.Join(" ", names.Split(" "c).Select(Function(n) Drawing.Color.FromArgb(T(n).FillColor.Value).R)))
     End Sub
 
     Private Shared Function SnapAttrs(interval As String, keep As Integer) As String
