@@ -218,6 +218,7 @@ Partial Public Class Connect
                ' The edited properties are written and the map is saved before it is added to the
                ' database.
                mapProperties.Close()
+               mapProperties.Dispose()
                ActiveDocument.Save()
                Dim CurrentActiveDocument As Document = OMapMm.ActiveDocument
                AddDocumentToMapManagerDatabase(CurrentActiveDocument)
@@ -276,7 +277,7 @@ Partial Public Class Connect
          cmd_TaskDateShift.VisibleInRibbon = True
 
          If OMapMm.Documents.Count > 0 Then
-            If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+            If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
 
                ' Date Shift Document/Map Topic Has Start Date 
                If OMapMm.ActiveDocument.Selection.PrimaryTopic.Task.HasStartDate = True Then
@@ -390,12 +391,12 @@ Partial Public Class Connect
       If My.Settings.SettCopyPropertiesEnabled = True Then
          cmd_MapPropertyPainterDefault.VisibleInRibbon = True
 
-         If OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing Then
+         If OMapMm.ActiveDocument Is Nothing OrElse OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing Then
             pEnabled = False
          Else
 
-            If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic And OMapMm.ActiveDocument.Selection.PrimaryTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties _
-             Or OMapMm.ActiveDocument.Selection.PrimaryTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeTable Then
+            If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic AndAlso (OMapMm.ActiveDocument.Selection.PrimaryTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties _
+             OrElse OMapMm.ActiveDocument.Selection.PrimaryTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeTable) Then
                pEnabled = True
             Else
                If bool_DefaultPainterLoaded = False And bool_TablePainterLoaded = False And bool_FormulaPainterLoaded = False _
@@ -696,7 +697,7 @@ Partial Public Class Connect
          pEnabled = False
       Else
 
-         If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic And OMapMm.ActiveDocument.Selection.PrimaryTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
+         If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
 
             ' The query is deferred; it runs over the topic's properties only when Any is called.
             Dim OMasterProperties =
