@@ -299,11 +299,11 @@ Partial Public Class Connect
             Dim activeMindmap As Document = OMapMm.ActiveDocument
 
 
-            ' Each selected item is cast to Topic, so a selected item that is not a topic fails
-            ' the cast, ends the loop and is reported by the message box below; topics already
-            ' resized stay resized.
-            For Each activeTopic As Topic In activeMindmap.Selection
-                If activeTopic.HasImage Then
+            ' Selected items that are not topics are skipped; any other failure ends the loop
+            ' and is reported by the message box below; topics already resized stay resized.
+            For Each selItem As Object In activeMindmap.Selection
+                Dim activeTopic As Topic = TryCast(selItem, Topic)
+                If activeTopic IsNot Nothing AndAlso activeTopic.HasImage Then
                     Dim resizeoption As Integer
 
                     ' Height lock takes precedence: when both locks are set, only the height is
