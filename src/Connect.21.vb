@@ -613,6 +613,11 @@ Partial Public Class Connect
 
                     'add the folder path and the new file name to a variable
                     Dim tspath As String = sHomeDirectory & "\" & tpName & ".mmap"
+                    Dim nameIdx As Integer = 1
+                    Do While File.Exists(tspath)
+                        nameIdx += 1
+                        tspath = sHomeDirectory & "\" & tpName & " (" & nameIdx & ").mmap"
+                    Loop
                     'save the new file with the new filename
                     omapmmNewDoc.SaveAs(tspath)
                     Dim omapmmNewTpc As Mindjet.MindManager.Interop.Topic
@@ -667,6 +672,11 @@ Partial Public Class Connect
                     MsgBox(ex.Message)
                     ' Processing stops at the first failing topic: topics already handled have
                     ' lost their marker, and the remaining ones keep theirs.
+                    bool_ReciprocalLink = True
+                    bool_CentralTopic = True
+                    bool_RemoveSourceTopics = True
+                    frmp.Close()
+                    frmp.Dispose()
                     Exit Sub
                 End Try
             End If
