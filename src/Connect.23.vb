@@ -43,8 +43,9 @@ Partial Public Class Connect
             Try
                 ' CreateSubKey creates every missing key along the path. A failure is shown in a
                 ' message box, and start-up carries on without the key.
-                Microsoft.Win32.Registry.CurrentUser.
+                Using key_Created As RegistryKey = Microsoft.Win32.Registry.CurrentUser.
                     CreateSubKey("Software\Olympic Limited" & "\MAPforMindManager\Settings" & "\TaskPaneDisplay")
+                End Using
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
@@ -54,8 +55,9 @@ Partial Public Class Connect
                                 "Software\Olympic Limited\MAPforMindManager\Settings\ExcelFileList", True)
         If key_ExcelFileList_Reg Is Nothing Then
             Try
-                Microsoft.Win32.Registry.CurrentUser.
+                Using key_Created As RegistryKey = Microsoft.Win32.Registry.CurrentUser.
                     CreateSubKey("Software\Olympic Limited" & "\MAPforMindManager\Settings" & "\ExcelFileList")
+                End Using
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
@@ -1523,6 +1525,7 @@ Partial Public Class Connect
                 ctrl_MapExcelProperty.Controls.AddButton(cmd_MapEditExcelProperty)
                 ctrl_MapExcelProperty.Controls.AddLabel("Update Excel Properties (Map)")
                 ctrl_MapExcelProperty.Controls.AddButton(cmd_MapSyncExcelProperties)
+                ctrl_MapExcelProperty.Controls.AddButton(cmd_MapSyncMapProperties)
                 ctrl_MapExcelProperty.Controls.AddLabel("Update Excel Properties (Topic)")
                 ctrl_MapExcelProperty.Controls.AddButton(cmd_MapSyncExcelTopic)
                 ctrl_MapExcelProperty.Controls.AddButton(cmd_MapSyncTopicExcel)
