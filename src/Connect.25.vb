@@ -144,11 +144,11 @@ Partial Public Class Connect
             Return FormScreenPosition
         ElseIf My.Settings.settDisplayFormsCenterScreen Then
             ' "/" yields a Double, and assigning it to Integer rounds half to even, so a width
-            ' of 401 gives 200. Example: Right 1920, Bottom 1080 and a 400 by 300 form give
-            ' (760, 390).
-            Dim iMaxRight As Integer = _rect.Right / 2
+            ' of 401 gives 200. Example: a window from (0, 0) to (1920, 1080) and a 400 by 300
+            ' form give (760, 390).
+            Dim iMaxRight As Integer = (_rect.Left + _rect.Right) / 2
             Dim iWidth As Integer = t_frmToDisplay.Width / 2
-            Dim iMaxBottom As Integer = _rect.Bottom / 2
+            Dim iMaxBottom As Integer = (_rect.Top + _rect.Bottom) / 2
             Dim iHeight As Integer = t_frmToDisplay.Height / 2
             FormScreenPosition = New Drawing.Point(iMaxRight - iWidth, iMaxBottom - iHeight)
             Return FormScreenPosition

@@ -124,7 +124,7 @@ Public Class StartTests
             Host.hWnd = win.Handle.ToInt32()
             Try
                 Settings.settUseSmartForms = False : Settings.settDisplayFormsCenterScreen = True
-                Assert.Equal(New Point(260 - CInt(w / 2), 205 - CInt(h / 2)), Connect.NewFormScreenPosition(dlg))
+                Assert.Equal(New Point(270 - CInt(w / 2), 210 - CInt(h / 2)), Connect.NewFormScreenPosition(dlg))
                 Settings.settDisplayFormsCenterScreen = False
                 Assert.Equal(New Point(520 - (w + 10), 20), Connect.NewFormScreenPosition(dlg))
                 Host.Options.LeftHandedUserInterface = True
