@@ -105,7 +105,7 @@ Partial Public Class Connect
             ' Originals are removed only after the copy loop has finished, so no copy reads from a
             ' link that is already gone.
             If bool_Remove Then
-                For Each link As Hyperlink In top.Hyperlinks
+                For i As Integer = 1 To top.Hyperlinks.Count
                     top.Hyperlinks.Remove(1)
                 Next
             End If
@@ -129,7 +129,7 @@ Partial Public Class Connect
             ' Removal happens after every attachment has been saved and re-added, never between
             ' the two steps.
             If bool_Remove Then
-                For Each att As Attachment In top.Attachments
+                For i As Integer = 1 To top.Attachments.Count
                     top.Attachments.Remove(1)
                 Next
             End If
