@@ -23,6 +23,7 @@ Partial Public Class Connect
             ParentTopic = OMapMm.ActiveDocument.Selection.PrimaryTopic
             For Each subTopic As Mindjet.MindManager.Interop.Topic In ParentTopic.SubTopics(False)
                 If subTopic.Hyperlinks.Count > 0 Then
+                    Dim copyFailed As Boolean = False
                     For Each sourceLink As Mindjet.MindManager.Interop.Hyperlink In subTopic.Hyperlinks
                         ' A failure is reported and the loop moves on to the next link; the new
                         ' link was already created at that point, so it can stay on the parent
@@ -78,15 +79,16 @@ Partial Public Class Connect
                             End If
 
                         Catch ex As Exception
+                            copyFailed = True
                             MsgBox(ex.ToString)
                         End Try
                     Next
 
                     ' Source links are removed only after every link on this sub-topic has been
-                    ' copied, and this runs even if some copies raised an error above.
-                    If bool_Remove = True Then
+                    ' copied, and they are kept if any copy raised an error above.
+                    If bool_Remove = True AndAlso Not copyFailed Then
                         'Remove all source Hyperlinks (if required)
-                        For Each sourceLink As Mindjet.MindManager.Interop.Hyperlink In subTopic.Hyperlinks
+                        For i As Integer = 1 To subTopic.Hyperlinks.Count
                             ' Each pass removes whichever link is currently first rather than the
                             ' enumerated one, so the index stays valid while the collection
                             ' shrinks from the front.
@@ -119,7 +121,7 @@ Partial Public Class Connect
 
                 If bool_Remove = True Then
                     'Remove all source Attachments as required
-                    For Each subTopicAttachment As Mindjet.MindManager.Interop.Attachment In subTopic.Attachments
+                    For i As Integer = 1 To subTopic.Attachments.Count
                         'Remove all Attachments
                         subTopic.Attachments.Remove(1)
                     Next
@@ -539,7 +541,7 @@ Partial Public Class Connect
 
     Public Shared Sub cTopicCount_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_TopicCount.UpdateState
         If OMapMm.Documents(False).Count > 0 Then
-            If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 0 Then
+            If OMapMm.ActiveDocument.Selection.PrimaryTopic IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 0 Then
                 pEnabled = True
             Else
                 pEnabled = False
