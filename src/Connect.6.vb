@@ -48,7 +48,7 @@ Partial Public Class Connect
             cmd_CharacterMap.VisibleInRibbon = True
             ' With no map open, the command stays visible but is disabled.
             If OMapMm.Documents.Count > 0 Then
-                If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+                If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                     pChecked = False
                     pEnabled = True
                 Else
@@ -250,9 +250,9 @@ Partial Public Class Connect
             Dim strTempResources_Combined As String = ""
             If arr_Resources.Count > 0 Then
                 For Each strResource As String In arr_Resources
-                    ' Duplicates are found by substring, not by exact name. "Bob Lee" followed by
-                    ' "Bob" skips "Bob", while "Bob" followed by "Bob Lee" keeps both.
-                    If Not strTempResources_Combined.Contains(strResource) Then
+                    ' Duplicates are found by whole entry, so "Bob Lee" and "Bob" are both kept in
+                    ' either order.
+                    If Not (", " & strTempResources_Combined).Contains(", " & strResource & ", ") Then
                         ' Every entry ends with ", ", so "Ann" and "Bob" give "Ann, Bob, "
                         ' including the trailing separator.
                         strTempResources_Combined += String.Format("{0}, ", strResource.ToString)
@@ -494,9 +494,9 @@ Partial Public Class Connect
             Dim strTempResources_Combined As String = ""
             If arr_Resources.Count > 0 Then
                 For Each strResource As String In arr_Resources
-                    ' Same substring check as the plain merge: a resource already contained in the
+                    ' Same whole-entry check as the plain merge: a resource already in the
                     ' combined string is skipped.
-                    If Not strTempResources_Combined.Contains(strResource) Then
+                    If Not (", " & strTempResources_Combined).Contains(", " & strResource & ", ") Then
                         strTempResources_Combined += String.Format("{0}, ", strResource.ToString)
                     End If
                 Next
