@@ -15,7 +15,7 @@ Partial Public Class Connect
         ' so this relies on a document being open when the command runs.
         Dim oTopic As Topic
         Dim oTopicTaskDueDate As Boolean
-        For Each oTopic In OMapMm.ActiveDocument.Selection
+        For Each oTopic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If oTopic.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 If (oTopic.Task.HasDueDate) Then
                     If oTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -67,9 +67,9 @@ Partial Public Class Connect
         If OMapMm.IsDocumentActive() Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
                 Dim bIsTopicisActiveCollection As IEnumerable(Of Topic)
-                ' Cast is lazy and Any stops at the first topic that passes the test, so topics
+                ' OfType is lazy and Any stops at the first topic that passes the test, so topics
                 ' after the first match are not read.
-                bIsTopicisActiveCollection = OMapMm.ActiveDocument.Selection.Cast(Of Topic)()
+                bIsTopicisActiveCollection = OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
                 ' Every duration command tests the duration in minutes, so any non-zero duration
                 ' enables all five unit commands, whatever unit the task was entered in. Example:
                 ' a 2-day task gives a positive minute count and enables minutes, hours, days,
