@@ -95,14 +95,14 @@ Module MEventDocumentModifiedAfter
                                             End If
                                             If Connect.SelectedTopicStartDate <> mDocumentObject.Task.StartDate Then
                                                 Dim changeTo As String = ""
-                                                ' This string marks "no date set": an unset old
+                                                ' This date marks "no date set": an unset old
                                                 ' value logs an addition and an unset new value logs
                                                 ' a removal. Only when both are set are they
                                                 ' compared.
-                                                If Connect.SelectedTopicStartDate.ToString = "30/12/1899 00:00:00" Then
+                                                If Connect.SelectedTopicStartDate = #12/30/1899# Then
                                                     changeTo = mDocumentObject.Task.StartDate.ToLocalTime.ToString
                                                     mDocumentObject.ReviewComments.Add("+ Task Start Date was added: " & changeTo, Connect.OMapMm.Options.UserName, DateTime.Now)
-                                                ElseIf mDocumentObject.Task.StartDate.ToString = "30/12/1899 00:00:00" Then
+                                                ElseIf mDocumentObject.Task.StartDate = #12/30/1899# Then
                                                     changeTo = ""
                                                     mDocumentObject.ReviewComments.Add("- Task Start Date was removed" & changeTo, Connect.OMapMm.Options.UserName, DateTime.Now)
                                                 ElseIf Connect.SelectedTopicStartDate < mDocumentObject.Task.StartDate Then
@@ -118,12 +118,12 @@ Module MEventDocumentModifiedAfter
                                             If Connect.SelectedTopicDueDate <> mDocumentObject.Task.DueDate Then
                                                 Dim changeTo As String = ""
                                                 ' Same rules as the start date: the unset-date
-                                                ' string means added or removed, otherwise the
+                                                ' value means added or removed, otherwise the
                                                 ' direction depends on the comparison.
-                                                If Connect.SelectedTopicDueDate.ToString = "30/12/1899 00:00:00" Then
+                                                If Connect.SelectedTopicDueDate = #12/30/1899# Then
                                                     changeTo = mDocumentObject.Task.DueDate.ToLocalTime.ToString
                                                     mDocumentObject.ReviewComments.Add("+ Task Due Date was added: " & changeTo, Connect.OMapMm.Options.UserName, DateTime.Now)
-                                                ElseIf mDocumentObject.Task.DueDate.ToString = "30/12/1899 00:00:00" Then
+                                                ElseIf mDocumentObject.Task.DueDate = #12/30/1899# Then
                                                     changeTo = ""
                                                     mDocumentObject.ReviewComments.Add("- Task Due Date was removed" & changeTo, Connect.OMapMm.Options.UserName, DateTime.Now)
                                                 ElseIf Connect.SelectedTopicDueDate < mDocumentObject.Task.DueDate Then
