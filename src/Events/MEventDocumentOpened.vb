@@ -61,9 +61,9 @@ Namespace Events
                                 Try
                                     m_Main.UpdateExtendedProperties()
                                 Catch ex As Exception
-                                    ' A failed extended-properties update ends the handler
-                                    ' silently, without a message.
-                                    Exit Sub
+                                    ' A failed extended-properties update is reported in a
+                                    ' message.
+                                    MsgBox(ex.Message)
                                 End Try
 
                             End If
