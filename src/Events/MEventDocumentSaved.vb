@@ -44,6 +44,7 @@ Namespace Events
                             ' Cancelling or closing the box skips the database update for this
                             ' save only.
                             If dr = DialogResult.OK Then
+                                frm.Dispose()
                                 'Add map info to the Map Tracker database
                                 MUpdateMapManagerDatabase.AddDocumentToMapManagerDatabase(mDoc)
                             Else
