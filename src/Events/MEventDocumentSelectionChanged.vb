@@ -31,7 +31,7 @@ Module MEventDocumentSelectionChanged
         ByVal eventFlag As Integer, _
         ByVal time As Mindjet.MindManager.Interop.MmEventTime, _
         ByVal pSource As Object, _
-        ByRef pExtra As Object)
+        ByRef pExtra As Object) Handles _mEventDocumentSelectionChangedAfter.Fire
 
         ' Each Select Case below compares a setting against True, so only a True setting runs its
         ' step.
