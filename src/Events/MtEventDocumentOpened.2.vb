@@ -21,16 +21,17 @@ Module MtEventDocumentOpened
             If Not oDocument Is Nothing Then
                 If My.Settings.mtMapManagerEnabled Then
                     If My.Settings.mtMapConfirmations Then
-                        Dim ifAddToDb As New Forms.MtFrmConfirmationBox
-                        ifAddToDb.lblConfirmationText.Text = "Do you wish to add/update this map in Map Tracker?"
-                        ' The map is added only when the dialog returns OK. Cancelling or closing
-                        ' it skips the database.
-                        If ifAddToDb.ShowDialog() = DialogResult.OK Then
-                            Modules.MUpdateMapManagerDatabase.AddDocumentToMapManagerDatabase(oDocument)
-                        Else
-                            ifAddToDb.Close()
-                            ifAddToDb.Dispose()
-                        End If
+                        Using ifAddToDb As New Forms.MtFrmConfirmationBox
+                            ifAddToDb.lblConfirmationText.Text = "Do you wish to add/update this map in Map Tracker?"
+                            ' The map is added only when the dialog returns OK. Cancelling or closing
+                            ' it skips the database.
+                            If ifAddToDb.ShowDialog() = DialogResult.OK Then
+                                Modules.MUpdateMapManagerDatabase.AddDocumentToMapManagerDatabase(oDocument)
+                            Else
+                                ifAddToDb.Close()
+                                ifAddToDb.Dispose()
+                            End If
+                        End Using
                     Else
                         Modules.MUpdateMapManagerDatabase.AddDocumentToMapManagerDatabase(oDocument)
                     End If
