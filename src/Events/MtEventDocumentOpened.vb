@@ -47,6 +47,7 @@ Namespace Events
                             ' Any result other than OK skips the database update, including
                             ' closing the box.
                             If dr = DialogResult.OK Then
+                                frm.Dispose()
                                 'Add map info to the Map Tracker database
                                 MUpdateMapManagerDatabase.AddDocumentToMapManagerDatabase(mDoc)
                             Else
