@@ -121,6 +121,7 @@ Namespace Events
                                     mDocument.Properties.Comments = .txtComments.Text
                                 End With
                                 frmMapProperties.Close()
+                                frmMapProperties.Dispose()
 
                                 'Add the new map to the Map Manager database
                                 MAPforMindManager.Modules.MUpdateMapManagerDatabase.AddDocumentToMapManagerDatabase(mDocument)
