@@ -43,7 +43,7 @@ Module MtEventDocumentSaved
         ByVal eventFlag As Integer, _
         ByVal time As Mindjet.MindManager.Interop.MmEventTime, _
         ByVal pSource As Object, _
-        ByRef pExtra As Object)
+        ByRef pExtra As Object) Handles _mtEventDocumentSaved.Fire
 
         Dim doc As Document = f_ObjectToDocument(pSource)
 
@@ -66,7 +66,7 @@ Module MtEventDocumentSaved
         ByVal eventFlag As Integer, _
         ByVal time As Mindjet.MindManager.Interop.MmEventTime, _
         ByVal pSource As Object, _
-        ByRef pExtra As Object)
+        ByRef pExtra As Object) Handles _mtEventDocumentSavedAfter.Fire
 
         Dim doc As Document = f_ObjectToDocument(pSource)
 
@@ -147,6 +147,7 @@ Module MtEventDocumentSaved
                                 doc.Properties.Comments = .txtComments.Text
                             End With
                             frmPopup.Close()
+                            frmPopup.Dispose()
                             Modules.MUpdateMapManagerDatabase.AddDocumentToMapManagerDatabase(doc)
                         Else
                             frmPopup.Close()
