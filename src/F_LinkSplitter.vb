@@ -11,8 +11,6 @@ Public Class F_LinkSplitter
         ' Add any initialization after the InitializeComponent() call.
 
         If Connect.OMapMm.ActiveDocument.Selection.PrimaryTopic.Hyperlinks.Count > 0 And Connect.OMapMm.ActiveDocument.Selection.PrimaryTopic.Attachments.Count > 0 Then
-            ' A topic with neither hyperlinks nor attachments matches no branch and keeps the
-            ' designer defaults: both boxes enabled, hyperlinks checked.
             Me.cbxAttachments.Enabled = True
             Me.cbxHyperlinks.Enabled = True
             Me.cbxAttachments.CheckState = CheckState.Unchecked
@@ -29,6 +27,13 @@ Public Class F_LinkSplitter
             Me.cbxAttachments.Enabled = True
             Me.cbxHyperlinks.Enabled = False
             Me.cbxAttachments.CheckState = CheckState.Checked
+            Me.cbxHyperlinks.CheckState = CheckState.Unchecked
+        Else
+            ' A topic with neither hyperlinks nor attachments gets both boxes disabled and
+            ' unchecked.
+            Me.cbxAttachments.Enabled = False
+            Me.cbxHyperlinks.Enabled = False
+            Me.cbxAttachments.CheckState = CheckState.Unchecked
             Me.cbxHyperlinks.CheckState = CheckState.Unchecked
         End If
 
