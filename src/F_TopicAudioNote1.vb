@@ -93,6 +93,8 @@ Public Class F_TopicAudioNote1
         If playing = True Then
             My.Computer.Audio.Stop()
             playing = False
+            btnRecord.Enabled = True
+            btnPlay.Enabled = True
         End If
     End Sub
 
@@ -135,12 +137,14 @@ Public Class F_TopicAudioNote1
             M_Lame.WavToMp3(str_TempFile, str_TempAudioFileName)
         Catch ex As Exception
             MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         Try
             System.IO.File.Copy(str_TempAudioFileName, str_AudioFileName)
         Catch exp As Exception
             MsgBox(exp.ToString())
+            Exit Sub
         End Try
 
         tpc.Attachments.Add(str_AudioFileName)
