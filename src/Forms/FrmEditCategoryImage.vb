@@ -31,14 +31,18 @@ Public Class FrmEditCategoryImage
             Try
                 connection.Open()
 
-            Catch ex As OleDb.OleDbException
+            Catch ex As SQLiteException
                 MsgBox(ex.Message)
             End Try
-            If connection.State = ConnectionState.Open Then
-                command.ExecuteNonQuery()
-            End If
-            connection.Close()
-            connection.Dispose()
+            Try
+                If connection.State = ConnectionState.Open Then
+                    command.ExecuteNonQuery()
+                End If
+            Finally
+                command.Dispose()
+                connection.Close()
+                connection.Dispose()
+            End Try
         End If
 
     End Sub
@@ -53,16 +57,25 @@ Public Class FrmEditCategoryImage
 
         ' Cancelling keeps any earlier pick and leaves the Apply state unchanged.
         If ofd.ShowDialog() = DialogResult.OK Then
+            Dim newImg As Bitmap = Nothing
+            Try
+                newImg = CType(Image.FromFile(ofd.FileName, True), Bitmap)
+            Catch ex As OutOfMemoryException
+                MsgBox(ex.Message)
+                ofd.Dispose()
+                Return
+            End Try
             xImgPath = ofd.FileName
-            xImg = CType(Image.FromFile(xImgPath, True), Bitmap)
+            Dim oldImg As Image = xImg
+            xImg = newImg
             btnImage.Text = ""
             btnImage.BackgroundImage = xImg
+            If oldImg IsNot Nothing Then oldImg.Dispose()
             ' Zoom fits the picture inside the 86 x 87 button while keeping its aspect ratio.
             btnImage.BackgroundImageLayout = ImageLayout.Zoom
             btnApply.Enabled = True
-        Else
-            ofd.Dispose()
         End If
+        ofd.Dispose()
     End Sub
 End Class
 End Namespace
