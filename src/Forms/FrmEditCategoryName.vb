@@ -31,16 +31,20 @@ Public Class FrmEditCategoryName
         command.Parameters.Add("@OldCategoryName", DbType.String).Value = xOldCategoryName
 
         Try
-            connection.Open()
+            Try
+                connection.Open()
 
-        Catch ex As OleDb.OleDbException
-            MsgBox(ex.Message)
+            Catch ex As SQLiteException
+                MsgBox(ex.Message)
+            End Try
+            If connection.State = ConnectionState.Open Then
+                command.ExecuteNonQuery()
+            End If
+        Finally
+            command.Dispose()
+            connection.Close()
+            connection.Dispose()
         End Try
-        If connection.State = ConnectionState.Open Then
-            command.ExecuteNonQuery()
-        End If
-        connection.Close()
-        connection.Dispose()
         ' The category list refreshes even when the connection did not open.
         Connect.WindowMapManager.PopulateMapCategories()
     End Sub
