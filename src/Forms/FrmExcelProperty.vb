@@ -127,6 +127,7 @@ Public Class FrmExcelProperty
         End Select
 
         If IsNumeric(objExcelRange.Value) Then
+            excelPropertyValue = CDbl(objExcelRange.Value)
             excelProperty.Value = CDbl(objExcelRange.Value) 'get the current value        
             If objExcelRange.HasFormula = True Then
                 ' A formula cell's value comes from Excel, so the property is locked against edits
@@ -197,6 +198,7 @@ Public Class FrmExcelProperty
         For Each plan In fileListKey.GetValueNames
             If plan = selectedFileName Then
                 Me.strExcelFilePath = fileListKey.GetValue(plan).ToString 'Populate the variable with the associate path to the spreadsheet
+                Me.strExcelFileName = plan
                 If System.IO.File.Exists(strExcelFilePath) Then 'Check that the path exists
                     excelFileValid = True
                     Exit For
@@ -355,6 +357,7 @@ Public Class FrmExcelProperty
                         ' Otherwise the property keeps the Real format and no value from the cell.
                         If Not My.Settings.SettExtendedPropertiesEnabled Then
                             UpdateExcelProperty(excelProperty) ' Populate the Excel property value and Read Only status
+                            mmTopic("http://www.brimevia.co.uk/MAP/ExcelProperty/" & sectionID).SetAttributeValue("ExcelPropertyValue", CStr(excelPropertyValue))
                         End If
 
                         ' Added once per topic, however many Excel properties the topic holds.
@@ -378,6 +381,7 @@ Public Class FrmExcelProperty
 
                     If Not My.Settings.SettExtendedPropertiesEnabled Then
                         UpdateExcelProperty(excelProperty) ' Populate the Excel property value and Read Only status
+                        mmTopic("http://www.brimevia.co.uk/MAP/ExcelProperty/" & sectionID).SetAttributeValue("ExcelPropertyValue", CStr(excelPropertyValue))
                     End If
 
                     If Not mmTopic.ContainsControlStripType("cs_ExcelTopic") Then
@@ -412,6 +416,7 @@ Public Class FrmExcelProperty
             Me.cboSpreadsheetWorkbook.Items.Clear()
             PopulateWorkbookList(Me.strExcelFilePath)
             checkGoodToGo()
+            strOpenFileDialog.Dispose()
 
         Else
             strOpenFileDialog.Dispose()
