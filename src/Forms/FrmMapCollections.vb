@@ -145,7 +145,11 @@ Public Class FrmMapCollections
 
                 ElseIf clickedItem.Tag = "Close" Then
                     Dim tempClose = clickedItem.Text
-                    For Each mapDocument As Document In Connect.OMapMm.Documents(False)
+                    Dim openDocuments As New ArrayList
+                    For Each openDocument As Document In Connect.OMapMm.Documents(False)
+                        openDocuments.Add(openDocument)
+                    Next
+                    For Each mapDocument As Document In openDocuments
                         If mapDocument.HasAttributesNamespace(attrUri) Then
                             If mapDocument(attrUri).GetAttributeValue("MapCollectionUri") = tempClose Then
                                 ' Removes the collection tag before saving, so the saved map no
