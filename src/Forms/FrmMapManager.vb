@@ -32,10 +32,10 @@ Public Class FrmMapManager
         Dim mcDs As New System.Data.DataSet 'create table to store retrieved data
         ' Fill opens and closes the connection itself when it is closed, so the rows are already
         ' loaded before the Open below.
-        mcDA.Fill(mcDs, "MapCategories")
         ' This Open only decides whether the loaded rows are shown. On failure the message is
         ' shown and panelMain keeps its previous contents.
         Try
+            mcDA.Fill(mcDs, "MapCategories")
             conn.Open()
         Catch ex As SQLiteException 'if data source not found (i.e. if Map Tracker was running on a different computer before)
             MsgBox(ex.Message)
@@ -153,8 +153,8 @@ Public Class FrmMapManager
         Dim mcDA As New SQLiteDataAdapter 'Dataadpater holds data and acts as bridge between database and dataset
         mcDA.SelectCommand = mcComm 'set dataadapter's select match to command instance
         Dim mcDs As New System.Data.DataSet 'dataset stores data
-        mcDA.Fill(mcDs, "MapCategories") 'fill defined data table with one row per record from selection 
         Try
+            mcDA.Fill(mcDs, "MapCategories") 'fill defined data table with one row per record from selection 
             conn.Open()
         Catch ex As SQLiteException
             MsgBox(ex.Message)
@@ -222,8 +222,8 @@ Public Class FrmMapManager
         Dim mcDA As New SQLiteDataAdapter
         mcDA.SelectCommand = mcComm
         Dim mcDs As New System.Data.DataSet 'create new dataset to store retrieved data
-        mcDA.Fill(mcDs, "MapCollection") 'fill the dataset for the specific category
         Try
+            mcDA.Fill(mcDs, "MapCollection") 'fill the dataset for the specific category
             conn.Open()
         Catch ex As SQLiteException
             MsgBox(ex.Message)
@@ -242,9 +242,11 @@ Public Class FrmMapManager
                     ' map's button is still built and added.
                     Try
                         Using ms As New MemoryStream(CType(r("MapImage"), Byte())) 'set button parameters to be those stored in db record (r)
-                            Dim img As Image = Image.FromStream(ms)
-                            docButton.btnMain.BackgroundImage = img
-                            docButton.btnMain.BackgroundImageLayout = ImageLayout.Zoom
+                            Using src As Image = Image.FromStream(ms)
+                                Dim img As Image = New Bitmap(src)
+                                docButton.btnMain.BackgroundImage = img
+                                docButton.btnMain.BackgroundImageLayout = ImageLayout.Zoom
+                            End Using
                         End Using
                     Catch ex As Exception
                         MsgBox(ex.Message)
@@ -381,8 +383,8 @@ Public Class FrmMapManager
         Dim mcDA As New SQLiteDataAdapter
         mcDA.SelectCommand = mcComm
         Dim mcDs As New System.Data.DataSet
-        mcDA.Fill(mcDs, "MapCollection")
         Try
+            mcDA.Fill(mcDs, "MapCollection")
             conn.Open()
         Catch ex As SQLiteException
             MsgBox(ex.Message)
@@ -398,11 +400,15 @@ Public Class FrmMapManager
                         Dim docButton As New MapDocumentButton
                         ' Unlike PopulateDocumentView, the thumbnail load here is not inside a
                         ' Try.
-                        Using ms As New MemoryStream(CType(r("MapImage"), Byte()))
-                            Dim img As Image = Image.FromStream(ms)
-                            docButton.btnMain.BackgroundImage = img
-                            docButton.btnMain.BackgroundImageLayout = ImageLayout.Zoom
-                        End Using
+                        If Not r.IsNull("MapImage") Then
+                            Using ms As New MemoryStream(CType(r("MapImage"), Byte()))
+                                Using src As Image = Image.FromStream(ms)
+                                    Dim img As Image = New Bitmap(src)
+                                    docButton.btnMain.BackgroundImage = img
+                                    docButton.btnMain.BackgroundImageLayout = ImageLayout.Zoom
+                                End Using
+                            End Using
+                        End If
                         docButton.MapId = r("MapID").ToString
                         docButton.MapPath = r("MapPath").ToString
                         docButton.MapTitle = r("MapTitle").ToString
@@ -515,8 +521,8 @@ Public Class FrmMapManager
         Dim mcDA As New SQLiteDataAdapter
         mcDA.SelectCommand = mcComm
         Dim mcDs As New System.Data.DataSet
-        mcDA.Fill(mcDs, "MapCollection")
         Try
+            mcDA.Fill(mcDs, "MapCollection")
             conn.Open()
         Catch ex As SQLiteException
             MsgBox(ex.Message)
@@ -530,11 +536,15 @@ Public Class FrmMapManager
                     ' row must match the shown text exactly.
                     If r(mapProperty).ToString = mapPropertyValue Then 'row is the one we want  
                         Dim docButton As New MapDocumentButton
-                        Using ms As New MemoryStream(CType(r("MapImage"), Byte()))
-                            Dim img As Image = Image.FromStream(ms)
-                            docButton.btnMain.BackgroundImage = img
-                            docButton.btnMain.BackgroundImageLayout = ImageLayout.Zoom
-                        End Using
+                        If Not r.IsNull("MapImage") Then
+                            Using ms As New MemoryStream(CType(r("MapImage"), Byte()))
+                                Using src As Image = Image.FromStream(ms)
+                                    Dim img As Image = New Bitmap(src)
+                                    docButton.btnMain.BackgroundImage = img
+                                    docButton.btnMain.BackgroundImageLayout = ImageLayout.Zoom
+                                End Using
+                            End Using
+                        End If
                         docButton.MapId = r("MapID").ToString
                         docButton.MapPath = r("MapPath").ToString
                         docButton.MapTitle = r("MapTitle").ToString
@@ -783,6 +793,7 @@ Public Class FrmMapManager
         If (catForm.ShowDialog() = System.Windows.Forms.DialogResult.OK) Then
             PopulateMapCategories() 'repopulate main panel
             PopulateCatagoryComboBox() 'update combobox
+            catForm.Dispose()
         Else
             catForm.Close()
             catForm.Dispose()
@@ -832,6 +843,7 @@ Public Class FrmMapManager
             ' Each populate reads mtDefaultDatabasePath afresh, so this reload uses the new path.
             ' If no file exists there, it falls back to the static path.
             Connect.WindowMapManager.PopulateMapCategories() 'reset document panel
+            settingsForm.Dispose()
         Else
             settingsForm.Close()
             settingsForm.Dispose()
