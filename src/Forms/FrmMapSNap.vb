@@ -79,7 +79,7 @@ Partial Public Class FrmMapSNap
             End If
 
         ElseIf (Me.fun_IsMapAlreadyMapSnapEnabled(Connect.OMapMm.ActiveDocument.CentralTopic)) = False Then
-            Me.cbxSnapInterval.SelectedItem = 0
+            Me.cbxSnapInterval.SelectedIndex = 0
             ' A map with no saved settings starts with 10 snaps to keep.
             Me.nudSnapsToStore.Value = 10
         End If
