@@ -10,7 +10,7 @@ Public Class FrmPropertyRenamer
         ' Only the primary topic is read; with several selected, only its properties are listed.
         Dim t As Topic = Connect.OMapMm.ActiveDocument.Selection.PrimaryTopic
         ' Any other container type leaves the list empty.
-        If t.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
+        If t IsNot Nothing AndAlso t.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
             For Each cp As CustomProperty In t.DataContainer.CustomProperties.CustomPropertyCollection
 
                 cbxPropertyList.Items.Add(cp.CustomPropertyName)
