@@ -486,6 +486,7 @@ Partial Public Class FrmTaskPaneMap2
         ' Only an OK result triggers the count. Any other result closes and disposes the dialog.
         If f_TopicCountOptions.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Capabilities.TopicCount.m_TopicCount.sub_CountTopics()
+            f_TopicCountOptions.Dispose()
         Else
             f_TopicCountOptions.Close()
             f_TopicCountOptions.Dispose()
