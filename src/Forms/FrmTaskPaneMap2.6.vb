@@ -15,7 +15,7 @@ Partial Public Class FrmTaskPaneMap2
     Private Sub EditMapSnapToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles EditMapSnapToolStripMenuItem.Click
 
         'Check if the Central Topic contains Map Snap attributes
-        If Connect.OMapMm.ActiveDocument.CentralTopic.ContainsAttributesNamespace("http://OlympicMapSnap") = True Then
+        If Connect.OMapMm.ActiveDocument IsNot Nothing AndAlso Connect.OMapMm.ActiveDocument.CentralTopic.ContainsAttributesNamespace("http://OlympicMapSnap") = True Then
             'Edit map snap settings
             MAPforMindManager.Connect.cMapSnapEdit_Click()
         Else
@@ -352,7 +352,7 @@ Partial Public Class FrmTaskPaneMap2
 
     Private Sub CreateNewMediaPlayerTopicToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CreateNewMediaPlayerTopicToolStripMenuItem.Click
         'Reroute Click to the main Media Player ribbon button
-        MAPforMindManager.Connect.cmd_MediaPlayerAutoViewEnabled_Click()
+        MAPforMindManager.Connect.cmd_MediaPlayerTopic_Click()
     End Sub
 
     Private Sub TsMediaPlayerSettings_Click(sender As System.Object, e As System.EventArgs) Handles TsMediaPlayerSettings.Click
