@@ -256,22 +256,24 @@ Public Class FrmUpdateExcelProperty
         cboSpreadsheetWorkbook.Items.Clear()
 
         Dim myExcel As New Excel.Application
-        Dim myBook As Excel.Workbook
-        Dim mysheet As Excel.Worksheet
+        Dim myBook As Excel.Workbook = Nothing
+        Dim mysheet As Excel.Worksheet = Nothing
 
-        myBook = myExcel.Workbooks.Open(excelFilePath)
-        myExcel.Visible = False
+        Try
+            myBook = myExcel.Workbooks.Open(excelFilePath)
+            myExcel.Visible = False
 
-        For Each mysheet In myBook.Worksheets
-            cboSpreadsheetWorkbook.Items.Add(mysheet.Name)
-        Next
+            For Each mysheet In myBook.Worksheets
+                cboSpreadsheetWorkbook.Items.Add(mysheet.Name)
+            Next
+        Finally
+            If myBook IsNot Nothing Then myBook.Close()
+            myExcel.Quit()
 
-        myBook.Close()
-        myExcel.Quit()
-
-        ReleaseObject(mysheet)
-        ReleaseObject(myBook)
-        ReleaseObject(myExcel)
+            If mysheet IsNot Nothing Then ReleaseObject(mysheet)
+            If myBook IsNot Nothing Then ReleaseObject(myBook)
+            ReleaseObject(myExcel)
+        End Try
 
         cboSpreadsheetWorkbook.Enabled = True
 
@@ -280,50 +282,52 @@ Public Class FrmUpdateExcelProperty
     Private Sub UpdateExcelProperty(ByRef excelProperty As CustomProperty)
 
         Dim myExcel As New Excel.Application
-        Dim myBook As Excel.Workbook
-        Dim mySheet As Excel.Worksheet
-        Dim myRange As Excel.Range
+        Dim myBook As Excel.Workbook = Nothing
+        Dim mySheet As Excel.Worksheet = Nothing
+        Dim myRange As Excel.Range = Nothing
 
-        myBook = myExcel.Workbooks.Open(excelPropertyFile)
-        ' The sheet is looked up by the name stored in the topic attributes.
-        mySheet = CType(myBook.Worksheets.Item(excelPropertySheet), Excel.Worksheet)
+        Try
+            myBook = myExcel.Workbooks.Open(excelPropertyFile)
+            ' The sheet is looked up by the name stored in the topic attributes.
+            mySheet = CType(myBook.Worksheets.Item(excelPropertySheet), Excel.Worksheet)
 
-        myExcel.Visible = False
+            myExcel.Visible = False
 
-        myRange = mySheet.Range(excelPropertyRange)
+            myRange = mySheet.Range(excelPropertyRange)
 
-        ' These strings must match the items of cboPropertyType. Any other value leaves the format
-        ' type unchanged.
-        Select Case excelPropertyType
-            Case "Number"
-                excelProperty.CustomPropertyFormat.FormatType() = MmCustomPropertyFormatType.mmCustomPropertyFormatTypeReal
-            Case "Currency"
-                excelProperty.CustomPropertyFormat.FormatType() = MmCustomPropertyFormatType.mmCustomPropertyFormatTypeCurrency
-                ' The currency symbol is written only for Currency. Other types leave the existing
-                ' symbol on the property.
-                excelProperty.CustomPropertyFormat.CurrencySymbol() = excelCurrencyType
-            Case "Percentage"
-                excelProperty.CustomPropertyFormat.FormatType() = MmCustomPropertyFormatType.mmCustomPropertyFormatTypePercentage
-        End Select
+            ' These strings must match the items of cboPropertyType. Any other value leaves the format
+            ' type unchanged.
+            Select Case excelPropertyType
+                Case "Number"
+                    excelProperty.CustomPropertyFormat.FormatType() = MmCustomPropertyFormatType.mmCustomPropertyFormatTypeReal
+                Case "Currency"
+                    excelProperty.CustomPropertyFormat.FormatType() = MmCustomPropertyFormatType.mmCustomPropertyFormatTypeCurrency
+                    ' The currency symbol is written only for Currency. Other types leave the existing
+                    ' symbol on the property.
+                    excelProperty.CustomPropertyFormat.CurrencySymbol() = excelCurrencyType
+                Case "Percentage"
+                    excelProperty.CustomPropertyFormat.FormatType() = MmCustomPropertyFormatType.mmCustomPropertyFormatTypePercentage
+            End Select
 
-        ' For a non-numeric cell the property value is left as it was, but the format set above
-        ' has already been applied.
-        If IsNumeric(myRange.Value) Then
-            excelProperty.Value = CDbl(myRange.Value)
-        Else
-            MsgBox("The cell entered does not contain a numerical value.", vbCritical + vbOKOnly, "MAP Excel Property Error")
-        End If
+            ' For a non-numeric cell the property value is left as it was, but the format set above
+            ' has already been applied.
+            If IsNumeric(myRange.Value) Then
+                excelProperty.Value = CDbl(myRange.Value)
+            Else
+                MsgBox("The cell entered does not contain a numerical value.", vbCritical + vbOKOnly, "MAP Excel Property Error")
+            End If
+        Finally
+            ' Range and sheet are released before the book is closed. The book and the application are
+            ' released only after Quit.
+            If myRange IsNot Nothing Then ReleaseObject(myRange)
+            If mySheet IsNot Nothing Then ReleaseObject(mySheet)
 
-        ' Range and sheet are released before the book is closed. The book and the application are
-        ' released only after Quit.
-        ReleaseObject(myRange)
-        ReleaseObject(mySheet)
+            If myBook IsNot Nothing Then myBook.Close()
+            myExcel.Quit()
 
-        myBook.Close()
-        myExcel.Quit()
-
-        ReleaseObject(myBook)
-        ReleaseObject(myExcel)
+            If myBook IsNot Nothing Then ReleaseObject(myBook)
+            ReleaseObject(myExcel)
+        End Try
 
     End Sub
 
@@ -388,6 +392,7 @@ Public Class FrmUpdateExcelProperty
                 If strProperty = strCBOValue Then
                     blnFind = True
                     strExcelFilePath = fileListKey.GetValue(strProperty).ToString()
+                    strExcelFileName = strProperty
                     Exit For
                 End If
             Next
@@ -440,14 +445,14 @@ Public Class FrmUpdateExcelProperty
             c = txtRow.Text.Substring(i, 1)
             If Not rowCharactersAllowed.Contains(c) Then
                 s = s.Replace(c, String.Empty)
-                removedCount = 1
+                removedCount += 1
             End If
         Next
 
         ' Assigning the filtered text raises TextChanged again. On that pass nothing is left to
         ' strip, so the handler does not loop.
         txtRow.Text = s
-        ' The caret moves back one place when anything was stripped. Typing "x" after "12" gives a
+        ' The caret moves back one place for each character stripped. Typing "x" after "12" gives a
         ' SelectionStart of 3, the text becomes "12" and the caret ends at 2.
         txtRow.Select(selIndex - removedCount, 0)
 
@@ -470,7 +475,7 @@ Public Class FrmUpdateExcelProperty
             ' this test.
             If Not colCharactersAllowed.Contains(c) Then
                 s = s.Replace(c, String.Empty)
-                removedCount = 1
+                removedCount += 1
             End If
         Next
 
@@ -621,7 +626,7 @@ Public Class FrmUpdateExcelProperty
                         Dim xlsCPExists As Boolean = False
 
                         For Each aCustomProperty As CustomProperty In .DataContainer.CustomProperties.CustomPropertyCollection
-                            If aCustomProperty.CustomPropertyName().Contains("(xls)") Then
+                            If aCustomProperty.CustomPropertyName().Contains("(xls)") AndAlso aCustomProperty.Uri() <> excelPropertyGuid Then
                                 xlsCPExists = True
                                 Exit For
 
