@@ -34,9 +34,8 @@ Public Class MtFrmSettings
         da.SelectCommand = mCmd
         ' Fill opens and closes the connection itself when it is closed, so the rows load before
         ' the explicit Open below.
-        da.Fill(ds, "MapCategories")
-
         Try
+            da.Fill(ds, "MapCategories")
             mConn.Open()
         Catch ex As System.Data.SQLite.SQLiteException
             MsgBox(ex.Message)
@@ -67,21 +66,19 @@ Public Class MtFrmSettings
 
         If mDialog.ShowDialog = DialogResult.OK Then
             txtDefaultDatabasePathData.Text = mDialog.FileName
-        Else
-            mDialog.Dispose()
         End If
+        mDialog.Dispose()
     End Sub
 
     Private Sub btnChnageImageDirectory_Click(sender As Object, e As EventArgs) Handles btnChnageImageDirectory.Click
-        Dim mDialog As New OpenFileDialog
-        mDialog.Title = "Select default directory for images"
-        mDialog.InitialDirectory = My.Settings.mtDefaultImageDirectory
+        Dim mDialog As New FolderBrowserDialog
+        mDialog.Description = "Select default directory for images"
+        mDialog.SelectedPath = My.Settings.mtDefaultImageDirectory
 
         If mDialog.ShowDialog = DialogResult.OK Then
-            txtDefaultImageDirectoryData.Text = mDialog.FileName
-        Else
-            mDialog.Dispose()
+            txtDefaultImageDirectoryData.Text = mDialog.SelectedPath
         End If
+        mDialog.Dispose()
     End Sub
 
 
