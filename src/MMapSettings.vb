@@ -44,7 +44,7 @@ Module MMapSettings
 
         For Each tp As Mindjet.MindManager.Interop.TaskPane In Connect.OMapMm.TaskPanes
 
-            If oKeyTaskPanes.GetValue(tp.TabCaption, 1, RegistryValueOptions.None) IsNot Nothing Then
+            If oKeyTaskPanes.GetValue(tp.TabCaption) IsNot Nothing Then
                 ' Values other than 0 and 1 are ignored.
                 If CInt(oKeyTaskPanes.GetValue(tp.TabCaption)) = 1 Then
                     tp.TabVisible = True
