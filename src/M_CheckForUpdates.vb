@@ -58,6 +58,9 @@ Module M_CheckForUpdates
             Dim req As HttpWebRequest = DirectCast(WebRequest.Create(url), HttpWebRequest)
             respExists = DirectCast(req.GetResponse(), HttpWebResponse)
             Return True
+        Catch ex As WebException
+            If ex.Response IsNot Nothing Then ex.Response.Close()
+            Return False
         Catch ex As Exception
             Return False
         Finally
