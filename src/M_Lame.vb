@@ -9,10 +9,11 @@ Module M_Lame
             ' Fixed 128 kbit/s bitrate. Both paths are quoted so that spaces survive.
             P.Arguments = (" -b128 --silent """ & inFile & """ """ & outFile & """").Replace("\", IO.Path.DirectorySeparatorChar)
             P.FileName = (Connect.str_MapAppPath + "lame.exe").Replace("\", IO.Path.DirectorySeparatorChar)
-            Dim U As New Process
-            U.StartInfo = P
-            U.Start()
-            U.WaitForExit()
+            Using U As New Process
+                U.StartInfo = P
+                U.Start()
+                U.WaitForExit()
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
