@@ -177,9 +177,9 @@ Module M_PropertyManager
                 oProperty.CustomPropertyFormat.FormatType = Mindjet.MindManager.Interop.MmCustomPropertyFormatType.mmCustomPropertyFormatTypeDateAndTime
                 If (boolValueChanged) And (pSentValue <> "") Then
                     Dim d As Date = CDate(pSentValue)
-                    ' CDate yields an unspecified kind, which ToLocalTime treats as UTC. At UTC+2,
-                    ' "10:00" is stored as 12:00.
-                    oProperty.Value = d.ToLocalTime
+                    ' CDate yields an unspecified kind, and the entered time is stored as is, so
+                    ' "10:00" is stored as 10:00.
+                    oProperty.Value = d
                 End If
 
             Case "Boolean"
