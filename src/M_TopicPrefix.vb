@@ -96,18 +96,18 @@ Module M_TopicPrefix
                 If cbxSelection = CheckState.Unchecked Then
                     MTopic = MDoc.Selection.PrimaryTopic
                     For i1 = 1 To iNumberOfTopics
-                        ' Remove(0, 1) drops the leading zero, so 0.1 gives ".1" and 0.2 gives
+                        ' TrimStart drops the leading zero, so 0.1 gives ".1" and 0.2 gives
                         ' ".2". The separator follows the current culture. Repeated adding stores
                         ' 0.30000000000000004, but the default 15-digit formatting still shows
                         ' "0.3".
-                        sTopicPrefixText = sPrefixText.Replace("%%", dCurrentDoub.ToString.Remove(0, 1))
+                        sTopicPrefixText = sPrefixText.Replace("%%", dCurrentDoub.ToString.TrimStart("0"c))
                         MTopic.AddSubTopic(sTopicPrefixText)
                         dCurrentDoub = dCurrentDoub + 0.1
                     Next
                 Else
                     If cbxSelection = CheckState.Checked Then
                         For Each MTopic In MDoc.Selection
-                            sTopicPrefixText = sPrefixText.Replace("%%", dCurrentDoub.ToString.Remove(0, 1))
+                            sTopicPrefixText = sPrefixText.Replace("%%", dCurrentDoub.ToString.TrimStart("0"c))
                             sOriginalTopicText = MTopic.Text
                             MTopic.Text = sTopicPrefixText & sOriginalTopicText
                             dCurrentDoub = dCurrentDoub + 0.1
@@ -124,14 +124,14 @@ Module M_TopicPrefix
                     For i1 = 1 To iNumberOfTopics
                         ' Same as the tenths case with a 0.01 step, so 0.01 gives ".01" and 0.02
                         ' gives ".02".
-                        sTopicPrefixText = sPrefixText.Replace("%%", dCurrentDoub.ToString.Remove(0, 1))
+                        sTopicPrefixText = sPrefixText.Replace("%%", dCurrentDoub.ToString.TrimStart("0"c))
                         MTopic.AddSubTopic(sTopicPrefixText)
                         dCurrentDoub = dCurrentDoub + 0.01
                     Next
                 Else
                     If cbxSelection = CheckState.Checked Then
                         For Each MTopic In MDoc.Selection
-                            sTopicPrefixText = sPrefixText.Replace("%%", dCurrentDoub.ToString.Remove(0, 1))
+                            sTopicPrefixText = sPrefixText.Replace("%%", dCurrentDoub.ToString.TrimStart("0"c))
                             sOriginalTopicText = MTopic.Text
                             MTopic.Text = sTopicPrefixText & sOriginalTopicText
                             dCurrentDoub = dCurrentDoub + 0.01

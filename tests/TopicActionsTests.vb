@@ -51,10 +51,10 @@ Public Class TopicActionsTests
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""Plan""/></topic></map>")
         Tp(doc, "Plan").SelectOnly()
         Answer(Of F_TopicPrefix)(Sub(f)
-            f.txtPrefix.Text = "Step %%" : f.cboPrefixStyle.SelectedIndex = 6 : f.nupNumberOfTopics.Value = 10 : f.btnFilter.PerformClick()
+            f.txtPrefix.Text = "Step %%" : f.cboPrefixStyle.SelectedIndex = 3 : f.nupNumberOfTopics.Value = 10 : f.btnFilter.PerformClick()
         End Sub)
         Click("cmd_TopicPrefix")
-        Assert.Equal("Step I,Step II,Step III,Step IV,Step V,Step VI,Step VII,Step VIII,Step IX,Step X", Branch(doc, "Plan"))
+        Assert.Equal("Step .1,Step .2,Step .3,Step .4,Step .5,Step .6,Step .7,Step .8,Step .9,Step 1", Branch(doc, "Plan"))
     End Sub
 
     <Theory>
