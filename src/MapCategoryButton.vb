@@ -95,6 +95,7 @@ Public Class MapCategoryButton
 
             Return
         End If
+        frmConfirm.Dispose()
 
         Dim sqlCon As New SQLite.SQLiteConnection("Data Source = " & My.Settings.mtDefaultDatabasePath & ";Version=3;Pooling=True;Max Pool Size=100;")
 
@@ -113,13 +114,15 @@ Public Class MapCategoryButton
 
         ' If opening the database failed, the message was already shown and the delete is skipped,
         ' but the category list below is still reloaded.
-        If sqlCon.State = ConnectionState.Open Then
-            sqlCmd_DeleteCategory.ExecuteNonQuery()
-        End If
-
-
-        sqlCon.Close()
-        sqlCon.Dispose()
+        Try
+            If sqlCon.State = ConnectionState.Open Then
+                sqlCmd_DeleteCategory.ExecuteNonQuery()
+            End If
+        Finally
+            sqlCmd_DeleteCategory.Dispose()
+            sqlCon.Close()
+            sqlCon.Dispose()
+        End Try
 
         ' Rebuilds the map manager's category tiles, so this tile may be replaced once the handler
         ' ends.
@@ -169,12 +172,9 @@ Public Class MapCategoryButton
         End If
         Dim Frm As New Forms.FrmEditCategoryName
         Frm.lblCurrentNameData.Text = MapCategoryX
-        Dim Result = Frm.ShowDialog
-        If Not Result = Windows.Forms.DialogResult.OK Then
-
-            Frm.Close()
-            Frm.Dispose()
-        End If
+        Frm.ShowDialog()
+        Frm.Close()
+        Frm.Dispose()
     End Sub
 
     Private Sub btnChangeImage_Click(sender As Object, e As EventArgs) Handles btnChangeImage.Click
