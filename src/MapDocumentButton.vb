@@ -318,26 +318,26 @@ Public Class MapDocumentButton
             Connect.WindowMapManager.lblCommentsData.Text = MapComments
             Connect.WindowMapManager.lblCreatedByData.Text = MapCreatedBy
 
-            ' An unset DateTime is DateTime.MinValue. The check is made on the formatted text, so
-            ' it depends on the current culture's date format.
-            If MapCreatedTime.ToString.Contains("01/01/0001") Then
+            ' An unset DateTime is DateTime.MinValue. The check compares the date part with that
+            ' value, so it does not depend on the current culture's date format.
+            If MapCreatedTime.Date = DateTime.MinValue Then
                 Connect.WindowMapManager.lblCreatedData.Text = "n/a"
             Else
                 Connect.WindowMapManager.lblCreatedData.Text = MapCreatedTime.ToString
             End If
-            If MapAccessedTime.ToString.Contains("01/01/0001") Then
+            If MapAccessedTime.Date = DateTime.MinValue Then
                 Connect.WindowMapManager.lblAccessedData.Text = "n/a"
             Else
                 Connect.WindowMapManager.lblAccessedData.Text = MapAccessedTime.ToString
             End If
-            If MapModifiedTime.ToString.Contains("01/01/0001") Then
+            If MapModifiedTime.Date = DateTime.MinValue Then
                 Connect.WindowMapManager.lblModifiedData.Text = "n/a"
             Else
                 Connect.WindowMapManager.lblModifiedData.Text = MapModifiedTime.ToString
             End If
             ' Any printed time whose text contains "1970" is also shown as n/a, as well as the
             ' unset value.
-            If MapPrintedTime.ToString.Contains("1970") Or MapPrintedTime.ToString.Contains("01/01/0001") Then
+            If MapPrintedTime.ToString.Contains("1970") Or MapPrintedTime.Date = DateTime.MinValue Then
                 Connect.WindowMapManager.lblPrintedData.Text = "n/a"
             Else
                 Connect.WindowMapManager.lblPrintedData.Text = MapPrintedTime.ToString
@@ -389,6 +389,7 @@ Public Class MapDocumentButton
             dlgConfirmDelete.Close()
             dlgConfirmDelete.Dispose()
         Else
+            dlgConfirmDelete.Dispose()
 
             '--------------------------------------------------------------------------------------------------------------------------
             ' Execute the delete confirmed
@@ -415,24 +416,29 @@ Public Class MapDocumentButton
 
             ' If the connection did not open, neither the delete nor the count updates run. The
             ' view below is still refreshed.
-            If _dbDatabase.State = ConnectionState.Open Then
-                myCommandMapDelete.ExecuteNonQuery()
-                ' These run only after the delete has been issued. Each call opens its own
-                ' connection, so a failure partway through can leave some counts lowered and
-                ' others not.
-                UpdateCategoryMapCountMapRemoved(MapCategory)
-                ' Every map is also counted under "All Maps", so that total drops as well.
-                UpdateCategoryMapCountMapRemoved("All Maps")
+            Try
+                If _dbDatabase.State = ConnectionState.Open Then
+                    myCommandMapDelete.ExecuteNonQuery()
+                    ' These run only after the delete has been issued. Each call opens its own
+                    ' connection, so a failure partway through can leave some counts lowered and
+                    ' others not.
+                    UpdateCategoryMapCountMapRemoved(MapCategory)
+                    ' Every map is also counted under "All Maps", so that total drops as well.
+                    UpdateCategoryMapCountMapRemoved("All Maps")
 
-                ' The "Mindjet Connect Maps" count is lowered only when MapConnect is exactly -1.
-                ' Any other value, including 1, leaves that count unchanged.
-                If MapConnect = -1 Then
-                    UpdateCategoryMapCountMapRemoved("Mindjet Connect Maps")
+                    ' The "Mindjet Connect Maps" count is lowered only when MapConnect is exactly -1.
+                    ' Any other value, including 1, leaves that count unchanged.
+                    If MapConnect = -1 Then
+                        UpdateCategoryMapCountMapRemoved("Mindjet Connect Maps")
+                    End If
+
                 End If
-
-            End If
-            _dbDatabase.Close()
-            _dbDatabase.Dispose()
+            Finally
+                myCommandMapDelete.Dispose()
+                myCommandMapSelect.Dispose()
+                _dbDatabase.Close()
+                _dbDatabase.Dispose()
+            End Try
 
             ' Rebuilds the tiles for the category selected in the manager window, so the removed
             ' map's tile goes away.
