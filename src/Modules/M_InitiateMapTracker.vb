@@ -4,7 +4,7 @@ Imports MAPforMindManager.Forms
 Namespace Modules
 ''' <summary>
 ''' On add-in load this module fills in settings and creates the catalog file when neither known
-''' database file exists.
+''' database file nor the configured one exists.
 ''' </summary>
 Module M_InitiateMapTracker
 
@@ -63,15 +63,15 @@ Module M_InitiateMapTracker
 
 
         'Check if MapTracker is Installed
-        If F_MapTrackerIsInstalled() Then
+        If F_MapTrackerIsInstalled() OrElse File.Exists(My.Settings.mtDefaultDatabasePath) Then
 
             'Initiate the database as established pre 4.1 international through to 1.3
         ElseIf F_MapTrackerIsInstalled() = True Then
 
         Else
 
-            ' The database is created only when neither file exists; an existing catalog is never
-            ' replaced here.
+            ' The database is created only when neither known file nor the configured one
+            ' exists; an existing catalog is never replaced here.
             Try
                 S_CreateDatabase(My.Settings.mtDefaultDatabasePath)
             Catch ex As Exception
@@ -96,135 +96,138 @@ Module M_InitiateMapTracker
                 "Data Source = " & dBasePath & ";Version=3;Pooling=True;Max Pool Size=100;")
 
         db.Open()
-        'Before creating any tables we need to set the auto vacuum to allow a long term database
-        Using cmdAutoVacuum As SQLiteCommand = New SQLiteCommand()
-            cmdAutoVacuum.Connection = _
-                db
-            ' SQLite only accepts a change to auto_vacuum on a database with no tables yet. A
-            ' value of 1 gives full mode, which returns freed pages to the file on each commit.
-            cmdAutoVacuum.CommandText = _
-                "PRAGMA auto_vacuum = 1;"
-            cmdAutoVacuum.ExecuteNonQuery()
-        End Using
-        'Create the table for the categories followed by the maps
-        Using cmdCreateCategoryTable As SQLiteCommand = New SQLiteCommand()
-            cmdCreateCategoryTable.Connection = _
-                db
-            ' CategoryName is the primary key, so inserting a duplicate name fails;
-            ' AddNewCategoryToMapManagerDatabase checks for the name before inserting.
-            cmdCreateCategoryTable.CommandText = _
-                "CREATE TABLE MapCategories(" & _
-                "CategoryName VARCHAR(50) PRIMARY KEY ASC, CategoryImage BLOB, CategoryDescription VARCHAR(255), CategoryMapCount INTEGER DEFAULT 0 NOT NULL)"
-            cmdCreateCategoryTable.ExecuteNonQuery()
-        End Using
+        Try
+            'Before creating any tables we need to set the auto vacuum to allow a long term database
+            Using cmdAutoVacuum As SQLiteCommand = New SQLiteCommand()
+                cmdAutoVacuum.Connection = _
+                    db
+                ' SQLite only accepts a change to auto_vacuum on a database with no tables yet. A
+                ' value of 1 gives full mode, which returns freed pages to the file on each commit.
+                cmdAutoVacuum.CommandText = _
+                    "PRAGMA auto_vacuum = 1;"
+                cmdAutoVacuum.ExecuteNonQuery()
+            End Using
+            'Create the table for the categories followed by the maps
+            Using cmdCreateCategoryTable As SQLiteCommand = New SQLiteCommand()
+                cmdCreateCategoryTable.Connection = _
+                    db
+                ' CategoryName is the primary key, so inserting a duplicate name fails;
+                ' AddNewCategoryToMapManagerDatabase checks for the name before inserting.
+                cmdCreateCategoryTable.CommandText = _
+                    "CREATE TABLE MapCategories(" & _
+                    "CategoryName VARCHAR(50) PRIMARY KEY ASC, CategoryImage BLOB, CategoryDescription VARCHAR(255), CategoryMapCount INTEGER DEFAULT 0 NOT NULL)"
+                cmdCreateCategoryTable.ExecuteNonQuery()
+            End Using
 
-        Using cmdCreateMapCollectionTable As SQLiteCommand = New SQLiteCommand()
-            cmdCreateMapCollectionTable.Connection = _
-                db
-            ' MapPath has no unique constraint; one row per path is kept only by the lookup in the
-            ' catalog module. The date and version columns are text.
-            cmdCreateMapCollectionTable.CommandText = _
-                "CREATE TABLE MapCollection(" & _
-                "MapID VARCHAR(24) UNIQUE NOT NULL, " & _
-                "MapTitle VARCHAR(255), " & _
-                "MapSubject VARCHAR(64), " & _
-                "MapAuthor VARCHAR(64), " & _
-                "MapEmail VARCHAR(128), " & _
-                "MapManager VARCHAR(64), " & _
-                "MapCompany VARCHAR(64), " & _
-                "MapCategory VARCHAR(64), " & _
-                "MapKeywords VARCHAR(64)," & _
-                "MapComments VARCHAR(192), " & _
-                "MapPath TEXT, " & _
-                "MapImage BLOB, " & _
-                "MapConnect INTEGER DEFAULT 0, " & _
-                "MapAccessedTime VARCHAR(50), " & _
-                "MapCreatedBy VARCHAR(128), " & _
-                "MapCreatedTime VARCHAR(50), " & _
-                "MapModifiedTime VARCHAR(50), " & _
-                "MapPrintedTime VARCHAR(50), " & _
-                "MapVersion VARCHAR(10), " & _
-                "MapLocation TEXT) "
-            cmdCreateMapCollectionTable.ExecuteNonQuery()
-        End Using
-        'Now we need to set up some default categories
-        'First up we'll sort out the "Uncategorized" option. 
-        Using cmdInsertSqlDefault As SQLiteCommand = New SQLiteCommand()
-            cmdInsertSqlDefault.Connection = _
-                db
-            cmdInsertSqlDefault.CommandText = _
-                "INSERT INTO MapCategories " & _
-                "(CategoryName, CategoryImage, CategoryDescription, CategoryMapCount) " & _
-                "VALUES (@CategoryName, @CategoryImage, @CategoryDescription, @CategoryMapCount)"
+            Using cmdCreateMapCollectionTable As SQLiteCommand = New SQLiteCommand()
+                cmdCreateMapCollectionTable.Connection = _
+                    db
+                ' MapPath has no unique constraint; one row per path is kept only by the lookup in the
+                ' catalog module. The date and version columns are text.
+                cmdCreateMapCollectionTable.CommandText = _
+                    "CREATE TABLE MapCollection(" & _
+                    "MapID VARCHAR(24) UNIQUE NOT NULL, " & _
+                    "MapTitle VARCHAR(255), " & _
+                    "MapSubject VARCHAR(64), " & _
+                    "MapAuthor VARCHAR(64), " & _
+                    "MapEmail VARCHAR(128), " & _
+                    "MapManager VARCHAR(64), " & _
+                    "MapCompany VARCHAR(64), " & _
+                    "MapCategory VARCHAR(64), " & _
+                    "MapKeywords VARCHAR(64)," & _
+                    "MapComments VARCHAR(192), " & _
+                    "MapPath TEXT, " & _
+                    "MapImage BLOB, " & _
+                    "MapConnect INTEGER DEFAULT 0, " & _
+                    "MapAccessedTime VARCHAR(50), " & _
+                    "MapCreatedBy VARCHAR(128), " & _
+                    "MapCreatedTime VARCHAR(50), " & _
+                    "MapModifiedTime VARCHAR(50), " & _
+                    "MapPrintedTime VARCHAR(50), " & _
+                    "MapVersion VARCHAR(10), " & _
+                    "MapLocation TEXT) "
+                cmdCreateMapCollectionTable.ExecuteNonQuery()
+            End Using
+            'Now we need to set up some default categories
+            'First up we'll sort out the "Uncategorized" option. 
+            Using cmdInsertSqlDefault As SQLiteCommand = New SQLiteCommand()
+                cmdInsertSqlDefault.Connection = _
+                    db
+                cmdInsertSqlDefault.CommandText = _
+                    "INSERT INTO MapCategories " & _
+                    "(CategoryName, CategoryImage, CategoryDescription, CategoryMapCount) " & _
+                    "VALUES (@CategoryName, @CategoryImage, @CategoryDescription, @CategoryMapCount)"
 
-            With _
-                    cmdInsertSqlDefault
-                .Parameters.Add( _
-                    "@CategoryName", DbType.String).Value = "Uncategorized"
-                ' A missing image file throws here, leaving the later default categories
-                ' uninserted, and the exception reaches the message box in S_InitiateSettings.
-                .Parameters.Add( _
-                    "@CategoryImage", DbType.Binary).Value = _
-                     System.IO.File.ReadAllBytes(MtMVariables.mMAppPath & "Resources\Images\Uncategorised.png")
-                .Parameters.Add( _
-                    "@CategoryDescription", DbType.String).Value = "All uncategorized map listed in the database."
-                .Parameters.Add( _
-                    "@CategoryMapCount", DbType.Int32).Value = 0
-            End With
+                With _
+                        cmdInsertSqlDefault
+                    .Parameters.Add( _
+                        "@CategoryName", DbType.String).Value = "Uncategorized"
+                    ' A missing image file throws here, leaving the later default categories
+                    ' uninserted, and the exception reaches the message box in S_InitiateSettings.
+                    .Parameters.Add( _
+                        "@CategoryImage", DbType.Binary).Value = _
+                         System.IO.File.ReadAllBytes(MtMVariables.mMAppPath & "Resources\Images\Uncategorised.png")
+                    .Parameters.Add( _
+                        "@CategoryDescription", DbType.String).Value = "All uncategorized map listed in the database."
+                    .Parameters.Add( _
+                        "@CategoryMapCount", DbType.Int32).Value = 0
+                End With
 
-            cmdInsertSqlDefault.ExecuteNonQuery()
+                cmdInsertSqlDefault.ExecuteNonQuery()
 
-        End Using
-        'Secondly we'll put in the "All Maps" option
-        Using cmdInsertSqlAll As SQLiteCommand = New SQLiteCommand()
-            cmdInsertSqlAll.Connection = _
-                db
-            cmdInsertSqlAll.CommandText = _
-                "INSERT INTO MapCategories " & _
-                "(CategoryName, CategoryImage, CategoryDescription, CategoryMapCount) " & _
-                "VALUES (@CategoryName, @CategoryImage, @CategoryDescription, @CategoryMapCount)"
+            End Using
+            'Secondly we'll put in the "All Maps" option
+            Using cmdInsertSqlAll As SQLiteCommand = New SQLiteCommand()
+                cmdInsertSqlAll.Connection = _
+                    db
+                cmdInsertSqlAll.CommandText = _
+                    "INSERT INTO MapCategories " & _
+                    "(CategoryName, CategoryImage, CategoryDescription, CategoryMapCount) " & _
+                    "VALUES (@CategoryName, @CategoryImage, @CategoryDescription, @CategoryMapCount)"
 
-            With _
-                    cmdInsertSqlAll
-                .Parameters.Add( _
-                    "@CategoryName", DbType.String).Value = "All Maps"
-                .Parameters.Add( _
-                    "@CategoryImage", DbType.Binary).Value = _
-                     System.IO.File.ReadAllBytes(MtMVariables.mMAppPath & "Resources\Images\All_Maps.png")
-                .Parameters.Add( _
-                    "@CategoryDescription", DbType.String).Value = "All maps listed in the database."
-                .Parameters.Add( _
-                    "@CategoryMapCount", DbType.Int32).Value = 0
-            End With
+                With _
+                        cmdInsertSqlAll
+                    .Parameters.Add( _
+                        "@CategoryName", DbType.String).Value = "All Maps"
+                    .Parameters.Add( _
+                        "@CategoryImage", DbType.Binary).Value = _
+                         System.IO.File.ReadAllBytes(MtMVariables.mMAppPath & "Resources\Images\All_Maps.png")
+                    .Parameters.Add( _
+                        "@CategoryDescription", DbType.String).Value = "All maps listed in the database."
+                    .Parameters.Add( _
+                        "@CategoryMapCount", DbType.Int32).Value = 0
+                End With
 
-            cmdInsertSqlAll.ExecuteNonQuery()
-        End Using
-        'Thirdly we'll put in the Connect Maps option
-        Using cmdInsertSqlMjService As SQLiteCommand = New SQLiteCommand()
-            cmdInsertSqlMjService.Connection = _
-                db
-            cmdInsertSqlMjService.CommandText = _
-                "INSERT INTO MapCategories " & _
-                "(CategoryName, CategoryImage, CategoryDescription, CategoryMapCount) " & _
-                "VALUES (@CategoryName, @CategoryImage, @CategoryDescription, @CategoryMapCount)"
+                cmdInsertSqlAll.ExecuteNonQuery()
+            End Using
+            'Thirdly we'll put in the Connect Maps option
+            Using cmdInsertSqlMjService As SQLiteCommand = New SQLiteCommand()
+                cmdInsertSqlMjService.Connection = _
+                    db
+                cmdInsertSqlMjService.CommandText = _
+                    "INSERT INTO MapCategories " & _
+                    "(CategoryName, CategoryImage, CategoryDescription, CategoryMapCount) " & _
+                    "VALUES (@CategoryName, @CategoryImage, @CategoryDescription, @CategoryMapCount)"
 
-            With _
-                    cmdInsertSqlMjService
-                .Parameters.Add( _
-                    "@CategoryName", DbType.String).Value = "Mindjet Connect Maps"
-                .Parameters.Add( _
-                    "@CategoryImage", DbType.Binary).Value = _
-                     System.IO.File.ReadAllBytes(MtMVariables.mMAppPath & "Resources\Images\Mindjet_Connect_Maps.png")
-                .Parameters.Add( _
-                    "@CategoryDescription", DbType.String).Value = _
-                        "All Mindjet Connect maps listed in the database."
-                .Parameters.Add( _
-                    "@CategoryMapCount", DbType.Int32).Value = 0
-            End With
+                With _
+                        cmdInsertSqlMjService
+                    .Parameters.Add( _
+                        "@CategoryName", DbType.String).Value = "Mindjet Connect Maps"
+                    .Parameters.Add( _
+                        "@CategoryImage", DbType.Binary).Value = _
+                         System.IO.File.ReadAllBytes(MtMVariables.mMAppPath & "Resources\Images\Mindjet_Connect_Maps.png")
+                    .Parameters.Add( _
+                        "@CategoryDescription", DbType.String).Value = _
+                            "All Mindjet Connect maps listed in the database."
+                    .Parameters.Add( _
+                        "@CategoryMapCount", DbType.Int32).Value = 0
+                End With
 
-            cmdInsertSqlMjService.ExecuteNonQuery()
-        End Using
-        db.Close()
+                cmdInsertSqlMjService.ExecuteNonQuery()
+            End Using
+        Finally
+            db.Close()
+        End Try
     End Sub
     Public Sub S_VacuumDatabase()
         Dim db As SQLiteConnection
@@ -241,6 +244,7 @@ Module M_InitiateMapTracker
                 cmdVacuum.CommandText = "VACUUM;"
                 cmdVacuum.ExecuteNonQuery()
             End Using
+            db.Close()
         Else
             Dim msgFrm As New MtFrmMessagebox
             msgFrm.lblMessageText.Text = "There are currently open connections on the database. Please try again later."
