@@ -57,9 +57,11 @@ Public Class frmTcalc
         ' Else.
         strCombo = CStr(ComboBox1.SelectedIndex)
         Number1 = CDbl(Label1.Text)
-        ' Both texts are parsed on every selection, even for Squared, Root, Sin, Cos and Log,
-        ' which ignore Number2. Both must hold text CDbl accepts.
-        Number2 = CDbl(TextBox1.Text)
+        ' Factor is parsed only for the operations that use Number2 (indices 0 to 4). Label1, and
+        ' Factor for those operations, must hold text CDbl accepts.
+        If ComboBox1.SelectedIndex >= 0 AndAlso ComboBox1.SelectedIndex <= 4 Then
+            Number2 = CDbl(TextBox1.Text)
+        End If
 
         Select Case strCombo
             Case Is = "0"
@@ -111,7 +113,7 @@ Public Class frmTcalc
                 Label6.Text = Total.ToString("N10")
             Case Is = "9"
                 ' Log
-                If Number1 > 1 Then
+                If Number1 > 0 Then
                     Total = Math.Log10(Number1)
                     Label4.Text = Total.ToString("N10")
                     Label6.Text = Total.ToString("N10")
