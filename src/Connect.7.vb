@@ -154,10 +154,10 @@ Partial Public Class Connect
 
             If [aS].Count > 0 Then
                 For Each Resources_str As String In [aS]
-                    ' Resources are deduplicated by substring, so a string already contained in
+                    ' Resources are deduplicated by whole entry, so a string already listed in
                     ' sResourceNames is skipped. Every entry ends with ", ", so "A" then "B" gives
                     ' "A, B, ".
-                    If Not sResourceNames.Contains(Resources_str) Then
+                    If Not (", " & sResourceNames).Contains(", " & Resources_str & ", ") Then
                         sResourceNames = sResourceNames & Resources_str.ToString & ", "
                     End If
                 Next
