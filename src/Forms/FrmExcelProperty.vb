@@ -53,32 +53,34 @@ Public Class FrmExcelProperty
 
         'Declare the variables of type workbook and worksheet
         Dim objExcelApp As Excel.Application
-        Dim objExcelBook As Excel.Workbook
-        Dim objExcelSheet As Excel.Worksheet
+        Dim objExcelBook As Excel.Workbook = Nothing
+        Dim objExcelSheet As Excel.Worksheet = Nothing
 
         'Create a new instance of Excel
         objExcelApp = New Excel.Application
 
-        'Connect to the requested workbook
-        objExcelBook = objExcelApp.Workbooks.Open(excelFilePath)
+        Try
+            'Connect to the requested workbook
+            objExcelBook = objExcelApp.Workbooks.Open(excelFilePath)
 
-        'Don't show Excel
-        objExcelApp.Visible = False
+            'Don't show Excel
+            objExcelApp.Visible = False
 
-        For Each objExcelSheet In objExcelBook.Worksheets
-            Me.cboSpreadsheetWorkbook.Items.Add(objExcelSheet.Name)
-        Next
+            For Each objExcelSheet In objExcelBook.Worksheets
+                Me.cboSpreadsheetWorkbook.Items.Add(objExcelSheet.Name)
+            Next
+        Finally
+            'Close the spreadsheet without saving changes.
+            If objExcelBook IsNot Nothing Then objExcelBook.Close()
 
-        'Close the spreadsheet without saving changes.
-        objExcelBook.Close()
+            'Quit Excel 
+            objExcelApp.Quit()
 
-        'Quit Excel 
-        objExcelApp.Quit()
-
-        'clean up the excel instances
-        ReleaseObject(objExcelSheet)
-        ReleaseObject(objExcelBook)
-        ReleaseObject(objExcelApp)
+            'clean up the excel instances
+            If objExcelSheet IsNot Nothing Then ReleaseObject(objExcelSheet)
+            If objExcelBook IsNot Nothing Then ReleaseObject(objExcelBook)
+            ReleaseObject(objExcelApp)
+        End Try
 
         'Enables the combobox Workbook selector
         cboSpreadsheetWorkbook.Enabled = True
@@ -94,62 +96,64 @@ Public Class FrmExcelProperty
 
         'Declare the variables of type workbook and worksheet
         Dim objExcelApp As Excel.Application
-        Dim objExcelBook As Excel.Workbook
-        Dim objExcelSheet As Excel.Worksheet
+        Dim objExcelBook As Excel.Workbook = Nothing
+        Dim objExcelSheet As Excel.Worksheet = Nothing
+        Dim objExcelRange As Excel.Range = Nothing
 
         'Create a new instance of Excel
         objExcelApp = New Excel.Application
 
-        'Connect to the requested workbook
-        objExcelBook = objExcelApp.Workbooks.Open(excelPropertyFile)
+        Try
+            'Connect to the requested workbook
+            objExcelBook = objExcelApp.Workbooks.Open(excelPropertyFile)
 
-        'Enable the sheet that we want to use
-        objExcelSheet = objExcelBook.Worksheets(excelPropertySheet)
+            'Enable the sheet that we want to use
+            objExcelSheet = objExcelBook.Worksheets(excelPropertySheet)
 
-        'Don't show Excel
-        objExcelApp.Visible = False
+            'Don't show Excel
+            objExcelApp.Visible = False
 
-        'Set the properties for the Custom Property
-        Dim objExcelRange As Excel.Range
-        objExcelRange = objExcelSheet.Range(excelPropertyRange)
+            'Set the properties for the Custom Property
+            objExcelRange = objExcelSheet.Range(excelPropertyRange)
 
-        'Check the selected property type and add the correct custom property format type for it
-        Select Case excelPropertyType
-            ' These strings must match the cboPropertyType items exactly. Any other text leaves
-            ' the format the property was created with.
-            Case "Number"
-                excelProperty.CustomPropertyFormat.FormatType = Mindjet.MindManager.Interop.MmCustomPropertyFormatType.mmCustomPropertyFormatTypeReal
-            Case "Currency"
-                excelProperty.CustomPropertyFormat.FormatType = Mindjet.MindManager.Interop.MmCustomPropertyFormatType.mmCustomPropertyFormatTypeCurrency
-                excelProperty.CustomPropertyFormat.CurrencySymbol = excelCurrencyType
-            Case "Percentage"
-                excelProperty.CustomPropertyFormat.FormatType = Mindjet.MindManager.Interop.MmCustomPropertyFormatType.mmCustomPropertyFormatTypePercentage
-        End Select
+            'Check the selected property type and add the correct custom property format type for it
+            Select Case excelPropertyType
+                ' These strings must match the cboPropertyType items exactly. Any other text leaves
+                ' the format the property was created with.
+                Case "Number"
+                    excelProperty.CustomPropertyFormat.FormatType = Mindjet.MindManager.Interop.MmCustomPropertyFormatType.mmCustomPropertyFormatTypeReal
+                Case "Currency"
+                    excelProperty.CustomPropertyFormat.FormatType = Mindjet.MindManager.Interop.MmCustomPropertyFormatType.mmCustomPropertyFormatTypeCurrency
+                    excelProperty.CustomPropertyFormat.CurrencySymbol = excelCurrencyType
+                Case "Percentage"
+                    excelProperty.CustomPropertyFormat.FormatType = Mindjet.MindManager.Interop.MmCustomPropertyFormatType.mmCustomPropertyFormatTypePercentage
+            End Select
 
-        If IsNumeric(objExcelRange.Value) Then
-            excelPropertyValue = CDbl(objExcelRange.Value)
-            excelProperty.Value = CDbl(objExcelRange.Value) 'get the current value        
-            If objExcelRange.HasFormula = True Then
-                ' A formula cell's value comes from Excel, so the property is locked against edits
-                ' in the map.
-                excelProperty.ReadOnly = True
+            If IsNumeric(objExcelRange.Value) Then
+                excelPropertyValue = CDbl(objExcelRange.Value)
+                excelProperty.Value = CDbl(objExcelRange.Value) 'get the current value        
+                If objExcelRange.HasFormula = True Then
+                    ' A formula cell's value comes from Excel, so the property is locked against edits
+                    ' in the map.
+                    excelProperty.ReadOnly = True
+                Else
+                    excelProperty.ReadOnly = False
+                End If
             Else
-                excelProperty.ReadOnly = False
+                MsgBox("The cell entered does not contain a numerical value.", MsgBoxStyle.Critical, "MAP Excel Property Error")
             End If
-        Else
-            MsgBox("The cell entered does not contain a numerical value.", MsgBoxStyle.Critical, "MAP Excel Property Error")
-        End If
+        Finally
+            'Close the spreadsheet
+            If objExcelBook IsNot Nothing Then objExcelBook.Close()
 
-        'Close the spreadsheet
-        objExcelBook.Close()
-
-        'Quit Excel and release objects
-        objExcelApp.Quit()
-        ' Released innermost first: range, sheet, workbook, then the application that owns them.
-        ReleaseObject(objExcelRange)
-        ReleaseObject(objExcelSheet)
-        ReleaseObject(objExcelBook)
-        ReleaseObject(objExcelApp)
+            'Quit Excel and release objects
+            objExcelApp.Quit()
+            ' Released innermost first: range, sheet, workbook, then the application that owns them.
+            If objExcelRange IsNot Nothing Then ReleaseObject(objExcelRange)
+            If objExcelSheet IsNot Nothing Then ReleaseObject(objExcelSheet)
+            If objExcelBook IsNot Nothing Then ReleaseObject(objExcelBook)
+            ReleaseObject(objExcelApp)
+        End Try
 
     End Sub
 
