@@ -64,6 +64,7 @@ Partial Public Class Connect
 
         If bool_Hyperlinks Then
             Dim top As Topic = OMapMm.ActiveDocument.Selection.PrimaryTopic
+            Dim copyFailed As Boolean = False
             For Each link As Hyperlink In top.Hyperlinks
                 ' A failure on one link shows the exception text and moves on to the next link.
                 ' The subtopic made before the failure stays in the map.
@@ -96,6 +97,7 @@ Partial Public Class Connect
                     If link.TopicLabelName.Length > 0 Then lin.TopicLabelName = link.TopicLabelName
 
                 Catch ex As Exception
+                    copyFailed = True
                     MsgBox(ex.ToString)
                 End Try
 
@@ -103,8 +105,8 @@ Partial Public Class Connect
             Next
 
             ' Originals are removed only after the copy loop has finished, so no copy reads from a
-            ' link that is already gone.
-            If bool_Remove Then
+            ' link that is already gone, and they are kept if any copy failed.
+            If bool_Remove AndAlso Not copyFailed Then
                 For i As Integer = 1 To top.Hyperlinks.Count
                     top.Hyperlinks.Remove(1)
                 Next
