@@ -60,7 +60,7 @@ Partial Public Class Connect
 
                 ' Effort is read in minutes, so any amount above zero counts. And evaluates both
                 ' sides for every item, while Any stops at the first match.
-                If (From oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection _
+                If (From oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)() _
              Where oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.GetEffort(Mindjet.MindManager.Interop.MmDurationUnit.mmDurationUnitMinute) > 0).Any = True Then
                     ' False here means a qualifying topic was found, which is the reverse of the
                     ' topic-only checks further down.
@@ -80,7 +80,7 @@ Partial Public Class Connect
     ''' name must stay identical.
     ''' </summary>
     Public Shared Sub cmd_MapTaskEffortWeeks_Click() Handles cmd_MapTaskEffortWeeks.Click
-        For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
+        For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
             If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 If oItem.Task.HasEffort = True Then
                     If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -117,7 +117,7 @@ Partial Public Class Connect
         If OMapMm.Application.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
 
-                If (From oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection _
+                If (From oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)() _
             Where oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.GetEffort(Mindjet.MindManager.Interop.MmDurationUnit.mmDurationUnitMinute) > 0).Any = True Then
                     flgQuickCheck = False
                 End If
@@ -134,7 +134,7 @@ Partial Public Class Connect
     ''' This is the months counterpart; both occurrences of "#TEmths" must stay identical.
     ''' </summary>
     Public Shared Sub cMapTaskEffortMonths_Click() Handles cmd_MapTaskEffortMonths.Click
-        For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
+        For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
             If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 If oItem.Task.HasEffort = True Then
                     If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -191,7 +191,7 @@ Partial Public Class Connect
     ''' effort.
     ''' </summary>
     Public Shared Sub cMapNumberOfSubTopics_Click() Handles cmd_MapNumberOfSubTopics.Click
-		For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
+		For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
             If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
                     Dim HasItem As Boolean = False
@@ -226,8 +226,8 @@ Partial Public Class Connect
         If OMapMm.Application.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
 
-                If (From oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection _
-             Where oItem.Type <> MmDocumentObjectType.mmDocumentObjectTypeTopic).Any = True Then
+                If (From oItem As Object In OMapMm.ActiveDocument.Selection _
+             Where Not TypeOf oItem Is Mindjet.MindManager.Interop.Topic).Any = True Then
                     flgQuickCheck = False
                 End If
 
@@ -240,7 +240,7 @@ Partial Public Class Connect
         End If
     End Sub
     Public Shared Sub cMapNumberOfDescendants_Click() Handles cmd_MapNumberOfDescendants.Click
-		For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
+		For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
             If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
                     Dim HasItem As Boolean = False
@@ -277,8 +277,8 @@ Partial Public Class Connect
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
 
 
-                If (From oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection _
-             Where oItem.Type <> MmDocumentObjectType.mmDocumentObjectTypeTopic).Any = True Then
+                If (From oItem As Object In OMapMm.ActiveDocument.Selection _
+             Where Not TypeOf oItem Is Mindjet.MindManager.Interop.Topic).Any = True Then
                     flgQuickCheck = False
                 End If
 
@@ -291,7 +291,7 @@ Partial Public Class Connect
         End If
     End Sub
     Public Shared Sub cMapTopicLevel_Click() Handles cmd_MapTopiclevel.Click
-		For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
+		For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
             If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
                     Dim HasItem As Boolean = False
@@ -326,8 +326,8 @@ Partial Public Class Connect
         If OMapMm.Application.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
 
-                If (From oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection _
-             Where oItem.Type <> MmDocumentObjectType.mmDocumentObjectTypeTopic).Any = True Then
+                If (From oItem As Object In OMapMm.ActiveDocument.Selection _
+             Where Not TypeOf oItem Is Mindjet.MindManager.Interop.Topic).Any = True Then
                     flgQuickCheck = False
                 End If
 
@@ -340,7 +340,7 @@ Partial Public Class Connect
         End If
     End Sub
     Public Shared Sub cmd_MapRevisionNumber_Click() Handles cmd_MapRevisionNumber.Click
-        For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
+        For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
             If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
                     Dim HasItem As Boolean = False
@@ -374,8 +374,8 @@ Partial Public Class Connect
         If OMapMm.Application.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
 
-                If (From oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection _
-             Where oItem.Type <> MmDocumentObjectType.mmDocumentObjectTypeTopic).Any = True Then
+                If (From oItem As Object In OMapMm.ActiveDocument.Selection _
+             Where Not TypeOf oItem Is Mindjet.MindManager.Interop.Topic).Any = True Then
                     flgQuickCheck = False
                 End If
 
@@ -388,7 +388,7 @@ Partial Public Class Connect
         End If
     End Sub
 	Public Shared Sub cmd_TopicChangeDateAndTime_Click() Handles cmd_TopicChangeDateAndTime.Click
-		For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
+		For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
 			If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
 				If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
 					Dim HasItem As Boolean = False
@@ -423,8 +423,8 @@ Partial Public Class Connect
         If OMapMm.Application.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
 
-                If (From oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection _
-             Where oItem.Type <> MmDocumentObjectType.mmDocumentObjectTypeTopic).Any = True Then
+                If (From oItem As Object In OMapMm.ActiveDocument.Selection _
+             Where Not TypeOf oItem Is Mindjet.MindManager.Interop.Topic).Any = True Then
                     flgQuickCheck = False
                 End If
 

@@ -24,7 +24,7 @@ Partial Public Class Connect
         Dim oTopicItem As Mindjet.MindManager.Interop.Topic
         Dim bCustPropItemExists As Boolean
 
-        For Each oTopicItem In OMapMm.ActiveDocument.Selection
+        For Each oTopicItem In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
             ' Items whose Type is not a topic are skipped without any message.
             If oTopicItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 ' If No data table for selection, add table.
@@ -84,7 +84,7 @@ Partial Public Class Connect
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
                 ' Any stops at the first selected item whose Type is not a topic, so one such item
                 ' is enough to disable the command.
-                If (From oItem As Topic In OMapMm.ActiveDocument.Selection).Any(Function(oItem) oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic) Then
+                If (From oItem As DocumentObject In OMapMm.ActiveDocument.Selection).Any(Function(oItem) oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic) Then
                     bDisable = False
                 End If
                 ' bDisable stays True only when no non-topic item was found, and that case enables
@@ -106,7 +106,7 @@ Partial Public Class Connect
         Dim oTopicItem As Mindjet.MindManager.Interop.Topic
         Dim bCustPropItemExists As Boolean
 
-        For Each oTopicItem In OMapMm.ActiveDocument.Selection
+        For Each oTopicItem In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
             If oTopicItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 ' If No data table for selection, add table.
                 If oTopicItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -147,7 +147,7 @@ Partial Public Class Connect
 
         If OMapMm(False).Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
-                If (From oItem As Topic In OMapMm.ActiveDocument.Selection).Any(Function(oItem) oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic) Then
+                If (From oItem As DocumentObject In OMapMm.ActiveDocument.Selection).Any(Function(oItem) oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic) Then
                     bDisable = False
                 End If
                 If bDisable = True Then
@@ -171,7 +171,7 @@ Partial Public Class Connect
         Dim bCustPropItemExists As Boolean
 
         'Iterate through all selected items
-        For Each oTopicItem In OMapMm.ActiveDocument.Selection
+        For Each oTopicItem In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
             'Evaluate if an item is a Topic
             If oTopicItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 'Check DataTable Status
@@ -218,7 +218,7 @@ Partial Public Class Connect
 
         If OMapMm(False).Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
-                If (From oItem As Topic In OMapMm.ActiveDocument.Selection).Any(Function(oItem) oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic) Then
+                If (From oItem As DocumentObject In OMapMm.ActiveDocument.Selection).Any(Function(oItem) oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic) Then
                     bDisable = False
                 End If
                 If bDisable = True Then
@@ -241,7 +241,7 @@ Partial Public Class Connect
         Dim bCustPropItemExists As Boolean
 
         'Iterate through all selected items
-        For Each oTopicItem In OMapMm.ActiveDocument.Selection
+        For Each oTopicItem In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
             'Evaluate if an item is a Topic
             If oTopicItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 'Check DataTable Status
@@ -289,7 +289,7 @@ Partial Public Class Connect
 
         If OMapMm(False).Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
-                If (From oItem As Topic In OMapMm.ActiveDocument.Selection).Any(Function(oItem) oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic) Then
+                If (From oItem As DocumentObject In OMapMm.ActiveDocument.Selection).Any(Function(oItem) oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic) Then
                     bDisable = False
                 End If
                 If bDisable = True Then
@@ -314,7 +314,7 @@ Partial Public Class Connect
         Dim oCustPropertyItem As CustomProperty
         Dim bCustPropItemExists As Boolean
 
-        For Each oTopicItem In OMapMm.ActiveDocument.Selection
+        For Each oTopicItem In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If oTopicItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 ' If No data table for selection, add table.
                 If oTopicItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -356,7 +356,7 @@ Partial Public Class Connect
 
         If OMapMm(False).Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
-                If (From oItem As Topic In OMapMm.ActiveDocument.Selection).Any(Function(oItem) oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic) Then
+                If (From oItem As DocumentObject In OMapMm.ActiveDocument.Selection).Any(Function(oItem) oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic) Then
                     bDisable = False
                 End If
                 If bDisable = True Then
@@ -377,7 +377,7 @@ Partial Public Class Connect
         Dim oCustPropertyItem As CustomProperty
         Dim bCustPropItemExists As Boolean
 
-        For Each oTopicItem In OMapMm.ActiveDocument.Selection
+        For Each oTopicItem In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If oTopicItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 ' If No data table for selection, add table.
                 If oTopicItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -417,7 +417,7 @@ Partial Public Class Connect
 
         If OMapMm(False).Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
-                If (From oItem As Topic In OMapMm.ActiveDocument.Selection).Any(Function(oItem) oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic) Then
+                If (From oItem As DocumentObject In OMapMm.ActiveDocument.Selection).Any(Function(oItem) oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic) Then
                     bDisable = False
                 End If
                 If bDisable = True Then
@@ -439,7 +439,7 @@ Partial Public Class Connect
         Dim oCustPropertyItem As CustomProperty
         Dim bCustPropItemExists As Boolean
 
-        For Each oTopicItem In OMapMm.ActiveDocument.Selection
+        For Each oTopicItem In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If oTopicItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 ' If No data table for selection, add table.
                 If oTopicItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -477,7 +477,7 @@ Partial Public Class Connect
 
         If OMapMm(False).Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
-                If (From oItem As Topic In OMapMm.ActiveDocument.Selection).Any(Function(oItem) oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic) Then
+                If (From oItem As DocumentObject In OMapMm.ActiveDocument.Selection).Any(Function(oItem) oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic) Then
                     bDisable = False
                 End If
                 If bDisable = True Then
@@ -497,7 +497,7 @@ Partial Public Class Connect
         Dim oCustPropertyItem As CustomProperty
         Dim bCustPropItemExists As Boolean
 
-        For Each oTopicItem In OMapMm.ActiveDocument.Selection
+        For Each oTopicItem In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If oTopicItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 ' If No data table for selection, add table.
                 If oTopicItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -541,7 +541,7 @@ Partial Public Class Connect
 
         If OMapMm(False).Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
-                If (From oItem As Topic In OMapMm.ActiveDocument.Selection).Any(Function(oItem) oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic) Then
+                If (From oItem As DocumentObject In OMapMm.ActiveDocument.Selection).Any(Function(oItem) oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic) Then
                     bDisable = False
                 End If
                 If bDisable = True Then

@@ -33,7 +33,7 @@ Partial Public Class Connect
         ' Adds custom property values for company name to the Extended Properties dialog in MindManager.
 
         Dim customprop As CustomProperty
-        For Each t As Topic In OMapMm.ActiveDocument.Selection
+        For Each t As Topic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If t.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 If t.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
                     Dim custompropertyExists As Boolean = False

@@ -49,7 +49,7 @@ Partial Public Class Connect
             fMarginAdjust = True
         End If
 
-        For Each oTopic As MindManager.Interop.Topic In oSelection
+        For Each oTopic As MindManager.Interop.Topic In oSelection.OfType(Of MindManager.Interop.Topic)()
             ' The central topic is never resized. Selected objects that are not topics are passed
             ' over.
             If oTopic.Type = MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic AndAlso oTopic.IsCentralTopic = False Then
@@ -85,7 +85,7 @@ Partial Public Class Connect
             fMarginAdjust = True
         End If
 
-        For Each oTopic As MindManager.Interop.Topic In oSelection
+        For Each oTopic As MindManager.Interop.Topic In oSelection.OfType(Of MindManager.Interop.Topic)()
             If oTopic.Type = MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic AndAlso oTopic.IsCentralTopic = False Then
                 'call to function 
                 CMapTopicLengthApply(200, oTopic)
@@ -117,7 +117,7 @@ Partial Public Class Connect
             fMarginAdjust = True
         End If
 
-        For Each oTopic As MindManager.Interop.Topic In oSelection
+        For Each oTopic As MindManager.Interop.Topic In oSelection.OfType(Of MindManager.Interop.Topic)()
             If oTopic.Type = MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic AndAlso oTopic.IsCentralTopic = False Then
                 'call to function 
                 CMapTopicLengthApply(225, oTopic)
@@ -149,7 +149,7 @@ Partial Public Class Connect
             fMarginAdjust = True
         End If
 
-        For Each oTopic As MindManager.Interop.Topic In oSelection
+        For Each oTopic As MindManager.Interop.Topic In oSelection.OfType(Of MindManager.Interop.Topic)()
             If oTopic.Type = MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic AndAlso oTopic.IsCentralTopic = False Then
                 'call to function 
                 CMapTopicLengthApply(250, oTopic)
@@ -181,7 +181,7 @@ Partial Public Class Connect
             fMarginAdjust = True
         End If
 
-        For Each oTopic As MindManager.Interop.Topic In oSelection
+        For Each oTopic As MindManager.Interop.Topic In oSelection.OfType(Of MindManager.Interop.Topic)()
             If oTopic.Type = MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic AndAlso oTopic.IsCentralTopic = False Then
                 'call to function 
                 CMapTopicLengthApply(275, oTopic)
@@ -213,7 +213,7 @@ Partial Public Class Connect
             fMarginAdjust = True
         End If
 
-        For Each oTopic As MindManager.Interop.Topic In oSelection
+        For Each oTopic As MindManager.Interop.Topic In oSelection.OfType(Of MindManager.Interop.Topic)()
             If oTopic.Type = MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic AndAlso oTopic.IsCentralTopic = False Then
                 'call to function 
                 CMapTopicLengthApply(300, oTopic)
@@ -245,7 +245,7 @@ Partial Public Class Connect
             fMarginAdjust = True
         End If
 
-        For Each oTopic As MindManager.Interop.Topic In oSelection
+        For Each oTopic As MindManager.Interop.Topic In oSelection.OfType(Of MindManager.Interop.Topic)()
             If oTopic.Type = MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic AndAlso oTopic.IsCentralTopic = False Then
                 'call to function 
                 CMapTopicLengthApply(325, oTopic)
@@ -277,7 +277,7 @@ Partial Public Class Connect
             fMarginAdjust = True
         End If
 
-        For Each oTopic As MindManager.Interop.Topic In oSelection
+        For Each oTopic As MindManager.Interop.Topic In oSelection.OfType(Of MindManager.Interop.Topic)()
             If oTopic.Type = MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic AndAlso oTopic.IsCentralTopic = False Then
                 'call to function 
                 CMapTopicLengthApply(350, oTopic)
@@ -309,7 +309,7 @@ Partial Public Class Connect
             fMarginAdjust = True
         End If
 
-        For Each oTopic As MindManager.Interop.Topic In oSelection
+        For Each oTopic As MindManager.Interop.Topic In oSelection.OfType(Of MindManager.Interop.Topic)()
             If oTopic.Type = MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic AndAlso oTopic.IsCentralTopic = False Then
                 'call to function 
                 CMapTopicLengthApply(375, oTopic)
@@ -341,7 +341,7 @@ Partial Public Class Connect
             fMarginAdjust = True
         End If
 
-        For Each oTopic As MindManager.Interop.Topic In oSelection
+        For Each oTopic As MindManager.Interop.Topic In oSelection.OfType(Of MindManager.Interop.Topic)()
             If oTopic.Type = MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic AndAlso oTopic.IsCentralTopic = False Then
                 'call to function 
                 CMapTopicLengthApply(400, oTopic)
@@ -655,7 +655,7 @@ Partial Public Class Connect
                 Exit Sub
             End If
 
-            For Each oTopic In oDoc.Selection
+            For Each oTopic In oDoc.Selection.OfType(Of MindManager.Interop.Topic)()
                 If oTopic.HasHyperlink Then
                     For Each oHyperlink As MindManager.Interop.Hyperlink In oTopic.Hyperlinks
                         ' The test looks for these markers anywhere in the address, not only at

@@ -516,7 +516,7 @@ Partial Public Class Connect
 
                     Try
 
-                        For Each OTopic In ODoc.Selection
+                        For Each OTopic In ODoc.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
                             ' Locking stores the current user name in a custom attribute on the
                             ' topic and adds the padlock icon. Unlocking requires the same user
                             ' name; anyone else gets the message, once for each such topic in the

@@ -279,7 +279,7 @@ Partial Public Class Connect
             Try
                 ' Each selected topic gets its own finder. The finder is started and stopped at
                 ' once, then cleared before the next topic is processed.
-                For Each tTopicObj As Topic In OMapMm.ActiveDocument.Selection
+                For Each tTopicObj As Topic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
                     tf_TsTopicFinder = tTopicObj.NewTopicFinder
                     tf_TsTopicFinder.IncludeTopicTypes = 0
                     tf_TsTopicFinder.PassCriteria = MmIteratorPassCriteria.mmIteratorPassCriteriaAll

@@ -310,7 +310,7 @@ Partial Public Class Connect
 
       Try
         ' cycle thru the selected topics and sweep the current stuff
-        For Each mmTopic As Topic In oDocument.Selection
+        For Each mmTopic As Topic In oDocument.Selection.OfType(Of Topic)()
 
           'Bullets oder doppelte Bullets entfernen:
           mmTopic.Text = System.Text.RegularExpressions.Regex.Replace(mmTopic.Text, "[\u2022\u00B7]", "")
@@ -482,7 +482,7 @@ Partial Public Class Connect
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
 
         ' cycle thru the selected topics and sweep the current stuff
-        For Each oTopic As Topic In OMapMm.ActiveDocument.Selection
+        For Each oTopic As Topic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
           SweepMap(oTopic)
         Next
 

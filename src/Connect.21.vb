@@ -262,9 +262,8 @@ Partial Public Class Connect
             Try
                 Dim ws1 As MsgBoxResult
 
-                ' Every selected object is cast to Topic; a selection holding anything else throws
-                ' into the inner Catch.
-                For Each OMapMmOTopic As Mindjet.MindManager.Interop.Topic In OMapMmDoc.Selection
+                ' Selected objects that are not topics are skipped.
+                For Each OMapMmOTopic As Mindjet.MindManager.Interop.Topic In OMapMmDoc.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
                     Dim s As String = OMapMmOTopic.Text
                     If myRegex.IsMatch(s) Then
                         ' The conversion uses the current culture, so the decimal and group

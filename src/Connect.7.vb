@@ -327,7 +327,7 @@ Partial Public Class Connect
                         End If
                     Next
                 Else
-                    For Each oTopic In oDocument.Selection
+                    For Each oTopic In oDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
                         If Not oTopic.Notes.IsEmpty Then
                             oNotes = oTopic.Notes
                             oNotes.SetSelection(1, -1)
@@ -384,7 +384,7 @@ Partial Public Class Connect
         If OMapMm.ActiveDocument.Selection.Count > 0 Then
             ' The command is enabled only when every selected item is a topic. With an empty
             ' selection, pEnabled is left unchanged.
-            If (From oItem As Topic In OMapMm.ActiveDocument.Selection Where oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic).Any Then
+            If (From oItem As DocumentObject In OMapMm.ActiveDocument.Selection Where oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic).Any Then
                 bState = False
             End If
 
@@ -417,7 +417,7 @@ Partial Public Class Connect
         Dim bState As Boolean
         bState = True
         If OMapMm.ActiveDocument.Selection.Count > 0 Then
-            If (From oItem As Topic In OMapMm.ActiveDocument.Selection Where oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic).Any Then
+            If (From oItem As DocumentObject In OMapMm.ActiveDocument.Selection Where oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic).Any Then
                 bState = False
             End If
 
@@ -667,7 +667,7 @@ Partial Public Class Connect
         If OMapMm(False).Count > 0 AndAlso OMapMm.ActiveDocument.Selection.Count > 0 Then
             ' The command is enabled when at least one selected topic has a task start date. With
             ' an empty selection, or no document open, pEnabled is left unchanged.
-            If (From oItem As Topic In OMapMm.ActiveDocument.Selection Where oItem.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.HasStartDate).Any Then
+            If (From oItem As Topic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)() Where oItem.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.HasStartDate).Any Then
                 bState = False
             End If
 

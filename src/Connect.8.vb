@@ -89,7 +89,7 @@ Partial Public Class Connect
     ''' </summary>
     Public Shared Sub cMapDaysToTaskDue_Click() Handles cmd_MapDaysToTaskDue.Click
 
-        For Each oTopic As Topic In OMapMm.ActiveDocument.Selection
+        For Each oTopic As Topic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If oTopic.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
 
                 If oTopic.Task.HasDueDate Then
@@ -117,7 +117,7 @@ Partial Public Class Connect
 
         If OMapMm.Documents.Count > 0 AndAlso OMapMm.ActiveDocument.Selection.Count > 0 Then
             ' The total to due uses the same condition as days to due: a due date is enough.
-            If (From oItem As Topic In OMapMm.ActiveDocument.Selection Where oItem.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.HasDueDate).Any Then pDisableState = False
+            If (From oItem As Topic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)() Where oItem.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.HasDueDate).Any Then pDisableState = False
 
             If pDisableState = True Then
                 pEnabled = False
@@ -132,7 +132,7 @@ Partial Public Class Connect
     End Sub
     Public Shared Sub cmd_MapDaysToTaskDueInclusive_Click() Handles cmd_MapDaysToTaskDueInclusive.Click
 
-        For Each oTopic As Topic In OMapMm.ActiveDocument.Selection
+        For Each oTopic As Topic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If oTopic.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
 
                 If oTopic.Task.HasDueDate Then
@@ -164,7 +164,7 @@ Partial Public Class Connect
         If OMapMm.Documents.Count > 0 AndAlso OMapMm.ActiveDocument.Selection.Count > 0 Then
             ' Enabled only when one topic has both a start and a due date, not when they are
             ' spread across different topics.
-            If (From oItem As Topic In OMapMm.ActiveDocument.Selection Where oItem.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.HasStartDate And oItem.Task.HasDueDate).Any Then pDisableState = False
+            If (From oItem As Topic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)() Where oItem.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.HasStartDate And oItem.Task.HasDueDate).Any Then pDisableState = False
 
             If pDisableState = True Then
                 pEnabled = False
@@ -179,7 +179,7 @@ Partial Public Class Connect
     End Sub
     Public Shared Sub cMapTaskDaysElapsed_Click() Handles cmd_MapTaskDaysElapsed.Click
 
-        For Each oTopic As Topic In OMapMm.ActiveDocument.Selection
+        For Each oTopic As Topic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If oTopic.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
 
                 ' Elapsed days need both dates; a topic with only one of them is skipped.
@@ -209,7 +209,7 @@ Partial Public Class Connect
         If OMapMm.Documents.Count > 0 AndAlso OMapMm.ActiveDocument.Selection.Count > 0 Then
             ' Requires both dates and a progress value above -1 on the same topic, the same test
             ' the Click handler applies.
-            If (From oItem As Topic In OMapMm.ActiveDocument.Selection Where oItem.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.HasStartDate And oItem.Task.HasDueDate And oItem.Task.Complete > -1).Any Then pDisableState = False
+            If (From oItem As Topic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)() Where oItem.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.HasStartDate And oItem.Task.HasDueDate And oItem.Task.Complete > -1).Any Then pDisableState = False
 
             If pDisableState = True Then
                 pEnabled = False
@@ -224,7 +224,7 @@ Partial Public Class Connect
     End Sub
     Public Shared Sub cTaskOnTrack_Click() Handles cmd_TaskOnTrack.Click
 
-        For Each oTopic As Topic In OMapMm.ActiveDocument.Selection
+        For Each oTopic As Topic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If oTopic.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
 
                 ' On-track status needs both dates and a progress value; a topic missing any of
@@ -270,7 +270,7 @@ Partial Public Class Connect
 
         If OMapMm.Documents.Count > 0 AndAlso OMapMm.ActiveDocument.Selection.Count > 0 Then
             ' Enabled when at least one selected topic has a priority above None.
-            If (From oItem As Topic In OMapMm.ActiveDocument.Selection Where oItem.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.Priority > Interop.MmTaskPriority.mmTaskPriorityNone).Any Then pDisableState = False
+            If (From oItem As Topic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)() Where oItem.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.Priority > Interop.MmTaskPriority.mmTaskPriorityNone).Any Then pDisableState = False
 
             If pDisableState = True Then
                 pEnabled = False
@@ -285,7 +285,7 @@ Partial Public Class Connect
     End Sub
     Public Shared Sub cMapTaskPriority_Click() Handles cmd_MapTaskPriority.Click
 
-        For Each oTopic As Topic In OMapMm.ActiveDocument.Selection
+        For Each oTopic As Topic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If oTopic.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
 
                 ' Topics whose priority is None get no column.
@@ -317,7 +317,7 @@ Partial Public Class Connect
         If OMapMm.Documents.Count > 0 AndAlso OMapMm.ActiveDocument.Selection.Count > 0 Then
             ' This code treats a progress of -1 as no progress set; any value above it enables the
             ' command.
-            If (From oItem As Topic In OMapMm.ActiveDocument.Selection Where oItem.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.Complete > -1).Any Then pDisableState = False
+            If (From oItem As Topic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)() Where oItem.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.Complete > -1).Any Then pDisableState = False
 
             If pDisableState = True Then
                 pEnabled = False
@@ -332,7 +332,7 @@ Partial Public Class Connect
     End Sub
     Public Shared Sub cMapTaskProgress_Click() Handles cmd_MapTaskProgress.Click
 
-        For Each oTopic As Topic In OMapMm.ActiveDocument.Selection
+        For Each oTopic As Topic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If oTopic.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
 
                 ' A progress of -1 marks a topic with no progress value, and such topics are
@@ -363,7 +363,7 @@ Partial Public Class Connect
         Dim pDisableState As Boolean = True
 
         If OMapMm.Documents.Count > 0 AndAlso OMapMm.ActiveDocument.Selection.Count > 0 Then
-            If (From oItem As Topic In OMapMm.ActiveDocument.Selection Where oItem.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.HasStartDate).Any Then pDisableState = False
+            If (From oItem As Topic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)() Where oItem.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.HasStartDate).Any Then pDisableState = False
 
             If pDisableState = True Then
                 pEnabled = False
@@ -378,7 +378,7 @@ Partial Public Class Connect
     End Sub
     Public Shared Sub cMapTaskStaretDate_Click() Handles cmd_MapTaskStartDate.Click
 
-        For Each oTopic As Topic In OMapMm.ActiveDocument.Selection
+        For Each oTopic As Topic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If oTopic.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
 
                 If oTopic.Task.HasStartDate Then ' <= Found a topic that with a start date
@@ -407,7 +407,7 @@ Partial Public Class Connect
 
         If OMapMm.Documents.Count > 0 AndAlso OMapMm.ActiveDocument.Selection.Count > 0 Then
             ' Enabled on the same due-date condition as the other due-based commands.
-            If (From oItem As Topic In OMapMm.ActiveDocument.Selection Where oItem.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.HasDueDate).Any Then pDisableState = False
+            If (From oItem As Topic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)() Where oItem.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.HasDueDate).Any Then pDisableState = False
 
             If pDisableState = True Then
                 pEnabled = False

@@ -94,7 +94,7 @@ Partial Public Class Connect
     Public Shared Sub cMapTaskDuration_Click() Handles cmd_MapTaskDuration.Click
         Dim oTopic As Topic
         Dim oTopicTaskDuration As Boolean
-        For Each oTopic In OMapMm.ActiveDocument.Selection
+        For Each oTopic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If oTopic.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 ' Same test as cMapTaskDuration_UpdateState, so the click acts on exactly the
                 ' topics that enabled the command.
@@ -131,7 +131,7 @@ Partial Public Class Connect
         If OMapMm.IsDocumentActive() Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
                 Dim bIsTopicisActiveCollection As IEnumerable(Of Topic)
-                bIsTopicisActiveCollection = OMapMm.ActiveDocument.Selection.Cast(Of Topic)()
+                bIsTopicisActiveCollection = OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
                 If bIsTopicisActiveCollection.Any(Function(oItem) oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.GetDuration(MmDurationUnit.mmDurationUnitMinute) > 0) Then
                     cEnabledState = False
                 End If
@@ -150,7 +150,7 @@ Partial Public Class Connect
     Public Shared Sub cMapTaskDurationHours_Click() Handles cmd_MapTaskDurationHours.Click
         Dim oTopic As Topic
         Dim oTopicTaskDuration As Boolean
-        For Each oTopic In OMapMm.ActiveDocument.Selection
+        For Each oTopic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If oTopic.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 ' Gated on minutes like every duration command, so a duration entered in any unit
                 ' qualifies.
@@ -183,7 +183,7 @@ Partial Public Class Connect
         If OMapMm.IsDocumentActive() Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
                 Dim bIsTopicisActiveCollection As IEnumerable(Of Topic)
-                bIsTopicisActiveCollection = OMapMm.ActiveDocument.Selection.Cast(Of Topic)()
+                bIsTopicisActiveCollection = OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
                 If bIsTopicisActiveCollection.Any(Function(oItem) oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.GetDuration(MmDurationUnit.mmDurationUnitMinute) > 0) Then
                     cEnabledState = False
                 End If
@@ -201,7 +201,7 @@ Partial Public Class Connect
     Public Shared Sub cMapTaskDurationDays_Click() Handles cmd_MapTaskDurationDays.Click
         Dim oTopic As Topic
         Dim oTopicTaskDuration As Boolean
-        For Each oTopic In OMapMm.ActiveDocument.Selection
+        For Each oTopic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If oTopic.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 If (oTopic.Task.GetDuration(MmDurationUnit.mmDurationUnitMinute) > 0) Then
                     If oTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -234,7 +234,7 @@ Partial Public Class Connect
 
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
                 Dim bIsTopicisActiveCollection As IEnumerable(Of Topic)
-                bIsTopicisActiveCollection = OMapMm.ActiveDocument.Selection.Cast(Of Topic)()
+                bIsTopicisActiveCollection = OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
                 If bIsTopicisActiveCollection.Any(Function(oItem) oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.GetDuration(MmDurationUnit.mmDurationUnitMinute) > 0) Then
                     cEnabledState = False
                 End If
@@ -252,7 +252,7 @@ Partial Public Class Connect
     Public Shared Sub cMapTaskDurationWeeks_Click() Handles cmd_MapTaskDurationWeeks.Click
         Dim oTopic As Topic
         Dim oTopicTaskDuration As Boolean
-        For Each oTopic In OMapMm.ActiveDocument.Selection
+        For Each oTopic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If oTopic.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 If (oTopic.Task.GetDuration(MmDurationUnit.mmDurationUnitMinute) > 0) Then
                     If oTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -283,7 +283,7 @@ Partial Public Class Connect
 
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
                 Dim bIsTopicisActiveCollection As IEnumerable(Of Topic)
-                bIsTopicisActiveCollection = OMapMm.ActiveDocument.Selection.Cast(Of Topic)()
+                bIsTopicisActiveCollection = OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
                 If bIsTopicisActiveCollection.Any(Function(oItem) oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.GetDuration(MmDurationUnit.mmDurationUnitMinute) > 0) Then
                     cEnabledState = False
                 End If
@@ -301,7 +301,7 @@ Partial Public Class Connect
     Public Shared Sub cMapTaskDurationMonths_Click() Handles cmd_MapTaskDurationMonths.Click
         Dim oTopic As Topic
         Dim oTopicTaskDuration As Boolean
-        For Each oTopic In OMapMm.ActiveDocument.Selection
+        For Each oTopic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If oTopic.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 If (oTopic.Task.GetDuration(MmDurationUnit.mmDurationUnitMinute) > 0) Then
                     If oTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -334,7 +334,7 @@ Partial Public Class Connect
 
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
                 Dim bIsTopicisActiveCollection As IEnumerable(Of Topic)
-                bIsTopicisActiveCollection = OMapMm.ActiveDocument.Selection.Cast(Of Topic)()
+                bIsTopicisActiveCollection = OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
                 ' Enabled once any selected topic has effort above zero minutes. This is the same
                 ' test for the minutes, hours and days effort commands.
                 If bIsTopicisActiveCollection.Any(Function(oItem) oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.GetEffort(MmDurationUnit.mmDurationUnitMinute) > 0) Then
@@ -355,7 +355,7 @@ Partial Public Class Connect
     Public Shared Sub cMapTaskEffort_Click() Handles cmd_MapTaskEffort.Click
         Dim oTopic As Topic
         Dim oTopicTaskEffort As Boolean
-        For Each oTopic In OMapMm.ActiveDocument.Selection
+        For Each oTopic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If oTopic.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 If (oTopic.Task.HasEffort) Then
                     If oTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -391,7 +391,7 @@ Partial Public Class Connect
 
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
                 Dim bIsTopicisActiveCollection As IEnumerable(Of Topic)
-                bIsTopicisActiveCollection = OMapMm.ActiveDocument.Selection.Cast(Of Topic)()
+                bIsTopicisActiveCollection = OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
                 If bIsTopicisActiveCollection.Any(Function(oItem) oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.GetEffort(MmDurationUnit.mmDurationUnitMinute) > 0) Then
                     cEnabledState = False
                 End If
@@ -410,7 +410,7 @@ Partial Public Class Connect
     Public Shared Sub cMapTaskEffortHours_Click() Handles cmd_MapTaskEffortHours.Click
         Dim oTopic As Topic
         Dim oTopicTaskEffort As Boolean
-        For Each oTopic In OMapMm.ActiveDocument.Selection
+        For Each oTopic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If oTopic.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 If (oTopic.Task.HasEffort) Then
                     If oTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -442,7 +442,7 @@ Partial Public Class Connect
 
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
                 Dim bIsTopicisActiveCollection As IEnumerable(Of Topic)
-                bIsTopicisActiveCollection = OMapMm.ActiveDocument.Selection.Cast(Of Topic)()
+                bIsTopicisActiveCollection = OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
                 If bIsTopicisActiveCollection.Any(Function(oItem) oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.GetEffort(MmDurationUnit.mmDurationUnitMinute) > 0) Then
                     cEnabledState = False
                 End If

@@ -33,7 +33,7 @@ Public Class F_PropertyManager
     Private Function ScopeTopics() As ArrayList
         Dim oTopics As New ArrayList
         If cbxSelectionOnly.Checked Then
-            For Each t As Topic In Connect.OMapMm.ActiveDocument.Selection
+            For Each t As Topic In Connect.OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
                 oTopics.Add(t)
             Next
         Else
@@ -60,7 +60,7 @@ Public Class F_PropertyManager
         For Each t As Topic In Connect.OMapMm.ActiveDocument.Range(MmRange.mmRangeAllTopics, False)
             If FindProperty(t, sName) IsNot Nothing Then M_PropertyManager.oAllPropertyTopics.Add(t)
         Next
-        For Each t As Topic In Connect.OMapMm.ActiveDocument.Selection
+        For Each t As Topic In Connect.OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
             If FindProperty(t, sName) IsNot Nothing Then M_PropertyManager.oSelectedTopics.Add(t)
         Next
     End Sub

@@ -36,7 +36,7 @@ Module M_TopicPrefix
                     ' selection yields them, ignoring iNumberOfTopics. Indeterminate changes
                     ' nothing.
                     If cbxSelection = CheckState.Checked Then
-                        For Each MTopic In MDoc.Selection
+                        For Each MTopic In MDoc.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
                             sTopicPrefixText = sPrefixText.Replace("%%", sCurrentChar)
                             sOriginalTopicText = MTopic.Text
                             MTopic.Text = sTopicPrefixText & sOriginalTopicText
@@ -58,7 +58,7 @@ Module M_TopicPrefix
                     Next
                 Else
                     If cbxSelection = CheckState.Checked Then
-                        For Each MTopic In MDoc.Selection
+                        For Each MTopic In MDoc.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
                             sTopicPrefixText = sPrefixText.Replace("%%", sCurrentChar)
                             sOriginalTopicText = MTopic.Text
                             MTopic.Text = sTopicPrefixText & sOriginalTopicText
@@ -80,7 +80,7 @@ Module M_TopicPrefix
                     Next
                 Else
                     If cbxSelection = CheckState.Checked Then
-                        For Each MTopic In MDoc.Selection
+                        For Each MTopic In MDoc.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
                             sTopicPrefixText = sPrefixText.Replace("%%", iCurrentInt.ToString)
                             sOriginalTopicText = MTopic.Text
                             MTopic.Text = sTopicPrefixText & sOriginalTopicText
@@ -106,7 +106,7 @@ Module M_TopicPrefix
                     Next
                 Else
                     If cbxSelection = CheckState.Checked Then
-                        For Each MTopic In MDoc.Selection
+                        For Each MTopic In MDoc.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
                             sTopicPrefixText = sPrefixText.Replace("%%", dCurrentDoub.ToString.TrimStart("0"c))
                             sOriginalTopicText = MTopic.Text
                             MTopic.Text = sTopicPrefixText & sOriginalTopicText
@@ -130,7 +130,7 @@ Module M_TopicPrefix
                     Next
                 Else
                     If cbxSelection = CheckState.Checked Then
-                        For Each MTopic In MDoc.Selection
+                        For Each MTopic In MDoc.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
                             sTopicPrefixText = sPrefixText.Replace("%%", dCurrentDoub.ToString.TrimStart("0"c))
                             sOriginalTopicText = MTopic.Text
                             MTopic.Text = sTopicPrefixText & sOriginalTopicText
@@ -153,7 +153,7 @@ Module M_TopicPrefix
                     Next
                 Else
                     If cbxSelection = CheckState.Checked Then
-                        For Each MTopic In MDoc.Selection
+                        For Each MTopic In MDoc.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
                             sTopicPrefixText = sPrefixText.Replace("%%", FormatRoman(iCurrentInt).ToLower)
                             sOriginalTopicText = MTopic.Text
                             MTopic.Text = sTopicPrefixText & sOriginalTopicText
@@ -175,7 +175,7 @@ Module M_TopicPrefix
                     Next
                 Else
                     If cbxSelection = CheckState.Checked Then
-                        For Each MTopic In MDoc.Selection
+                        For Each MTopic In MDoc.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
                             sTopicPrefixText = sPrefixText.Replace("%%", FormatRoman(iCurrentInt).ToUpper)
                             sOriginalTopicText = MTopic.Text
                             MTopic.Text = sTopicPrefixText & sOriginalTopicText

@@ -100,9 +100,13 @@ Public Class TopicPropertiesTests
     <Fact>
     Public Sub ExtendedPropertyTagIsFilledWhenTheCommandTurnsThemOn()
         Settings.SettExtendedPropertiesEnabled = False : Settings.SettExtendedPropertiesReadOnly = True : Settings.SettAutoRemoveExtendedProperties = False
-        Dim doc = OpenMap("<map authorName=""Ann"" createdBy=""Cy"" companyName=""Co""><topic text=""C""><topic text=""A""><task priority=""2"" complete=""40""/></topic></topic></map>")
+        Dim doc = OpenMap("<map authorName=""Ann"" createdBy=""Cy"" companyName=""Co""><topic text=""C""><topic text=""A""><task priority=""2"" complete=""40""/><boundary shape=""1""/></topic></topic></map>")
         Dim a = Sel(doc, "A")
+        doc.Selection.Add(a.Boundary)
         Click("cmd_MapTaskPriority")
+        Dim enabled As Boolean
+        Connect.cmd_MapTaskPriority.DoUpdateState(enabled, False)
+        Assert.True(enabled)
         Click("cmd_MapTaskProgress")
         Click("cmd_MapAuthorName") : Click("cmd_MapCreatedBy") : Click("cmd_MapCompanyName") : Click("cmd_MapCreatedTime")
         Assert.Equal("Ann", CStr(Prop(a, "Map Author (#MAN)").Value))

@@ -9,7 +9,7 @@ Partial Public Class FrmCustomFixedWidth
         Dim oSelection As Selection = Connect.OMapMm.ActiveDocument.Selection
         ' With an empty selection, nothing changes.
         If oSelection.Count > 0 Then
-            For Each oTopic As Topic In oSelection
+            For Each oTopic As Topic In oSelection.OfType(Of Topic)()
                 ' The spinner value is scaled by 0.265 before it is assigned, so 100 gives a width
                 ' of 26.5. The spinner allows 0 to 1000.
                 oTopic.Image.Width = CSng(System.Convert.ToDouble(Me.numUpDownPixels.Value) * 0.265)
@@ -24,7 +24,7 @@ Partial Public Class FrmCustomFixedWidth
         Dim dMargin3 As Single = System.Convert.ToSingle(Me.numUpDownMargin.Value)
         Dim oSelection As Selection = Connect.OMapMm.ActiveDocument.Selection
         If oSelection.Count > 0 Then
-            For Each oTopic As Topic In oSelection
+            For Each oTopic As Topic In oSelection.OfType(Of Topic)()
                 ' Bottom starts checked. If neither button is checked, no margin changes.
                 If rbBottom.Checked Then
                     oTopic.Shape.SetBottomMargins(dMargin, dMargin2, dMargin3)

@@ -328,7 +328,7 @@ Public Class FrmExcelProperty
 
         'Check for a selected Topic or Topics
         Dim sectionID As String
-        For Each mmTopic As Mindjet.MindManager.Interop.Topic In MAPforMindManager.Connect.OMapMm.ActiveDocument.Selection
+        For Each mmTopic As Mindjet.MindManager.Interop.Topic In MAPforMindManager.Connect.OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
             If mmTopic.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 Dim existingPropertyID As Boolean = False
                 'check if we have a Custom Property data container

@@ -42,7 +42,7 @@ Module MultiDependency
         ' Only the first selected topic is taken, then removed from the selection so it is never
         ' linked to itself. With an empty selection oParent stays Nothing and both loops run zero
         ' times.
-        For Each OurTopic In doc_Current.Selection
+        For Each OurTopic In doc_Current.Selection.OfType(Of Topic)()
             If first = False Then
                 oParent = OurTopic
                 first = True
@@ -52,7 +52,7 @@ Module MultiDependency
         Next
 
         If bool_OneToMany = True Then
-            For Each OurTopic In oSel
+            For Each OurTopic In oSel.OfType(Of Topic)()
                 ' Text must match a list entry exactly; other text sets nothing.
                 Select Case s_Type
                     Case "Start->Finish"
@@ -66,7 +66,7 @@ Module MultiDependency
                 End Select
             Next
         ElseIf bool_OneToMany = False Then
-            For Each OurTopic In oSel
+            For Each OurTopic In oSel.OfType(Of Topic)()
                 Select Case s_Type
                     Case "Start->Finish"
                         ' Many to One reverses the call, so each other topic links to the first.
