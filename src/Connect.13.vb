@@ -415,7 +415,7 @@ Partial Public Class Connect
     Public Shared Sub cMapDeleteFixedTopicWidthImage_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapDeleteFixedTopicWidthImage.UpdateState
         If OMapMm.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection IsNot Nothing Then
-                If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+                If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                     If OMapMm.ActiveDocument.Selection.PrimaryTopic.HasImage Then
                         pEnabled = True
                     Else

@@ -336,7 +336,7 @@ Partial Public Class Connect
          cmd_MultiFileLinker.VisibleInRibbon = True
 
          If OMapMm.Documents.Count > 0 Then
-            If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+            If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
 
                pChecked = False
                pEnabled = True
@@ -613,11 +613,11 @@ Partial Public Class Connect
    ''' </summary>
    Shared Sub cMapPropertyPainterCustom_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapPropertyPainterCustom.UpdateState
 
-      If OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing Then
+      If OMapMm.ActiveDocument Is Nothing OrElse OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing Then
          pEnabled = False
       Else
 
-         If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic And OMapMm.ActiveDocument.Selection.PrimaryTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
+         If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
             pEnabled = True
          Else : pEnabled = False
          End If
@@ -655,12 +655,12 @@ Partial Public Class Connect
 #Region "Formula Painter"
 
    Shared Sub cMapPropertyPainterFormula_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapPropertyPainterFormula.UpdateState
-      If OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing Then
+      If OMapMm.ActiveDocument Is Nothing OrElse OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing Then
          pEnabled = False
       Else
 
          ' Requires a topic with custom properties and at least one formula.
-         If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic And OMapMm.ActiveDocument.Selection.PrimaryTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
+         If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
 
             If OMapMm.ActiveDocument.Selection.PrimaryTopic.Formulas.Count > 0 Then
 
@@ -693,7 +693,7 @@ Partial Public Class Connect
 #Region "Excel Properties"
 
    Shared Sub cMapPropertyPainterExcel_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapPropertyPainterExcel.UpdateState
-      If OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing Then
+      If OMapMm.ActiveDocument Is Nothing OrElse OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing Then
          pEnabled = False
       Else
 

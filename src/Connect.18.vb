@@ -16,12 +16,12 @@ Partial Public Class Connect
 
 
             ' Pas natürlichen State an
-            If OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing Then
+            If OMapMm.ActiveDocument Is Nothing OrElse OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing Then
                 pEnabled = False
             Else
                 'Ist das aktuelle Primary Objekt ein Topic und darin Custom Properties bzw. eine Tabelle?
-                If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic And OMapMm.ActiveDocument.Selection.PrimaryTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties _
-                   Or OMapMm.ActiveDocument.Selection.PrimaryTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeTable Then
+                If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic AndAlso (OMapMm.ActiveDocument.Selection.PrimaryTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties _
+                   OrElse OMapMm.ActiveDocument.Selection.PrimaryTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeTable) Then
                     'Ja -> Natürlichen State des Buttons auf aktiv
                     pEnabled = True
                 Else
@@ -89,12 +89,12 @@ Partial Public Class Connect
     Public Shared Sub cmd_CondFormatCopy_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_CondFormatCopy.UpdateState
 
         ' Pas natürlichen State an
-        If OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing Then
+        If OMapMm.ActiveDocument Is Nothing OrElse OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing Then
             pEnabled = False
             Return
         Else
             'Ist das aktuelle Primary Objekt ein Topic und darin Custom Properties bzw. eine Tabelle?
-            If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic And OMapMm.ActiveDocument.Selection.PrimaryTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
+            If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
                 'Ja -> Natürlichen State des Buttons auf aktiv
                 pEnabled = True
                 Return
@@ -136,12 +136,12 @@ Partial Public Class Connect
     End Sub
     Public Shared Sub cMapPropertyPainterTable_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapPropertyPainterTable.UpdateState
         ' Pas natürlichen State an
-        If OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing Then
+        If OMapMm.ActiveDocument Is Nothing OrElse OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing Then
             pEnabled = False
             Return
         Else
             'Ist das aktuelle Primary Objekt ein Topic und darin Custom Properties bzw. eine Tabelle?
-            If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic And OMapMm.ActiveDocument.Selection.PrimaryTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeTable Then
+            If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeTable Then
                 'Ja -> Natürlichen State des Buttons auf aktiv
                 pEnabled = True
                 Return

@@ -193,7 +193,7 @@ Partial Public Class Connect
 
                 ' Both branches enable the button, so it is enabled whenever a document is open,
                 ' whatever the selection type.
-                If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+                If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                     pChecked = False
                     pEnabled = True
                 Else
@@ -223,7 +223,7 @@ Partial Public Class Connect
 
             If OMapMm.Documents.Count > 0 Then
 
-                If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+                If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                     pChecked = False
                     pEnabled = True
                 Else
@@ -248,7 +248,7 @@ Partial Public Class Connect
 
             If OMapMm.Documents.Count > 0 Then
 
-                If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+                If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                     pChecked = False
                     pEnabled = True
                 Else

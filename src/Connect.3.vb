@@ -163,7 +163,7 @@ Partial Public Class Connect
 
         ' The type check must come before PrimaryTopic is read, so the counts below are read only
         ' for a topic.
-        If Not OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+        If OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing OrElse Not OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
             pEnabled = False
             Exit Sub
         End If

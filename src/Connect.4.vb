@@ -147,7 +147,7 @@ Partial Public Class Connect
         Dim b_Hyperlinks As Boolean = False
 
         If M_PritaRa.F_MapOpen = True Then
-            If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+            If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 0 Then 'Check that we have some sub-topics to process
                     For Each LinkTopic As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False)
                         If LinkTopic.Hyperlinks.Count > 0 Then
@@ -184,7 +184,7 @@ Partial Public Class Connect
 
     Public Shared Sub cmd_TopicAudioNote_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_TopicAudioNote.UpdateState
         If M_PritaRa.F_MapOpen = True Then
-            If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+            If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 pEnabled = True
             Else
                 pEnabled = False
@@ -251,7 +251,7 @@ Partial Public Class Connect
     Public Shared Sub cmd_TopicPrefix_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_TopicPrefix.UpdateState
         If OMapMm.Documents(False).Count > 0 Then
             ' With a map open but a non-topic selection, pEnabled is left unchanged.
-            If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+            If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 pEnabled = True
             End If
         Else
@@ -342,7 +342,7 @@ Partial Public Class Connect
         If My.Settings.settOutMapIsEnabledInRibbon Then
             cmd_OutMap.VisibleInRibbon = True
             If OMapMm.Documents(False).Count > 0 Then
-                If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+                If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                     ' Any process named OUTLOOK counts. The command is enabled only while Outlook
                     ' is running, since the folder tree is read from it.
                     Dim IsOutlookRunning As Int32 = Process.GetProcessesByName("OUTLOOK").Count
@@ -385,7 +385,7 @@ Partial Public Class Connect
         If My.Settings.settMediaPlayerIsEnabledInRibbon Then
             cmd_MediaPlayerTopic.VisibleInRibbon = True
             If OMapMm.Documents(False).Count > 0 Then
-                If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+                If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                     pEnabled = True
                 Else
                     pEnabled = False
@@ -437,7 +437,7 @@ Partial Public Class Connect
 
     Public Shared Sub cmd_MediaPlayerInsertReaderTopic_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MediaPlayerInsertReaderTopic.UpdateState
         If OMapMm.Documents(False).Count > 0 Then
-            If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+            If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 pEnabled = True
             Else
                 pEnabled = False

@@ -117,7 +117,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
     ''' </summary>
     Public Shared Sub cGoogleSearchPlus_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_GoogleSearchPlus.UpdateState
         If OMapMm.Documents.Count > 0 Then
-            If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+            If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 pEnabled = True
             Else
                 pEnabled = False
@@ -160,7 +160,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
 
     Public Shared Sub cPdfLinkToPage_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_PdfLinkToPage.UpdateState
         If OMapMm.Documents.Count > 0 Then
-            If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+            If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 pEnabled = True
             Else
                 pEnabled = False
@@ -339,7 +339,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
         If My.Settings.SP_Enabled = True Then
             cmd_SortProperty.VisibleInRibbon = True
             If OMapMm.Documents.Count > 0 Then
-                If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+                If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                     If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
                         Dim NumberSTCP As Integer = 0
                         For Each mmTopic As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False)
@@ -637,7 +637,7 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
     Public Shared Sub cTopicSplit_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_TopicSplit.UpdateState
         If OMapMm.Documents.Count > 0 Then
             Dim currDoc As Document = OMapMm.ActiveDocument
-            If currDoc.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+            If currDoc.Selection.PrimaryObject IsNot Nothing AndAlso currDoc.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 Dim currTopic As Topic = currDoc.Selection.PrimaryTopic
                 ' The split command is enabled only when the topic text contains both "^" and "~".
                 ' A topic that uses only one kind of delimiter leaves the command disabled.

@@ -359,7 +359,7 @@ Partial Public Class Connect
             If OMapMm.AllDocuments.Count > 0 Then
                 ' Both branches give the same result, so the command is enabled whenever any
                 ' document is open, whatever kind of object is selected.
-                If Not OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+                If OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing OrElse Not OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                     pChecked = False
                     pEnabled = True
                     Exit Sub
