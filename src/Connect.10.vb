@@ -7,9 +7,10 @@ Partial Public Class Connect
     Public Shared Sub cMapTaskEffortDays_Click() Handles cmd_MapTaskEffortDays.Click
         ' ActiveDocument is read directly here, with no check for an open document or a non-empty
         ' selection.
-        For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
+        For Each oSel As Object In OMapMm.ActiveDocument.Selection
+            Dim oItem As Mindjet.MindManager.Interop.Topic = TryCast(oSel, Mindjet.MindManager.Interop.Topic)
             ' This parses as (Type = Topic) = True, so it is a plain type test.
-            If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
+            If oItem IsNot Nothing AndAlso oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 ' Topics whose task has no effort are skipped without any message.
                 If oItem.Task.HasEffort = True Then
                     If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -59,7 +60,7 @@ Partial Public Class Connect
 
                 ' Effort is read in minutes, so any amount above zero counts. And evaluates both
                 ' sides for every item, while Any stops at the first match.
-                If (From oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection _
+                If (From oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)() _
              Where oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.GetEffort(Mindjet.MindManager.Interop.MmDurationUnit.mmDurationUnitMinute) > 0).Any = True Then
                     ' False here means a qualifying topic was found, which is the reverse of the
                     ' topic-only checks further down.
@@ -79,7 +80,7 @@ Partial Public Class Connect
     ''' name must stay identical.
     ''' </summary>
     Public Shared Sub cmd_MapTaskEffortWeeks_Click() Handles cmd_MapTaskEffortWeeks.Click
-        For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
+        For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
             If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 If oItem.Task.HasEffort = True Then
                     If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -116,7 +117,7 @@ Partial Public Class Connect
         If OMapMm.Application.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
 
-                If (From oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection _
+                If (From oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)() _
             Where oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.GetEffort(Mindjet.MindManager.Interop.MmDurationUnit.mmDurationUnitMinute) > 0).Any = True Then
                     flgQuickCheck = False
                 End If
@@ -133,7 +134,7 @@ Partial Public Class Connect
     ''' This is the months counterpart; both occurrences of "#TEmths" must stay identical.
     ''' </summary>
     Public Shared Sub cMapTaskEffortMonths_Click() Handles cmd_MapTaskEffortMonths.Click
-        For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
+        For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
             If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 If oItem.Task.HasEffort = True Then
                     If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -170,8 +171,8 @@ Partial Public Class Connect
         If OMapMm.Application.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
 
-                If (From oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection _
-             Where oItem.Type <> MmDocumentObjectType.mmDocumentObjectTypeTopic).Any = True Then
+                If (From oItem As Object In OMapMm.ActiveDocument.Selection _
+             Where Not TypeOf oItem Is Mindjet.MindManager.Interop.Topic).Any = True Then
                     ' False here means a non-topic was found, the opposite sense from the effort
                     ' checks.
                     flgQuickCheck = False
@@ -190,16 +191,15 @@ Partial Public Class Connect
     ''' effort.
     ''' </summary>
     Public Shared Sub cMapNumberOfSubTopics_Click() Handles cmd_MapNumberOfSubTopics.Click
-		For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
+		For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
             If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
                     Dim HasItem As Boolean = False
                     For Each fItem As Mindjet.MindManager.Interop.CustomProperty In oItem.DataContainer.CustomProperties.CustomPropertyCollection
 
-                        ' Any name containing "#ST" matches, which covers "#STc" and also "#STd".
-                        ' A topic that already holds the descendants property is therefore treated
-                        ' as having this one, and nothing is added.
-                        If fItem.CustomPropertyName.Contains("#STc") = True Or fItem.CustomPropertyName.Contains("#ST") = True Then
+                        ' Only a name containing "#STc" matches, so a topic that already holds the
+                        ' descendants property ("#STd") still gets this one added.
+                        If fItem.CustomPropertyName.Contains("#STc") = True Then
                             HasItem = True
                         End If
                     Next
@@ -226,8 +226,8 @@ Partial Public Class Connect
         If OMapMm.Application.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
 
-                If (From oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection _
-             Where oItem.Type <> MmDocumentObjectType.mmDocumentObjectTypeTopic).Any = True Then
+                If (From oItem As Object In OMapMm.ActiveDocument.Selection _
+             Where Not TypeOf oItem Is Mindjet.MindManager.Interop.Topic).Any = True Then
                     flgQuickCheck = False
                 End If
 
@@ -240,7 +240,7 @@ Partial Public Class Connect
         End If
     End Sub
     Public Shared Sub cMapNumberOfDescendants_Click() Handles cmd_MapNumberOfDescendants.Click
-		For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
+		For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
             If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
                     Dim HasItem As Boolean = False
@@ -248,8 +248,7 @@ Partial Public Class Connect
 
                         ' "#STd" does not match a "#STc" property. If the children command ran
                         ' first, this one still adds its property, so the topic holds both counts.
-                        ' In the reverse order the topic ends up with only the descendants
-                        ' property.
+                        ' The reverse order also leaves the topic holding both counts.
                         If fItem.CustomPropertyName.Contains("#STd") = True Then
                             HasItem = True
                         End If
@@ -278,8 +277,8 @@ Partial Public Class Connect
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
 
 
-                If (From oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection _
-             Where oItem.Type <> MmDocumentObjectType.mmDocumentObjectTypeTopic).Any = True Then
+                If (From oItem As Object In OMapMm.ActiveDocument.Selection _
+             Where Not TypeOf oItem Is Mindjet.MindManager.Interop.Topic).Any = True Then
                     flgQuickCheck = False
                 End If
 
@@ -292,7 +291,7 @@ Partial Public Class Connect
         End If
     End Sub
     Public Shared Sub cMapTopicLevel_Click() Handles cmd_MapTopiclevel.Click
-		For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
+		For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
             If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
                     Dim HasItem As Boolean = False
@@ -327,8 +326,8 @@ Partial Public Class Connect
         If OMapMm.Application.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
 
-                If (From oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection _
-             Where oItem.Type <> MmDocumentObjectType.mmDocumentObjectTypeTopic).Any = True Then
+                If (From oItem As Object In OMapMm.ActiveDocument.Selection _
+             Where Not TypeOf oItem Is Mindjet.MindManager.Interop.Topic).Any = True Then
                     flgQuickCheck = False
                 End If
 
@@ -341,7 +340,7 @@ Partial Public Class Connect
         End If
     End Sub
     Public Shared Sub cmd_MapRevisionNumber_Click() Handles cmd_MapRevisionNumber.Click
-        For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
+        For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
             If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
                     Dim HasItem As Boolean = False
@@ -375,8 +374,8 @@ Partial Public Class Connect
         If OMapMm.Application.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
 
-                If (From oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection _
-             Where oItem.Type <> MmDocumentObjectType.mmDocumentObjectTypeTopic).Any = True Then
+                If (From oItem As Object In OMapMm.ActiveDocument.Selection _
+             Where Not TypeOf oItem Is Mindjet.MindManager.Interop.Topic).Any = True Then
                     flgQuickCheck = False
                 End If
 
@@ -389,7 +388,7 @@ Partial Public Class Connect
         End If
     End Sub
 	Public Shared Sub cmd_TopicChangeDateAndTime_Click() Handles cmd_TopicChangeDateAndTime.Click
-		For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection
+		For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
 			If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
 				If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
 					Dim HasItem As Boolean = False
@@ -424,8 +423,8 @@ Partial Public Class Connect
         If OMapMm.Application.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
 
-                If (From oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection _
-             Where oItem.Type <> MmDocumentObjectType.mmDocumentObjectTypeTopic).Any = True Then
+                If (From oItem As Object In OMapMm.ActiveDocument.Selection _
+             Where Not TypeOf oItem Is Mindjet.MindManager.Interop.Topic).Any = True Then
                     flgQuickCheck = False
                 End If
 

@@ -262,9 +262,8 @@ Partial Public Class Connect
             Try
                 Dim ws1 As MsgBoxResult
 
-                ' Every selected object is cast to Topic; a selection holding anything else throws
-                ' into the inner Catch.
-                For Each OMapMmOTopic As Mindjet.MindManager.Interop.Topic In OMapMmDoc.Selection
+                ' Selected objects that are not topics are skipped.
+                For Each OMapMmOTopic As Mindjet.MindManager.Interop.Topic In OMapMmDoc.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
                     Dim s As String = OMapMmOTopic.Text
                     If myRegex.IsMatch(s) Then
                         ' The conversion uses the current culture, so the decimal and group
@@ -613,6 +612,11 @@ Partial Public Class Connect
 
                     'add the folder path and the new file name to a variable
                     Dim tspath As String = sHomeDirectory & "\" & tpName & ".mmap"
+                    Dim nameIdx As Integer = 1
+                    Do While File.Exists(tspath)
+                        nameIdx += 1
+                        tspath = sHomeDirectory & "\" & tpName & " (" & nameIdx & ").mmap"
+                    Loop
                     'save the new file with the new filename
                     omapmmNewDoc.SaveAs(tspath)
                     Dim omapmmNewTpc As Mindjet.MindManager.Interop.Topic
@@ -667,6 +671,11 @@ Partial Public Class Connect
                     MsgBox(ex.Message)
                     ' Processing stops at the first failing topic: topics already handled have
                     ' lost their marker, and the remaining ones keep theirs.
+                    bool_ReciprocalLink = True
+                    bool_CentralTopic = True
+                    bool_RemoveSourceTopics = True
+                    frmp.Close()
+                    frmp.Dispose()
                     Exit Sub
                 End Try
             End If

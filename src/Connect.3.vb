@@ -64,6 +64,7 @@ Partial Public Class Connect
 
         If bool_Hyperlinks Then
             Dim top As Topic = OMapMm.ActiveDocument.Selection.PrimaryTopic
+            Dim copyFailed As Boolean = False
             For Each link As Hyperlink In top.Hyperlinks
                 ' A failure on one link shows the exception text and moves on to the next link.
                 ' The subtopic made before the failure stays in the map.
@@ -96,6 +97,7 @@ Partial Public Class Connect
                     If link.TopicLabelName.Length > 0 Then lin.TopicLabelName = link.TopicLabelName
 
                 Catch ex As Exception
+                    copyFailed = True
                     MsgBox(ex.ToString)
                 End Try
 
@@ -103,9 +105,9 @@ Partial Public Class Connect
             Next
 
             ' Originals are removed only after the copy loop has finished, so no copy reads from a
-            ' link that is already gone.
-            If bool_Remove Then
-                For Each link As Hyperlink In top.Hyperlinks
+            ' link that is already gone, and they are kept if any copy failed.
+            If bool_Remove AndAlso Not copyFailed Then
+                For i As Integer = 1 To top.Hyperlinks.Count
                     top.Hyperlinks.Remove(1)
                 Next
             End If
@@ -129,7 +131,7 @@ Partial Public Class Connect
             ' Removal happens after every attachment has been saved and re-added, never between
             ' the two steps.
             If bool_Remove Then
-                For Each att As Attachment In top.Attachments
+                For i As Integer = 1 To top.Attachments.Count
                     top.Attachments.Remove(1)
                 Next
             End If
@@ -161,7 +163,7 @@ Partial Public Class Connect
 
         ' The type check must come before PrimaryTopic is read, so the counts below are read only
         ' for a topic.
-        If Not OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+        If OMapMm.ActiveDocument.Selection.PrimaryObject Is Nothing OrElse Not OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
             pEnabled = False
             Exit Sub
         End If

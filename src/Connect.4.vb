@@ -23,6 +23,7 @@ Partial Public Class Connect
             ParentTopic = OMapMm.ActiveDocument.Selection.PrimaryTopic
             For Each subTopic As Mindjet.MindManager.Interop.Topic In ParentTopic.SubTopics(False)
                 If subTopic.Hyperlinks.Count > 0 Then
+                    Dim copyFailed As Boolean = False
                     For Each sourceLink As Mindjet.MindManager.Interop.Hyperlink In subTopic.Hyperlinks
                         ' A failure is reported and the loop moves on to the next link; the new
                         ' link was already created at that point, so it can stay on the parent
@@ -78,15 +79,16 @@ Partial Public Class Connect
                             End If
 
                         Catch ex As Exception
+                            copyFailed = True
                             MsgBox(ex.ToString)
                         End Try
                     Next
 
                     ' Source links are removed only after every link on this sub-topic has been
-                    ' copied, and this runs even if some copies raised an error above.
-                    If bool_Remove = True Then
+                    ' copied, and they are kept if any copy raised an error above.
+                    If bool_Remove = True AndAlso Not copyFailed Then
                         'Remove all source Hyperlinks (if required)
-                        For Each sourceLink As Mindjet.MindManager.Interop.Hyperlink In subTopic.Hyperlinks
+                        For i As Integer = 1 To subTopic.Hyperlinks.Count
                             ' Each pass removes whichever link is currently first rather than the
                             ' enumerated one, so the index stays valid while the collection
                             ' shrinks from the front.
@@ -119,7 +121,7 @@ Partial Public Class Connect
 
                 If bool_Remove = True Then
                     'Remove all source Attachments as required
-                    For Each subTopicAttachment As Mindjet.MindManager.Interop.Attachment In subTopic.Attachments
+                    For i As Integer = 1 To subTopic.Attachments.Count
                         'Remove all Attachments
                         subTopic.Attachments.Remove(1)
                     Next
@@ -145,7 +147,7 @@ Partial Public Class Connect
         Dim b_Hyperlinks As Boolean = False
 
         If M_PritaRa.F_MapOpen = True Then
-            If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+            If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 0 Then 'Check that we have some sub-topics to process
                     For Each LinkTopic As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False)
                         If LinkTopic.Hyperlinks.Count > 0 Then
@@ -182,7 +184,7 @@ Partial Public Class Connect
 
     Public Shared Sub cmd_TopicAudioNote_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_TopicAudioNote.UpdateState
         If M_PritaRa.F_MapOpen = True Then
-            If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+            If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 pEnabled = True
             Else
                 pEnabled = False
@@ -249,7 +251,7 @@ Partial Public Class Connect
     Public Shared Sub cmd_TopicPrefix_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_TopicPrefix.UpdateState
         If OMapMm.Documents(False).Count > 0 Then
             ' With a map open but a non-topic selection, pEnabled is left unchanged.
-            If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+            If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 pEnabled = True
             End If
         Else
@@ -340,7 +342,7 @@ Partial Public Class Connect
         If My.Settings.settOutMapIsEnabledInRibbon Then
             cmd_OutMap.VisibleInRibbon = True
             If OMapMm.Documents(False).Count > 0 Then
-                If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+                If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                     ' Any process named OUTLOOK counts. The command is enabled only while Outlook
                     ' is running, since the folder tree is read from it.
                     Dim IsOutlookRunning As Int32 = Process.GetProcessesByName("OUTLOOK").Count
@@ -383,7 +385,7 @@ Partial Public Class Connect
         If My.Settings.settMediaPlayerIsEnabledInRibbon Then
             cmd_MediaPlayerTopic.VisibleInRibbon = True
             If OMapMm.Documents(False).Count > 0 Then
-                If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+                If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                     pEnabled = True
                 Else
                     pEnabled = False
@@ -435,7 +437,7 @@ Partial Public Class Connect
 
     Public Shared Sub cmd_MediaPlayerInsertReaderTopic_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MediaPlayerInsertReaderTopic.UpdateState
         If OMapMm.Documents(False).Count > 0 Then
-            If OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+            If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 pEnabled = True
             Else
                 pEnabled = False
@@ -539,7 +541,7 @@ Partial Public Class Connect
 
     Public Shared Sub cTopicCount_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_TopicCount.UpdateState
         If OMapMm.Documents(False).Count > 0 Then
-            If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 0 Then
+            If OMapMm.ActiveDocument.Selection.PrimaryTopic IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 0 Then
                 pEnabled = True
             Else
                 pEnabled = False

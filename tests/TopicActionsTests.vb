@@ -51,10 +51,10 @@ Public Class TopicActionsTests
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""Plan""/></topic></map>")
         Tp(doc, "Plan").SelectOnly()
         Answer(Of F_TopicPrefix)(Sub(f)
-            f.txtPrefix.Text = "Step %%" : f.cboPrefixStyle.SelectedIndex = 6 : f.nupNumberOfTopics.Value = 10 : f.btnFilter.PerformClick()
+            f.txtPrefix.Text = "Step %%" : f.cboPrefixStyle.SelectedIndex = 3 : f.nupNumberOfTopics.Value = 10 : f.btnFilter.PerformClick()
         End Sub)
         Click("cmd_TopicPrefix")
-        Assert.Equal("Step I,Step II,Step III,Step IV,Step V,Step VI,Step VII,Step VIII,Step IX,Step X", Branch(doc, "Plan"))
+        Assert.Equal("Step .1,Step .2,Step .3,Step .4,Step .5,Step .6,Step .7,Step .8,Step .9,Step 1", Branch(doc, "Plan"))
     End Sub
 
     <Theory>
@@ -105,7 +105,7 @@ Public Class TopicActionsTests
     Public Sub CombineMergesTheSubTopicsIntoOneTopic(cmd As String, target As String, text As String, notes As String, kids As String)
         WriteFile("f.txt", "data")
         Call New Connect().CheckRequiredDirectoriesExist()
-        Dim doc = OpenMap("<map><topic text=""C""><topic text=""P""><topic text=""A""><notes text=""x""/><topic text=""A1""/></topic>" &
+        Dim doc = OpenMap("<map><topic text=""C""><topic text=""P""><topic text=""A""><notes text=""x""/><task resources=""Ann Lee""/><topic text=""A1""/></topic>" &
             "<topic text=""B""><notes text=""y""/><task resources=""Ann""/><attach path=""f.txt""/><topic text=""B1""/></topic><topic text=""C""><link address=""http://h/""/></topic></topic></topic></map>")
         Dim p = Tp(doc, "P"), t = If(target = "P", p, p.SubTopics()(1))
         p.SelectOnly()
@@ -113,7 +113,7 @@ Public Class TopicActionsTests
         Assert.Equal(text, t.Text)
         Assert.Equal(notes, t.Notes.Text)
         Assert.Equal(kids, String.Join(",", t.SubTopics.Cast(Of Topic).Select(Function(k) k.Text)))
-        Assert.Equal("Ann, ", t.Task.Resources)
+        Assert.Equal("Ann Lee, Ann, ", t.Task.Resources)
         Assert.Equal("f.txt", t.Attachments(1).FileName)
         Assert.Equal("http://h/", t.Hyperlinks(1).Address)
         Assert.Empty(Messages)
@@ -176,7 +176,7 @@ Public Class TopicActionsTests
 
     <Fact>
     Public Sub TopicCountOptionsAddACallOutAndPropertiesToASubTopic()
-        Dim doc = OpenMap("<map><topic text=""C""><topic text=""P""><callout text=""old""/><topic text=""A""><topic text=""A1""/><topic text=""A2""/></topic><topic text=""B""/></topic></topic></map>")
+        Dim doc = OpenMap("<map><topic text=""C""><topic text=""P""><callout text=""old""/><callout text=""Kids (1) | All(1)""/><topic text=""A""><topic text=""A1""/><topic text=""A2""/></topic><topic text=""B""/></topic></topic></map>")
         Dim p = Tp(doc, "P")
         p.SelectOnly()
         Settings.SettTopicCountDefaultOn = False
@@ -185,7 +185,7 @@ Public Class TopicActionsTests
         End Sub)
         Click("cmd_TopicCount")
         Assert.Empty(Messages)
-        Assert.Equal("Kids (2) | All(2)", p.CalloutTopics.Cast(Of Topic).Single().Text)
+        Assert.Equal({"old", "Kids (2) | All(2)"}, p.CalloutTopics.Cast(Of Topic).Select(Function(c) c.Text))
         Dim props = p.DataContainer.CustomProperties.CustomPropertyCollection.Cast(Of CustomProperty)
         Assert.Equal("Kids=2,All=2", String.Join(",", props.Select(Function(c) c.CustomPropertyName & "=" & c.Value)))
     End Sub
