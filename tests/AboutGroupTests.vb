@@ -1,7 +1,7 @@
 Imports MAPforMindManager.Forms
 Imports Microsoft.Win32
 
-''' <summary>About group jobs J59-J63: User Guide, Unpack Resources, Settings, website, update check.</summary>
+''' <summary>About group jobs: User Guide, Unpack Resources, Settings, website, update check.</summary>
 Public Class AboutGroupTests
     Inherits HostTest
 

@@ -4,7 +4,7 @@ Imports MAPforMindManager.Capabilities.GoogleSearchPlus
 Imports MAPforMindManager.Capabilities.OutMap
 Imports Outlook = Microsoft.Office.Interop.Outlook
 
-' J6-J9: Outlook Mail Map, Google Search Plus, Image Export (folder, Word, PowerPoint), QuickPDF.
+' Outlook Mail Map, Google Search Plus, Image Export (folder, Word, PowerPoint), QuickPDF.
 Public Class ImportsExportsTests
     Inherits HostTest
 

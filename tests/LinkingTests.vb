@@ -1,7 +1,7 @@
 Imports System.Drawing
 Imports MAPforMindManager.Forms
 
-''' <summary>Linking, math and map tools J41-J51, each run from its command on a map written here.</summary>
+''' <summary>Linking, math and map tools, each run from its command on a map written here.</summary>
 Public Class LinkingTests
     Inherits HostTest
 

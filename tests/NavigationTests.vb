@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports MAPforMindManager.Controls
 Imports MAPforMindManager.Forms
 
-''' <summary>Navigation jobs J1-J4: Collection Access, Home Topic, MAP Favourites, map-sharing sites.</summary>
+''' <summary>Navigation jobs: Collection Access, Home Topic, MAP Favourites, map-sharing sites.</summary>
 Public Class NavigationTests
     Inherits HostTest
 

@@ -1,7 +1,7 @@
 Imports System.Drawing
 Imports MAPforMindManager.Capabilities.MultiDependency
 
-''' <summary>Topic actions J29-J38, each run from its command on a map written here.</summary>
+''' <summary>Topic actions, each run from its command on a map written here.</summary>
 Public Class TopicActions2Tests
     Inherits HostTest
 

@@ -3,7 +3,7 @@ Imports MAPforMindManager.Forms
 Imports MAPforMindManager.Capabilities.TopicCount
 Imports MAPforMindManager.Capabilities.TopicDuplicator
 
-''' <summary>Topic actions J19-J28, each run from its command as the host would click it.</summary>
+''' <summary>Topic actions, each run from its command as the host would click it.</summary>
 Public Class TopicActionsTests
     Inherits HostTest
 

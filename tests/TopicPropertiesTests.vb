@@ -2,7 +2,7 @@ Imports ClosedXML.Excel
 Imports MAPforMindManager.Capabilities.FilterByProperty
 Imports MAPforMindManager.Capabilities.SortByProperty
 
-''' <summary>Topic properties J52-J57, each run from its command on a map (and workbook) written here.</summary>
+''' <summary>Topic properties, each run from its command on a map (and workbook) written here.</summary>
 Public Class TopicPropertiesTests
     Inherits HostTest
 
