@@ -29,7 +29,7 @@ Partial Public Class Connect
     ''' </summary>
     Public Shared Sub cmd_LinkManager_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_LinkManager.UpdateState
 
-        If Not M_PritaRa.F_MapOpen Then
+        If Not M_MapHelpers.F_MapOpen Then
             pEnabled = False
             Exit Sub
         End If
@@ -155,7 +155,7 @@ Partial Public Class Connect
     Public Shared Sub cmd_LinkSplitter_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_LinkSplitter.UpdateState
 
         ' This check must come first because the later checks read ActiveDocument.
-        If Not M_PritaRa.F_MapOpen Then
+        If Not M_MapHelpers.F_MapOpen Then
             pEnabled = False
             Exit Sub
         End If

@@ -146,7 +146,7 @@ Partial Public Class Connect
         Dim b_Attachments As Boolean = False
         Dim b_Hyperlinks As Boolean = False
 
-        If M_PritaRa.F_MapOpen = True Then
+        If M_MapHelpers.F_MapOpen = True Then
             If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 0 Then 'Check that we have some sub-topics to process
                     For Each LinkTopic As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False)
@@ -183,7 +183,7 @@ Partial Public Class Connect
     End Sub
 
     Public Shared Sub cmd_TopicAudioNote_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_TopicAudioNote.UpdateState
-        If M_PritaRa.F_MapOpen = True Then
+        If M_MapHelpers.F_MapOpen = True Then
             If OMapMm.ActiveDocument.Selection.PrimaryObject IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 pEnabled = True
             Else
@@ -197,8 +197,8 @@ Partial Public Class Connect
 
     '******************************* My Map Properties Commands *******************************
     Public Shared Sub cmd_PropertyManager_Click() Handles cmd_PropertyManager.Click
-        If M_PritaRa.F_MapOpen Then
-            If M_PritaRa.F_PropertyMapOpen Then
+        If M_MapHelpers.F_MapOpen Then
+            If M_MapHelpers.F_PropertyMapOpen Then
                 Dim f_PropertyManager_1 As New F_PropertyManager
                 f_PropertyManager_1.Location = NewFormScreenPosition(f_PropertyManager_1)
                 f_PropertyManager_1.ShowDialog()
@@ -231,7 +231,7 @@ Partial Public Class Connect
     '******************************************* My Map Properties Commands ends here
 
     Public Shared Sub cmd_TopicPrefix_Click() Handles cmd_TopicPrefix.Click
-        If M_PritaRa.F_MapOpen = True Then
+        If M_MapHelpers.F_MapOpen = True Then
             Dim f_TopicPrefix As New F_TopicPrefix
             f_TopicPrefix.Location = NewFormScreenPosition(f_TopicPrefix)
             ' The form's values are passed on only when the dialog returns OK. Any other result
@@ -263,7 +263,7 @@ Partial Public Class Connect
     '********************************************* Multi-Dependency Start ******************************************************
     Public Shared Sub cmd_SelectTopicByLevel_Click() Handles cmd_SelectTopicByLevel.Click
         'Start the Topic Level Selector form
-        If M_PritaRa.F_MapOpen = True Then
+        If M_MapHelpers.F_MapOpen = True Then
             Dim f_TopicLevel As New F_SelectTopicByLevel
             f_TopicLevel.Location = NewFormScreenPosition(f_TopicLevel)
             ' The selection routine receives the level, the active document and the

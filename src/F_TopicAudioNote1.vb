@@ -126,7 +126,7 @@ Public Class F_TopicAudioNote1
 
     Private Sub BtnInsert_Click(sender As Object, e As EventArgs) Handles btnInsert.Click
 
-        str_AudioFileName = M_PritaRa.F_RemoveInvalidFileNameChars(str_AudioFileName)
+        str_AudioFileName = M_MapHelpers.F_RemoveInvalidFileNameChars(str_AudioFileName)
         str_AudioFileName = str_AudioFileName & ".mp3"
         str_AudioFileName = Connect.str_AudioTempFolder & "\" & str_AudioFileName
         str_TempAudioFileName = Connect.str_AudioTempFolder & "\" & str_TempAudioFileName

@@ -1,6 +1,6 @@
 Imports Mindjet
 
-Module M_PritaRa
+Module M_MapHelpers
     ''' <summary>
     ''' Invalid characters are dropped, not replaced. For example "a:b?.txt" becomes "ab.txt". The
     ''' result can be empty.
