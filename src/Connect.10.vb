@@ -7,10 +7,9 @@ Partial Public Class Connect
     Public Shared Sub cMapTaskEffortDays_Click() Handles cmd_MapTaskEffortDays.Click
         ' ActiveDocument is read directly here, with no check for an open document or a non-empty
         ' selection.
-        For Each oSel As Object In OMapMm.ActiveDocument.Selection
-            Dim oItem As Mindjet.MindManager.Interop.Topic = TryCast(oSel, Mindjet.MindManager.Interop.Topic)
+        For Each oItem As Mindjet.MindManager.Interop.Topic In OMapMm.ActiveDocument.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
             ' This parses as (Type = Topic) = True, so it is a plain type test.
-            If oItem IsNot Nothing AndAlso oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
+            If oItem.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic = True Then
                 ' Topics whose task has no effort are skipped without any message.
                 If oItem.Task.HasEffort = True Then
                     If oItem.DataContainer.DataContainerType = MmDataContainerType.mmDataContainerTypeCustomProperties Then
@@ -171,8 +170,8 @@ Partial Public Class Connect
         If OMapMm.Application.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
 
-                If (From oItem As Object In OMapMm.ActiveDocument.Selection _
-             Where Not TypeOf oItem Is Mindjet.MindManager.Interop.Topic).Any = True Then
+                If (From oItem As DocumentObject In OMapMm.ActiveDocument.Selection _
+             Where oItem.Type <> MmDocumentObjectType.mmDocumentObjectTypeTopic).Any = True Then
                     ' False here means a non-topic was found, the opposite sense from the effort
                     ' checks.
                     flgQuickCheck = False
@@ -226,8 +225,8 @@ Partial Public Class Connect
         If OMapMm.Application.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
 
-                If (From oItem As Object In OMapMm.ActiveDocument.Selection _
-             Where Not TypeOf oItem Is Mindjet.MindManager.Interop.Topic).Any = True Then
+                If (From oItem As DocumentObject In OMapMm.ActiveDocument.Selection _
+             Where oItem.Type <> MmDocumentObjectType.mmDocumentObjectTypeTopic).Any = True Then
                     flgQuickCheck = False
                 End If
 
@@ -277,8 +276,8 @@ Partial Public Class Connect
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
 
 
-                If (From oItem As Object In OMapMm.ActiveDocument.Selection _
-             Where Not TypeOf oItem Is Mindjet.MindManager.Interop.Topic).Any = True Then
+                If (From oItem As DocumentObject In OMapMm.ActiveDocument.Selection _
+             Where oItem.Type <> MmDocumentObjectType.mmDocumentObjectTypeTopic).Any = True Then
                     flgQuickCheck = False
                 End If
 
@@ -326,8 +325,8 @@ Partial Public Class Connect
         If OMapMm.Application.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
 
-                If (From oItem As Object In OMapMm.ActiveDocument.Selection _
-             Where Not TypeOf oItem Is Mindjet.MindManager.Interop.Topic).Any = True Then
+                If (From oItem As DocumentObject In OMapMm.ActiveDocument.Selection _
+             Where oItem.Type <> MmDocumentObjectType.mmDocumentObjectTypeTopic).Any = True Then
                     flgQuickCheck = False
                 End If
 
@@ -374,8 +373,8 @@ Partial Public Class Connect
         If OMapMm.Application.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
 
-                If (From oItem As Object In OMapMm.ActiveDocument.Selection _
-             Where Not TypeOf oItem Is Mindjet.MindManager.Interop.Topic).Any = True Then
+                If (From oItem As DocumentObject In OMapMm.ActiveDocument.Selection _
+             Where oItem.Type <> MmDocumentObjectType.mmDocumentObjectTypeTopic).Any = True Then
                     flgQuickCheck = False
                 End If
 
@@ -423,8 +422,8 @@ Partial Public Class Connect
         If OMapMm.Application.Documents.Count > 0 Then
             If OMapMm.ActiveDocument.Selection.Count > 0 Then
 
-                If (From oItem As Object In OMapMm.ActiveDocument.Selection _
-             Where Not TypeOf oItem Is Mindjet.MindManager.Interop.Topic).Any = True Then
+                If (From oItem As DocumentObject In OMapMm.ActiveDocument.Selection _
+             Where oItem.Type <> MmDocumentObjectType.mmDocumentObjectTypeTopic).Any = True Then
                     flgQuickCheck = False
                 End If
 

@@ -23,9 +23,8 @@ Partial Public Class Connect
         cCurrentDoc = OMapMm.ActiveDocument
 
         ' The selection can hold objects other than topics. Only topics are changed.
-        For Each cSelObject As Mindjet.MindManager.Interop.DocumentObject In cCurrentDoc.Selection
-            If cSelObject.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
-                cCurrentTopic = CType(cSelObject, Mindjet.MindManager.Interop.Topic)
+        For Each cCurrentTopic In cCurrentDoc.Selection.OfType(Of Mindjet.MindManager.Interop.Topic)()
+            If cCurrentTopic.Type = Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
                 ' Each topic has its own Try, so a failure shows a message and the loop moves on
                 ' to the next topic.
                 Try

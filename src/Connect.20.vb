@@ -301,9 +301,8 @@ Partial Public Class Connect
 
             ' Selected items that are not topics are skipped; any other failure ends the loop
             ' and is reported by the message box below; topics already resized stay resized.
-            For Each selItem As Object In activeMindmap.Selection
-                Dim activeTopic As Topic = TryCast(selItem, Topic)
-                If activeTopic IsNot Nothing AndAlso activeTopic.HasImage Then
+            For Each activeTopic As Topic In activeMindmap.Selection.OfType(Of Topic)()
+                If activeTopic.HasImage Then
                     Dim resizeoption As Integer
 
                     ' Height lock takes precedence: when both locks are set, only the height is

@@ -22,9 +22,8 @@ Partial Public Class Connect
 
         ' Reads ActiveDocument without checking that a document is open, so it relies on the
         ' command being disabled when none is. Only topics with a start date get a column.
-        For Each oItem As DocumentObject In OMapMm.ActiveDocument.Selection
-            If oItem.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
-                Dim oTopic As Topic = CType(oItem, Topic)
+        For Each oTopic As Topic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)()
+            If oTopic.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic Then
 
                 If oTopic.Task.HasStartDate Then
 
@@ -70,7 +69,7 @@ Partial Public Class Connect
         If OMapMm.Documents.Count > 0 AndAlso OMapMm.ActiveDocument.Selection.Count > 0 Then
             ' Enabled when at least one selected topic has a due date; the Click handler skips
             ' topics without one.
-            If (From oItem As DocumentObject In OMapMm.ActiveDocument.Selection Where oItem.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic AndAlso CType(oItem, Topic).Task.HasDueDate).Any Then pDisableState = False
+            If (From oItem As Topic In OMapMm.ActiveDocument.Selection.OfType(Of Topic)() Where oItem.Type = Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic And oItem.Task.HasDueDate).Any Then pDisableState = False
 
             If pDisableState = True Then
                 pEnabled = False
