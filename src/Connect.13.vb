@@ -392,8 +392,8 @@ Partial Public Class Connect
     End Sub
 
     ''' <summary>
-    ''' Every selected item is used as a Topic here. The update state below checks only the primary
-    ''' object's type and image.
+    ''' Selected items that are not topics, and topics without an image, are passed over. The update
+    ''' state below checks only the primary object's type and image.
     ''' </summary>
     Public Shared Sub cMapDeleteFixedTopicWidthImage_Click() Handles cmd_MapDeleteFixedTopicWidthImage.Click
         Dim sel As Selection
@@ -401,8 +401,8 @@ Partial Public Class Connect
         Dim oTopic As Topic
 
         If sel.Count > 0 Then
-            For Each oTopic In sel
-                oTopic.Image.Delete()
+            For Each oTopic In sel.OfType(Of Topic)()
+                If oTopic.HasImage Then oTopic.Image.Delete()
             Next
         End If
 
@@ -457,7 +457,8 @@ Partial Public Class Connect
                     End If
                     With OMapMm.ActiveDocument
                         ' Every topic is scanned for the stored GUID. Exit For leaves oTopic
-                        ' pointing at the match.
+                        ' pointing at the match; with no match it holds the last topic, so the
+                        ' GUID is tested again before selecting.
                         For Each oTopic In .Range(MmRange.mmRangeAllTopics, True)
                             If oTopic.Guid = My.Settings.settTopicHomeTopicGUID Then
                                 Exit For
@@ -465,8 +466,10 @@ Partial Public Class Connect
                         Next
                     End With
 
-                    oTopic.SelectOnly()
-                    oTopic.CenterInView()
+                    If oTopic.Guid = My.Settings.settTopicHomeTopicGUID Then
+                        oTopic.SelectOnly()
+                        oTopic.CenterInView()
+                    End If
                 End If
             Case False
                 If OMapMm.AllDocuments.Count > 0 Then

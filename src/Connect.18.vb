@@ -386,7 +386,7 @@ Partial Public Class Connect
             If OMapMm.AllDocuments.Count > 0 Then
                 ' Sorting needs at least two subtopics to change the order, so one or none
                 ' disables the button.
-                If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
+                If OMapMm.ActiveDocument.Selection.PrimaryTopic IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
                     pChecked = False
                     pEnabled = True
                 Else
@@ -405,7 +405,7 @@ Partial Public Class Connect
     Public Shared Sub _cMapQuickSortPriority_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapQuickSortPriority.UpdateState
         ' With no open document pEnabled is left as the host passed it in.
         If OMapMm.AllDocuments.Count > 0 Then
-            If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
+            If OMapMm.ActiveDocument.Selection.PrimaryTopic IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
                 pEnabled = True
             Else
                 pEnabled = False
@@ -424,7 +424,7 @@ Partial Public Class Connect
     Public Shared Sub _cMapQuickSortStartDate_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapQuickSortStartDate.UpdateState
 
         If OMapMm.AllDocuments.Count > 0 Then
-            If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
+            If OMapMm.ActiveDocument.Selection.PrimaryTopic IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
                 pEnabled = True
             Else
                 pEnabled = False
@@ -440,7 +440,7 @@ Partial Public Class Connect
     End Sub
     Public Shared Sub _cMapQuickSortDueDate_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapQuickSortDueDate.UpdateState
         If OMapMm.AllDocuments.Count > 0 Then
-            If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
+            If OMapMm.ActiveDocument.Selection.PrimaryTopic IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
                 pEnabled = True
             Else
                 pEnabled = False
@@ -457,7 +457,7 @@ Partial Public Class Connect
     End Sub
     Public Shared Sub _cMapQuickSortDuration_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapQuickSortDuration.UpdateState
         If OMapMm.AllDocuments.Count > 0 Then
-            If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
+            If OMapMm.ActiveDocument.Selection.PrimaryTopic IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
                 pEnabled = True
             Else
                 pEnabled = False
@@ -473,7 +473,7 @@ Partial Public Class Connect
     End Sub
     Public Shared Sub _cMapQuickSortProgress_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapQuickSortProgress.UpdateState
         If OMapMm.AllDocuments.Count > 0 Then
-            If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
+            If OMapMm.ActiveDocument.Selection.PrimaryTopic IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
                 pEnabled = True
             Else
                 pEnabled = False
@@ -489,7 +489,7 @@ Partial Public Class Connect
     End Sub
     Public Shared Sub _cMapQuickSortEffort_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapQuickSortEffort.UpdateState
         If OMapMm.AllDocuments.Count > 0 Then
-            If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
+            If OMapMm.ActiveDocument.Selection.PrimaryTopic IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
                 pEnabled = True
             Else
                 pEnabled = False
@@ -505,7 +505,7 @@ Partial Public Class Connect
     End Sub
     Public Shared Sub _cMapQuickSortTopicText_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapQuickSortTopicText.UpdateState
         If OMapMm.AllDocuments.Count > 0 Then
-            If OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
+            If OMapMm.ActiveDocument.Selection.PrimaryTopic IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.SubTopics(False).Count > 1 Then
                 pEnabled = True
             Else
                 pEnabled = False

@@ -402,6 +402,10 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
 
     Public Shared Sub CTopicTrackerLEMain_Click() Handles cmd_TopicTrackerLEMain.Click
 
+        If OMapMm.Documents.Count = 0 OrElse OMapMm.ActiveDocument.Selection.PrimaryTopic Is Nothing Then
+            MsgBox("There is no Topic selected!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Topic TrackerLE: Information")
+            Exit Sub
+        End If
         ' A topic that already carries the TopicTrackerLE attribute namespace is refused, so
         ' tracking is never applied twice to the same topic.
         If OMapMm.ActiveDocument.Selection.PrimaryTopic.HasAttributesNamespace(M_TopicTrackerLE.uri_TopicTrackerLE) = False Then
@@ -598,6 +602,8 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
                 End If
                 intStartPos += 1
             Next
+            ' A last piece with no delimiter after it becomes a sibling, as if it ended in "^".
+            If intStartPos = frmrtfControl1.rtf1.TextLength Then selChar = "^"c
             frmrtfControl1.rtf1.Select(0, intStartPos)
             My.Computer.Clipboard.SetText(frmrtfControl1.rtf1.SelectedRtf, TextDataFormat.Rtf)
             Select Case selChar
@@ -617,10 +623,10 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
                     cTopic = cTopic.AddSubTopic("")
                     cTopic.Title.InsertTextRTF(1, frmrtfControl1.rtf1.SelectedRtf)
             End Select
-            ' Removes the delimiter and the one character after it, so a pair such as "^" plus a
+            ' Removes the delimiter and a line break right after it, so a pair such as "^" plus a
             ' line break disappears together. Each pass shrinks the text, which is what ends the
             ' While loop.
-            frmrtfControl1.rtf1.Select(0, intStartPos + 2)
+            frmrtfControl1.rtf1.Select(0, intStartPos + If(Mid(frmrtfControl1.rtf1.Text, intStartPos + 2, 1) = vbLf, 2, 1))
             frmrtfControl1.rtf1.SelectedText = ""
             My.Computer.Clipboard.Clear()
             If selChar = "^"c Then

@@ -2110,8 +2110,9 @@ Module m_Main
                 Next
             End If
         Catch ex As Exception
-            ' Leaves the method straight away. The EventInit call below runs only when the Try
-            ' block finishes without an exception.
+            ' Leaves the method straight away, after attaching the document-modified handler
+            ' again as the end of the method does.
+            Events.MEventDocumentModifiedAfter.EventInit()
             Exit Sub
         End Try
         ' Attaches the document-modified handler again after all topics have been processed.

@@ -81,6 +81,11 @@ Public Class NavigationTests
         Connect.cmd_MapHomeTopicMain.DoClick()
         Assert.Equal(Path.Combine(Folder, "Home.mmap"), Host.ActiveDocument.FullName)
         Assert.Equal("Home", Host.ActiveDocument.Selection.PrimaryTopic.Text)
+        ' Once the home topic is deleted, no other topic is taken for it.
+        FindTopic(Host.ActiveDocument.CentralTopic, "Home").Delete()
+        Host.ActiveDocument.CentralTopic.SelectOnly()
+        Connect.cmd_MapHomeTopicMain.DoClick()
+        Assert.Equal("C", Host.ActiveDocument.Selection.PrimaryTopic.Text)
         Cmd("cmd_MapHomeTopicClear").DoClick()
         Assert.False(Settings.settTopicHomeSet)
         Assert.Equal("", Settings.settTopicHomeMapPath & Settings.settTopicHomeTopicGUID)

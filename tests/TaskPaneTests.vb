@@ -34,15 +34,20 @@ Public Class TaskPaneTests
         LeftDown(f.btnTopicCount)
         FindTopic(doc.CentralTopic, "B").SelectOnly()
         LeftDown(f.btnTopicCount)
-        Assert.Equal(2, Messages.Count)
+        doc.Close()
+        LeftDown(f.btnSumOfTopics)
+        Assert.Equal(3, Messages.Count)
         Assert.Contains("(2)", Messages(0))
         Assert.Equal("There are no Sub-Topics on this Topic.", Messages(1))
+        Assert.Equal("There is no Map open!", Messages(2))
     End Sub
 
     <Fact>
     Public Sub RibbonFlagFavouriteGroupViewsAndHelpMapFromThePane()
         Dim doc = OpenMap("<map><topic text=""C""/></map>")
+        Settings.TopicSelectByLevelFav = True : Settings.settAutoRelationshipFav = False
         Dim f = MainPane()
+        Assert.Equal("Topic Actions*", CStr(f.btnSelectByLevel.Tag))
         Connect.cmd_TopicCount = New Command()
         Connect.cmd_SelectTopicByLevel = New Command()
         Connect.cmd_MultiFileLinker = New Command()
@@ -100,6 +105,14 @@ Public Class TaskPaneTests
         f.TopicCountSettings.PerformClick()
         Assert.Equal("Kids", Settings.SettTopicCountSubTopicLabel)
         Assert.StartsWith("Kids (1)", Messages.Single())
+        ' A size box left empty keeps its saved size.
+        Settings.ResizeImageWidth = 10
+        Answer(Of Controls.UcResizeTopicImagesFrm)(Sub(d)
+                                                       d.txtResizeHeight.Text = "60" : d.txtResizeWidth.Text = ""
+                                                       d.btnClose.PerformClick()
+                                                   End Sub)
+        f.ResizeTopicImagesSettings.PerformClick()
+        Assert.Equal({60.0F, 10.0F}, {Settings.ResizeImageHeight, Settings.ResizeImageWidth})
     End Sub
 
     ' A folder under My Maps holding a map and a text file.

@@ -72,11 +72,12 @@ Public Class TopicActions2Tests
 
     <Fact>
     Public Sub SplitTopicMakesSiblingsAtCaretAndChildrenAtTilde()
-        Dim doc = OpenMap("<map><topic text=""C""><topic text=""A^&#10;B~&#10;C~&#10;D^&#10;""/></topic></map>")
-        Sel(doc, "A^" & vbLf & "B~" & vbLf & "C~" & vbLf & "D^" & vbLf)
+        ' "C" follows its delimiter with no line break, and the last piece has no delimiter.
+        Dim doc = OpenMap("<map><topic text=""C""><topic text=""A^&#10;B~C~&#10;D^&#10;E""/></topic></map>")
+        Sel(doc, "A^" & vbLf & "B~C~" & vbLf & "D^" & vbLf & "E")
         Connect.cmd_TopicSplit = New Command() : Connect.cmd_TopicSplit.DoClick()
         Dim root = doc.CentralTopic
-        Assert.Equal({"A", "D"}, root.SubTopics.Select(Function(t) t.Text))
+        Assert.Equal({"A", "D", "E"}, root.SubTopics.Select(Function(t) t.Text))
         Assert.Equal({"B", "C"}, root.SubTopics.Item(1).SubTopics.Select(Function(t) t.Text))
     End Sub
 

@@ -7,11 +7,12 @@ Imports MAPforMindManager.Capabilities.TopicDuplicator
 Public Class TopicActionsTests
     Inherits HostTest
 
-    Private Shared Sub Click(name As String)
+    Private Shared Function Click(name As String) As Command
         Dim c As New Command()
         GetType(Connect).GetProperty(name, BindingFlags.Static Or BindingFlags.NonPublic Or BindingFlags.Public).SetValue(Nothing, c)
         c.DoClick()
-    End Sub
+        Return c
+    End Function
 
     Private Shared Function Tp(doc As Document, text As String) As Topic
         Return FindTopic(doc.CentralTopic, text)
@@ -121,7 +122,7 @@ Public Class TopicActionsTests
 
     <Fact>
     Public Sub FixedWidthSetsTheSpacerThenACustomWidthThenDeletesIt()
-        Dim doc = OpenMap("<map><topic text=""C""><topic text=""T""/></topic></map>")
+        Dim doc = OpenMap("<map><topic text=""C""><topic text=""T""/><topic text=""U""/></topic></map>")
         Dim t = Tp(doc, "T")
         t.SelectOnly()
         Settings.settFixedWidthMarginAdjust = False
@@ -133,6 +134,7 @@ Public Class TopicActionsTests
         End Sub)
         Click("cmd_MapTopicLengthMain")
         Assert.Equal(180 * 0.265, t.Image.Width, 2)
+        doc.Selection.Add(Tp(doc, "U")) ' a topic without an image is passed over
         Click("cmd_MapDeleteFixedTopicWidthImage")
         Assert.False(t.HasImage)
     End Sub
@@ -223,11 +225,17 @@ Public Class TopicActionsTests
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""P"">" & kids & "</topic><topic text=""Q"">" & kids & "</topic></topic></map>")
         Connect.cmd_MapQuickSortMain = New Command()
         Tp(doc, "P").SelectOnly()
-        Click(cmd)
+        Dim sortBy = Click(cmd)
         Assert.Equal(expected, Branch(doc, "P"))
         Assert.Equal("Quick Sort " & caption, Connect.cmd_MapQuickSortMain.Caption)
         Tp(doc, "Q").SelectOnly()
         Connect.cmd_MapQuickSortMain.DoClick()
         Assert.Equal(expected, Branch(doc, "Q"))
+        ' With nothing selected both buttons are disabled.
+        doc.Selection.RemoveAll()
+        Dim subEnabled = True, mainEnabled = True
+        sortBy.DoUpdateState(subEnabled, False)
+        Connect.cmd_MapQuickSortMain.DoUpdateState(mainEnabled, False)
+        Assert.False(subEnabled OrElse mainEnabled)
     End Sub
 End Class

@@ -77,6 +77,9 @@ Public Class TopicPropertiesTests
         Book("B3", 9)
         Click("cmd_MapSyncExcelTopic")
         Assert.Equal({9.0, 50.0}, {V(a, "Cost (xls)"), V(b, "Cost (xls)")})
+        Using sync As New Forms.FrmExcelSyncProgress
+            Assert.Equal(DialogResult.OK, sync.ShowDialog())
+        End Using
         Assert.Empty(Messages)
     End Sub
 
@@ -135,9 +138,11 @@ Public Class TopicPropertiesTests
         Book("B3", 42)
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""A""><prop uri=""u"" name=""Changed (#TCD)""/><prop uri=""x"" name=""X (xls)"" value=""0""/>" &
             XAttr("x", "ExcelPropertyFile", Path.Combine(Folder, "book.xlsx"), "ExcelPropertySheet", "Costs", "ExcelPropertyRange", "B3", "ExcelPropertyGuid", "x") & XAttr("gone", "ExcelPropertyGuid", "gone") &
-            "<strip name=""cs_ExcelTopic""/></topic></topic></map>")
+            "<strip name=""cs_ExcelTopic""/></topic><topic text=""B""><task startDate=""2099-02-01"" dueDate=""2099-01-01""/><prop uri=""d"" name=""Days (#DTD)""/></topic></topic></map>")
         Dim a = FindTopic(doc.CentralTopic, "A"), before = Date.Now.AddSeconds(-1)
         Events.MEventDocumentModifiedAfter.EventInit()
+        ' B's start lies after its due date, so the update stops at B; the handler stays on.
+        m_Main.UpdateExtendedProperties()
         ' A pull with nothing selected, then a change of the topic: both are stamped.
         doc.Selection.RemoveAll()
         Click("cmd_MapSyncExcelProperties")

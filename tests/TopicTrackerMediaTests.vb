@@ -35,12 +35,13 @@ Public Class TopicTrackerMediaTests
 
     <Fact>
     Public Sub TrackingIsRefusedForATrackedTopicAndAnUnsavedMap()
+        Connect.CTopicTrackerLEMain_Click()
         Dim dash = Dashboard("x.mmap", "{B1}")
         FindTopic(dash.CentralTopic, "Old").SelectOnly()
         Connect.CTopicTrackerLEMain_Click()
         Host.Documents.Add().CentralTopic.SelectOnly()
         M_TopicTrackerLE.Sub_TrackTopic(True, "Dash")
-        Assert.Equal({"The selected Topic is already a tracked Topic!", "You must save the Map before you can track a Topic!"}, Messages)
+        Assert.Equal({"There is no Topic selected!", "The selected Topic is already a tracked Topic!", "You must save the Map before you can track a Topic!"}, Messages)
     End Sub
 
     <Fact>
@@ -56,6 +57,9 @@ Public Class TopicTrackerMediaTests
         Assert.True(t.ContainsControlStripType("cs_RefreshTrackedTopic"))
         Assert.True(gone.ContainsControlStripType("cs_RefreshTrackedTopicDisconnected"))
         Assert.DoesNotContain(Host.AllDocuments.Cast(Of Document), Function(d) d.FullName = src)
+        Using refresh As New F_TopicTrackerLERefresh
+            Assert.Equal(DialogResult.OK, refresh.ShowDialog())
+        End Using
     End Sub
 
     <Fact>

@@ -64,10 +64,9 @@ Public Class UcResizeTopicImagesFrm
     End Sub
 
     Private Sub btnClose_Clicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
-        ' Empty or non-numeric text makes CType throw here, before any value is saved and before
-        ' the dialog result is set.
-        My.Settings.ResizeImageHeight = CType(txtResizeHeight.Text, Single)
-        My.Settings.ResizeImageWidth = CType(txtResizeWidth.Text, Single)
+        ' A box left empty or holding text that is not a number keeps its saved size.
+        If IsNumeric(txtResizeHeight.Text) Then My.Settings.ResizeImageHeight = CType(txtResizeHeight.Text, Single)
+        If IsNumeric(txtResizeWidth.Text) Then My.Settings.ResizeImageWidth = CType(txtResizeWidth.Text, Single)
         My.Settings.Save()
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub

@@ -139,7 +139,7 @@ Partial Public Class FrmExcelSyncProgress
 
     Private Sub cancelAsyncButton_Click(ByVal sender As System.Object, _
         ByVal e As System.EventArgs) Handles MyBase.FormClosing
-        If Me.BackgroundWorker1.WorkerSupportsCancellation Then
+        If Me.BackgroundWorker1.WorkerSupportsCancellation AndAlso Me.BackgroundWorker1.IsBusy Then
             ' Cancel the asynchronous operation.  
             Me.BackgroundWorker1.CancelAsync()
             Me.DialogResult = System.Windows.Forms.DialogResult.Cancel

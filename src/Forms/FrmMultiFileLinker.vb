@@ -76,13 +76,13 @@ Public Class FrmMultiFileLinker
         ' Clearing runs once, before any file is linked, so links added in this run are not
         ' removed by it.
         If cbClearAttachments.CheckState = CheckState.Checked Then
-            For Each oAttachment As Attachment In oTopic.Attachments
-                oTopic.Attachments.Remove(1)
+            For indexAtt As Integer = oTopic.Attachments.Count To 1 Step -1
+                oTopic.Attachments.Remove(indexAtt)
             Next
         End If
         If cbClearHyperlinks.CheckState = CheckState.Checked Then
-            For Each oHyperlink As Hyperlink In oTopic.Hyperlinks
-                oTopic.Hyperlinks.Remove(1)
+            For indexLink As Integer = oTopic.Hyperlinks.Count To 1 Step -1
+                oTopic.Hyperlinks.Remove(indexLink)
             Next
         End If
 

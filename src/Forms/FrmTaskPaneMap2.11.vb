@@ -175,8 +175,8 @@ Partial Public Class FrmTaskPaneMap2
             cmsPoint = MTaskPaneMap2.FrmTaskPaneMap2.btnTopicTrackerLE.PointToScreen(New Point(+MTaskPaneMap2.FrmTaskPaneMap2.btnTopicTrackerLE.Width - 3, 0))
         End If
 
-        ' Unlike the other tools, a left click here starts the tracker without checking for an
-        ' open map or a selection.
+        ' Unlike the other tools, a left click here leaves the checks for an open map and a
+        ' selection to the tracker command.
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Connect.CTopicTrackerLEMain_Click()
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then

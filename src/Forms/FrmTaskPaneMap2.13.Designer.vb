@@ -1388,12 +1388,12 @@ Partial Class FrmTaskPaneMap2
             btnSelectByLevel.FlatAppearance.BorderSize = 2
         End If
 
-        If My.Settings.settAutoRelationshipFav = True Then
+        If My.Settings.TopicSelectByLevelFav = True Then
             tsSelectTopicByLevelFav.Image = My.Resources.pin_green
             tsSelectTopicByLevelFav.Text = "Remove from My Favorites"
             btnSelectByLevel.Tag = "Topic Actions*"
             btnSelectByLevel.ForeColor = Color.RoyalBlue
-        ElseIf My.Settings.settAutoRelationshipFav = False Then
+        ElseIf My.Settings.TopicSelectByLevelFav = False Then
             tsSelectTopicByLevelFav.Image = My.Resources.pin_red
             tsSelectTopicByLevelFav.Text = "Add to My Favorites"
             btnSelectByLevel.Tag = "Topic Actions"

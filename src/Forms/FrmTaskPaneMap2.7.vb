@@ -338,13 +338,13 @@ Partial Public Class FrmTaskPaneMap2
     Private Sub QuickPdfFavorite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuickPdfFavorite.Click
         If My.Settings.SettQuickPdfQL Then
             My.Settings.SettQuickPdfQL = False
-            QuickPdfFavorite.Image = My.Resources.flag_red
+            QuickPdfFavorite.Image = My.Resources.pin_red
             QuickPdfFavorite.Text = "Add to My Favorites"
             btnQuickPdf.Tag = "Exports"
             btnQuickPdf.ForeColor = SystemColors.ControlText
         ElseIf Not My.Settings.SettQuickPdfQL Then
             My.Settings.SettQuickPdfQL = True
-            QuickPdfFavorite.Image = My.Resources.flag_green
+            QuickPdfFavorite.Image = My.Resources.pin_green
             QuickPdfFavorite.Text = "Remove from My Favorites"
             btnQuickPdf.Tag = "Exports*"
             btnQuickPdf.ForeColor = Color.RoyalBlue

@@ -399,15 +399,20 @@ Partial Public Class FrmTaskPaneMap2
         End If
 
         If e.Button = MouseButtons.Left Then
-            ' This chain starts at the selection count, with no open-map check before it.
-            If Connect.OMapMm.ActiveDocument.Selection.Count > 0 Then
-                If Connect.OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
-                    Connect.optiAddinsTopicSum_Click()
+            ' Check that a map is open first, so ActiveDocument is only read when at least one
+            ' document exists.
+            If Connect.OMapMm.AllDocuments.Count > 0 Then
+                If Connect.OMapMm.ActiveDocument.Selection.Count > 0 Then
+                    If Connect.OMapMm.ActiveDocument.Selection.PrimaryObject.Type = MmDocumentObjectType.mmDocumentObjectTypeTopic Then
+                        Connect.optiAddinsTopicSum_Click()
+                    Else
+                        MsgBox("There are no Topics selected!", MsgBoxStyle.Information, "Sum of Topics - No Topics Selected")
+                    End If
                 Else
-                    MsgBox("There are no Topics selected!", MsgBoxStyle.Information, "Sum of Topics - No Topics Selected")
+                    MsgBox("There are no Topics selected!", MsgBoxStyle.Information, "Sum of Topics - No Topic Selected")
                 End If
             Else
-                MsgBox("There are no Topics selected!", MsgBoxStyle.Information, "Sum of Topics - No Topic Selected")
+                MsgBox("There is no Map open!", MsgBoxStyle.Information, "Sum of Topics - No Map Open")
             End If
         ElseIf e.Button = Windows.Forms.MouseButtons.Right Then
             cmsSumOfTopics.Show(position)

@@ -178,12 +178,12 @@ Public Class F_Html5ExportProgress
     End Sub
 
     ''' <summary>
-    ''' Handles FormClosing, so it runs on every close, including the one triggered by DialogResult
-    ''' OK.
+    ''' Handles FormClosing, so it runs on every close; the close triggered by DialogResult OK comes
+    ''' after the worker has finished and keeps OK.
     ''' </summary>
     Private Sub cancelAsyncButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosing
         ' Cancel the asynchronous operation.
-        If Me.BackgroundWorker1.WorkerSupportsCancellation Then
+        If Me.BackgroundWorker1.WorkerSupportsCancellation AndAlso Me.BackgroundWorker1.IsBusy Then
             Me.BackgroundWorker1.CancelAsync()
             DialogResult = Windows.Forms.DialogResult.Cancel
         End If

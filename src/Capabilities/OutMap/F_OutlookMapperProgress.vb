@@ -101,6 +101,8 @@ Public Class F_OutlookMapperProgress
     Public Sub ProcessSelectedFolderToMap(ByRef folderToProcessToMap As Outlook.Folder, ByRef parentTopic As Mindjet.MindManager.Interop.Topic)
 
         For Each folderObject As Object In folderToProcessToMap.Items
+            ' Closing the form asks the worker to stop; the mails mapped so far stay.
+            If Me.BackgroundWorker1.CancellationPending Then Exit For
             Me.Invoke(New Action(Of String)(Sub(n) Label3.Text = n), folderToProcessToMap.Name)
             Me.Invoke(Sub() Label6.Text = "")
             Try
@@ -123,6 +125,7 @@ Public Class F_OutlookMapperProgress
         If My.Settings.settOutMapRecursive Then
             Dim newtopic As Mindjet.MindManager.Interop.Topic = Nothing
             For Each f As Outlook.Folder In folderToProcessToMap.Folders
+                If Me.BackgroundWorker1.CancellationPending Then Exit For
                 newtopic = parentTopic.AddSubTopic(f.Name)
                 newtopic.Shape.SetTypes(MmStandardTopicShape.mmStandardTopicShapeRoundedRectangle, MmFloatingTopicShape.mmFloatingTopicShapeNone, MmCalloutTopicShape.mmCalloutTopicShapeNone)
                 newtopic.FillColor.SetARGB(255, 117, 138, 214)
@@ -317,10 +320,10 @@ Public Class F_OutlookMapperProgress
         Me.DialogResult = System.Windows.Forms.DialogResult.OK 'Setting a property to store OK pressed
     End Sub
     ''' <summary>
-    ''' Closing the form requests cancellation and reports Cancel.
+    ''' Closing the form while the worker runs requests cancellation and reports Cancel.
     ''' </summary>
     Private Sub cancelAsyncButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.FormClosing
-        If Me.BackgroundWorker1.WorkerSupportsCancellation Then
+        If Me.BackgroundWorker1.WorkerSupportsCancellation AndAlso Me.BackgroundWorker1.IsBusy Then
             ' Cancel the asynchronous operation.
             Me.BackgroundWorker1.CancelAsync()
             Me.DialogResult = System.Windows.Forms.DialogResult.Cancel

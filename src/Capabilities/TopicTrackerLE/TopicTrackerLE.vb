@@ -209,7 +209,7 @@ Public Class F_TopicTrackerLERefresh
 
     Private Sub cancelAsyncButton_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Me.FormClosing
 
-        If BackgroundWorker1.WorkerSupportsCancellation Then
+        If BackgroundWorker1.WorkerSupportsCancellation AndAlso BackgroundWorker1.IsBusy Then
             BackgroundWorker1.CancelAsync()
             DialogResult = Windows.Forms.DialogResult.Cancel
         End If
