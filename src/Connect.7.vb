@@ -452,7 +452,7 @@ Partial Public Class Connect
         Dim bState As Boolean
         bState = False
         ' AndAlso keeps PrimaryTopic from being read when no document is open.
-        If OMapMm(False).Count > 0 AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.ContainsControlStripType("cs_ExcelTopic") = True Then
+        If OMapMm(False).Count > 0 AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.ContainsControlStripType("cs_ExcelTopic") = True Then
             bState = True
         End If
 
@@ -491,7 +491,7 @@ Partial Public Class Connect
 #Region "Sync Excel with Topic Property"
     Public Shared Sub cMapSyncTopicExcel_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSyncTopicExcel.UpdateState
         Dim bState As Boolean = False
-        If OMapMm(False).Count > 0 AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.ContainsControlStripType("cs_ExcelTopic") = True Then
+        If OMapMm(False).Count > 0 AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.ContainsControlStripType("cs_ExcelTopic") = True Then
             bState = True
         End If
 
@@ -600,7 +600,7 @@ Partial Public Class Connect
         If OMapMm(False).Count > 0 Then
             ' The command is enabled only for a topic carrying a cs_ExcelTopic control strip. With
             ' no document open, pEnabled is left unchanged.
-            If OMapMm.ActiveDocument.Selection.PrimaryTopic.ContainsControlStripType("cs_ExcelTopic") = True Then
+            If OMapMm.ActiveDocument.Selection.PrimaryTopic IsNot Nothing AndAlso OMapMm.ActiveDocument.Selection.PrimaryTopic.ContainsControlStripType("cs_ExcelTopic") = True Then
                 pEnabled = True
             Else
                 pEnabled = False

@@ -77,6 +77,10 @@ Public Class TopicPropertiesTests
         Book("B3", 9)
         Click("cmd_MapSyncExcelTopic")
         Assert.Equal({9.0, 50.0}, {V(a, "Cost (xls)"), V(b, "Cost (xls)")})
+        doc.Selection.RemoveAll()
+        Dim enabled = True
+        Connect.cmd_MapSyncTopicExcel.DoUpdateState(enabled, False)
+        Assert.False(enabled)
         Using sync As New Forms.FrmExcelSyncProgress
             Assert.Equal(DialogResult.OK, sync.ShowDialog())
         End Using
