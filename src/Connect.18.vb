@@ -123,15 +123,13 @@ Partial Public Class Connect
                             ' The node stays owned by docTopic, so it has to be imported before it
                             ' can be appended to another XmlDocument.
                             conditionlNode = oSubNode
+                            bool_ConditionalLoaded = True
                             Exit For
                         End If
                     Next
                     Exit For
                 End If
             Next
-            ' This is set even when no ap:ConditionalRules child exists. conditionlNode then keeps
-            ' whatever an earlier copy stored, or Nothing.
-            bool_ConditionalLoaded = True
         End If
     End Sub
     Public Shared Sub cMapPropertyPainterTable_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapPropertyPainterTable.UpdateState

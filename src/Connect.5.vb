@@ -494,9 +494,10 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
 
     Public Shared Sub cMapSnapEdit_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapSnapEdit.UpdateState
 
-        ' Editing a snapshot is possible only when the central topic carries the MapSnap attribute
-        ' namespace. The task pane menu item is enabled or disabled to match the ribbon.
-        If OMapMm.ActiveDocument.CentralTopic.ContainsAttributesNamespace("http://OlympicMapSnap") = True Then
+        ' Editing a snapshot is possible only when a map is open and its central topic carries the
+        ' MapSnap attribute namespace. The task pane menu item is enabled or disabled to match the
+        ' ribbon.
+        If OMapMm.ActiveDocument IsNot Nothing AndAlso OMapMm.ActiveDocument.CentralTopic.ContainsAttributesNamespace("http://OlympicMapSnap") = True Then
             pEnabled = True
             FrmTaskPaneMap2.EditMapSnapToolStripMenuItem.Enabled = True
         Else
@@ -572,8 +573,9 @@ Dim OMapDoc As Mindjet.MindManager.Interop.Document
     Public Shared Sub _cTopicSplit_Click() Handles cmd_TopicSplit.Click
         Dim cTopic As Topic = OMapMm.ActiveDocument.Selection.PrimaryTopic
         ' The parent is captured before the loop because cTopic is reassigned while splitting. "^"
-        ' siblings are always added under this original parent.
-        Dim parentTopic As Topic = cTopic.ParentTopic
+        ' siblings are always added under this original parent; the central topic has none, so
+        ' its later "^" sections become its own subtopics.
+        Dim parentTopic As Topic = If(cTopic.ParentTopic, cTopic)
         Dim frmrtfControl1 As New frmRTFControl
         Dim bolIsSubTopic As Boolean = False
         ' The system clipboard is cleared and overwritten to move the topic's formatted title into

@@ -62,8 +62,9 @@ Partial Public Class Connect
             oTopic = OMapMm.ActiveDocument.Selection.PrimaryTopic
             Dim firstPass = 0
             ' The first subtopic becomes the merge target; every later one goes into aA for
-            ' removal. All collections below take items from every subtopic, the first one
-            ' included.
+            ' removal. Texts, resources, notes and callouts are taken from every subtopic, the
+            ' first one included; links, attachments, comments, icons and labels only from the
+            ' later ones, because the target keeps its own.
             For Each oTopicDeleted In oTopic.SubTopics
                 If firstPass = 0 Then
                     oTopic = oTopicDeleted
@@ -80,13 +81,13 @@ Partial Public Class Connect
                     aA.Add(oTopicDeleted)
                 End If
 
-                If oTopicDeleted.Hyperlinks.Count > 0 Then
+                If firstPass = 1 AndAlso oTopicDeleted.Hyperlinks.Count > 0 Then
                     For Each oHyperlink As Mindjet.MindManager.Interop.Hyperlink In oTopicDeleted.Hyperlinks
                         aH.Add(oHyperlink)
                     Next
                 End If
 
-                If oTopicDeleted.Attachments.Count > 0 Then
+                If firstPass = 1 AndAlso oTopicDeleted.Attachments.Count > 0 Then
                     For Each oAttachments As Mindjet.MindManager.Interop.Attachment In oTopicDeleted.Attachments
                         aR.Add(oAttachments)
                     Next
@@ -96,7 +97,7 @@ Partial Public Class Connect
                     [aS].Add(oTopicDeleted.Task.Resources.ToString)
                 End If
 
-                If oTopicDeleted.ReviewComments.Count > 0 Then
+                If firstPass = 1 AndAlso oTopicDeleted.ReviewComments.Count > 0 Then
                     For Each oReviewComment As Mindjet.MindManager.Interop.ReviewComment In oTopicDeleted.ReviewComments
                         aN.Add(oReviewComment)
                     Next
@@ -106,13 +107,13 @@ Partial Public Class Connect
                     aX.Add(oTopicDeleted.Notes.Text)
                 End If
 
-                If oTopicDeleted.AllIcons.Count > 0 Then
+                If firstPass = 1 AndAlso oTopicDeleted.AllIcons.Count > 0 Then
                     For Each oAllIcons In oTopicDeleted.AllIcons
                         aAI.Add(oAllIcons)
                     Next
                 End If
 
-                If oTopicDeleted.TextLabels.Count > 0 Then
+                If firstPass = 1 AndAlso oTopicDeleted.TextLabels.Count > 0 Then
                     For Each oTextLabel As Mindjet.MindManager.Interop.TextLabel In oTopicDeleted.TextLabels
                         aTL.Add(oTextLabel)
                     Next
@@ -381,9 +382,11 @@ Partial Public Class Connect
     Public Shared Sub cMapExcelProperty_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapExcelProperty.UpdateState
         Dim bState As Boolean
         bState = True
-        If OMapMm.ActiveDocument.Selection.Count > 0 Then
-            ' The command is enabled only when every selected item is a topic. With an empty
-            ' selection, pEnabled is left unchanged.
+        If OMapMm.ActiveDocument Is Nothing Then
+            pEnabled = False
+        ElseIf OMapMm.ActiveDocument.Selection.Count > 0 Then
+            ' The command is enabled only when every selected item is a topic. With no map open it
+            ' is disabled; with an empty selection, pEnabled is left unchanged.
             If (From oItem As DocumentObject In OMapMm.ActiveDocument.Selection Where oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic).Any Then
                 bState = False
             End If
@@ -416,7 +419,9 @@ Partial Public Class Connect
     Public Shared Sub cMapInsertExcelProperty_UpdateState(ByRef pEnabled As Boolean, ByRef pChecked As Boolean) Handles cmd_MapInsertExcelProperty.UpdateState
         Dim bState As Boolean
         bState = True
-        If OMapMm.ActiveDocument.Selection.Count > 0 Then
+        If OMapMm.ActiveDocument Is Nothing Then
+            pEnabled = False
+        ElseIf OMapMm.ActiveDocument.Selection.Count > 0 Then
             If (From oItem As DocumentObject In OMapMm.ActiveDocument.Selection Where oItem.Type <> Mindjet.MindManager.Interop.MmDocumentObjectType.mmDocumentObjectTypeTopic).Any Then
                 bState = False
             End If

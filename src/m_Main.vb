@@ -144,10 +144,10 @@ Module m_Main
         End If
         ' An empty resource string leaves the topic's resources as they are.
         If str_MapTaskResources.Length > 0 Then m_topic.Task.Resources = str_MapTaskResources
-        ' CStr of a Date is never an empty string, so the start date and due date are always
-        ' assigned, including the reset value set at the end of this method.
-        If CStr(dat_MapTaskStartDate).Length > 0 Then m_topic.Task.StartDate = dat_MapTaskStartDate
-        If CStr(dat_MapTaskDueDate).Length > 0 Then m_topic.Task.DueDate = dat_MapTaskDueDate
+        ' A date left at the "no date" reset value (DateTime.MinValue) leaves the topic's date as it
+        ' is.
+        If dat_MapTaskStartDate <> Date.MinValue Then m_topic.Task.StartDate = dat_MapTaskStartDate
+        If dat_MapTaskDueDate <> Date.MinValue Then m_topic.Task.DueDate = dat_MapTaskDueDate
         ' Milestone is always written, so pasting onto a milestone topic clears the flag unless
         ' the copied task was a milestone.
         If bool_MapTaskMilestone = True Then
@@ -213,10 +213,10 @@ Module m_Main
                         Case False
                             'Add the custom property with its format and text/value
                             If ary_Formulas.Count > 0 Then
-                                ' Each pass of this loop whose formula outputs a differently named
-                                ' property adds the property.
+                                ' The property is added once, and only when no copied formula
+                                ' writes it as its output.
                                 For Each f As Formula In ary_Formulas
-                                    If f.OutputProperty.CustomPropertyName <> mp.CustomPropertyName Then
+                                    If ary_Formulas.Cast(Of Formula).All(Function(x) x.OutputProperty.CustomPropertyName <> mp.CustomPropertyName) Then
                                         ' The property is created with its Uri, name and format
                                         ' type first. The type-specific settings below apply only
                                         ' after the type exists.
@@ -254,6 +254,7 @@ Module m_Main
                                         ' on. Otherwise the property arrives empty with its
                                         ' format.
                                         If My.Settings.SettCopyPropertyValues = True Then d.Value = mp.Value
+                                        Exit For
                                     End If
                                 Next
                             Else
@@ -384,7 +385,7 @@ Module m_Main
                     'Add the custom property with its format and text/value
                     If ary_Formulas.Count > 0 Then
                         For Each f As Formula In ary_Formulas
-                            If f.OutputProperty.CustomPropertyName <> p.CustomPropertyName Then
+                            If ary_Formulas.Cast(Of Formula).All(Function(x) x.OutputProperty.CustomPropertyName <> p.CustomPropertyName) Then
                                 Dim d = oTopic.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(p.Uri, p.CustomPropertyName, p.CustomPropertyFormat.FormatType)
                                 Select Case d.CustomPropertyFormat.FormatType
                                     Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeInteger
@@ -410,6 +411,7 @@ Module m_Main
                                     Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeReal
                                 End Select
                                 If My.Settings.SettCopyPropertyValues = True Then d.Value = p.Value
+                                Exit For
                             End If
                         Next
                     Else
@@ -529,7 +531,7 @@ Module m_Main
                 'Add the custom property with its format and text/value
                 If ary_Formulas.Count > 0 Then
                     For Each f As Formula In ary_Formulas
-                        If f.OutputProperty.CustomPropertyName <> p.CustomPropertyName Then
+                        If ary_Formulas.Cast(Of Formula).All(Function(x) x.OutputProperty.CustomPropertyName <> p.CustomPropertyName) Then
                             Dim d = oTopic.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(p.Uri, p.CustomPropertyName, p.CustomPropertyFormat.FormatType)
                             Select Case d.CustomPropertyFormat.FormatType
                                 Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeInteger
@@ -555,6 +557,7 @@ Module m_Main
                                 Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeReal
                             End Select
                             If My.Settings.SettCopyPropertyValues = True Then d.Value = p.Value
+                            Exit For
                         End If
                     Next
                 Else
@@ -1911,8 +1914,8 @@ Module m_Main
                                 End If
                             ElseIf p.CustomPropertyName.Contains("#MUN") Then
                                 If p.CustomPropertyName.Contains("#MUN") Then
-                                    ' The value shown is "N/A" or the current user name, as
-                                    ' decided in GetMindManagerUsername.
+                                    ' The value shown is "N/A" or the user name stored on the
+                                    ' topic, as read by GetMindManagerUsername.
                                     p.Value = GetMindManagerUsername(m_Topic)
                                     If My.Settings.SettExtendedPropertiesReadOnly Then
                                         p.ReadOnly = True
@@ -2335,7 +2338,7 @@ Module m_Main
     Public Function GetNorritroTopicChangeDateAndTime(ByRef t_Topic As Topic) As Date
         If t_Topic.HasAttributesNamespace("Norritro.Topic.Properties") Then
             If t_Topic("Norritro.Topic.Properties").GetAttributeValue("TopicChangeDateTime").Length > 0 Then
-                GetNorritroTopicChangeDateAndTime = Convert.ToDateTime(t_Topic("Norritro.Topic.Properties").GetAttributeValue("TopicChangeDateTime")).ToLocalTime()
+                GetNorritroTopicChangeDateAndTime = Convert.ToDateTime(t_Topic("Norritro.Topic.Properties").GetAttributeValue("TopicChangeDateTime"))
             End If
         Else
             GetNorritroTopicChangeDateAndTime = Nothing
@@ -2350,14 +2353,14 @@ Module m_Main
     End Sub
 
     ''' <summary>
-    ''' The stored attribute only decides between "N/A" and a value. The name returned is the
-    ''' current user name from the options, not the one saved on the topic.
+    ''' Returns the user name saved on the topic with its change time, or "N/A" when none is
+    ''' stored.
     ''' </summary>
     Public Function GetMindManagerUsername(ByRef t_Topic As Topic) As String
         Dim m_username As String = String.Empty
         If t_Topic.HasAttributesNamespace("Norritro.Topic.Properties") Then
             If t_Topic("Norritro.Topic.Properties").GetAttributeValue("MindManagerUserName").Length > 0 Then
-                m_username = OMapMm.Options.UserName
+                m_username = t_Topic("Norritro.Topic.Properties").GetAttributeValue("MindManagerUserName")
             Else
                 m_username = "N/A"
             End If
@@ -2372,14 +2375,13 @@ Module m_Main
     End Sub
 
     ''' <summary>
-    ''' Works like GetMindManagerUsername: a stored email only switches the result from "N/A" to the
-    ''' current options email.
+    ''' Works like GetMindManagerUsername: returns the email saved on the topic, or "N/A".
     ''' </summary>
     Public Function GetMindManagerUserEmail(ByRef t_Topic As Topic) As String
         Dim m_email As String = String.Empty
         If t_Topic.HasAttributesNamespace("Norritro.Topic.Properties") Then
             If t_Topic("Norritro.Topic.Properties").GetAttributeValue("MindManagerUserEmail").Length > 0 Then
-                m_email = OMapMm.Options.UserEmail
+                m_email = t_Topic("Norritro.Topic.Properties").GetAttributeValue("MindManagerUserEmail")
             Else
                 m_email = "N/A"
             End If

@@ -162,9 +162,14 @@ Public Class MapActionsTests
             f.cbxSnapInterval.SelectedItem = "15 Minutes" : f.cbxSnapImage.Checked = False
             f.btnSnap.PerformClick()
         End Sub)
-        Click("MapSnapEdit")
+        Dim edit = Click("MapSnapEdit"), enabled = False
         Assert.Equal({"6", "15", "6", "False"}, {shown.ToString(), a.GetAttributeValue("AutoSnapInterval"), a.GetAttributeValue("NumberOfSnapsToKeep"), a.GetAttributeValue("CreateSnapImage")})
         Assert.False(Directory.Exists(Path.Combine(Snaps, "Edited")))
+        edit.DoUpdateState(enabled, False)
+        Assert.True(enabled)
+        Host.ActiveDocument.Close()
+        edit.DoUpdateState(enabled, False)
+        Assert.False(enabled)
     End Sub
 
     <Fact>

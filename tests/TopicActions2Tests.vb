@@ -79,6 +79,11 @@ Public Class TopicActions2Tests
         Dim root = doc.CentralTopic
         Assert.Equal({"A", "D", "E"}, root.SubTopics.Select(Function(t) t.Text))
         Assert.Equal({"B", "C"}, root.SubTopics.Item(1).SubTopics.Select(Function(t) t.Text))
+        ' The central topic has no parent: its later "^" sections become its subtopics.
+        root.Text = "X^Y~Z"
+        Sel(doc, "X^Y~Z")
+        Connect.cmd_TopicSplit.DoClick()
+        Assert.Equal({"X", "A", "D", "E", "Y", "Z"}, {root.Text}.Concat(root.SubTopics.Select(Function(t) t.Text)))
     End Sub
 
     <Theory>
@@ -143,7 +148,7 @@ Public Class TopicActions2Tests
     <Fact>
     Public Sub TaskPainterCopiesOneTopicsTaskAndPaintsItOnTheNextSelectionOnly()
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""From""><task startDate=""2024-05-01"" dueDate=""2024-05-03"" complete=""50"" priority=""3"" resources=""Ann"" duration=""960""/>" &
-                          "<icon stock=""mmStockIconPadlockLocked""/><icon custom=""sig1""/></topic><topic text=""To""/><topic text=""Other""/></topic></map>")
+                          "<icon stock=""mmStockIconPadlockLocked""/><icon custom=""sig1""/></topic><topic text=""To""/><topic text=""Other""/><topic text=""Undated""><task priority=""2""/></topic></topic></map>")
         Events.MEventDocumentSelectionChanged.EventInitDocumentSelectionChanged()
         Settings.settMarkersLoaded = False : Settings.AutoRelationship = False : Settings.AutoTask = False : Settings.SettExtendedPropertiesEnabled = False
         Sel(doc, "From")
@@ -154,9 +159,14 @@ Public Class TopicActions2Tests
         Sel(doc, "From")
         Connect.cmd_MapTaskPainter.DoClick()
         Dim t = Sel(doc, "To")
+        Assert.Equal(New Double() {3, 50, 2}, New Double() {t.Task.Priority, t.Task.Complete, t.Task.GetDuration(MmDurationUnit.mmDurationUnitDay)})
+        ' A task with no dates, painted on To, leaves To's dates.
+        Sel(doc, "Undated")
+        Connect.cmd_MapTaskPainter.DoClick()
+        Sel(doc, "To")
         Events.MEventDocumentSelectionChanged.EventDeInitDocumentSelectionChanged()
         Assert.Equal({#5/1/2024#, #5/3/2024#}, {t.Task.StartDate, t.Task.DueDate})
-        Assert.Equal(New Double() {3, 50, 2}, New Double() {t.Task.Priority, t.Task.Complete, t.Task.GetDuration(MmDurationUnit.mmDurationUnitDay)})
+        Assert.Equal(MmTaskPriority.mmTaskPriority2, t.Task.Priority)
         Assert.Equal("Ann", t.Task.Resources)
         Assert.True(t.Icons.HasStockIcon(MmStockIcon.mmStockIconPadlockLocked) And t.Icons.HasCustomIcon("sig1"))
         Assert.False(Settings.settMarkersLoaded)

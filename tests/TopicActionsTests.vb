@@ -106,7 +106,7 @@ Public Class TopicActionsTests
     Public Sub CombineMergesTheSubTopicsIntoOneTopic(cmd As String, target As String, text As String, notes As String, kids As String)
         WriteFile("f.txt", "data")
         Call New Connect().CheckRequiredDirectoriesExist()
-        Dim doc = OpenMap("<map><topic text=""C""><topic text=""P""><topic text=""A""><notes text=""x""/><task resources=""Ann Lee""/><topic text=""A1""/></topic>" &
+        Dim doc = OpenMap("<map><topic text=""C""><topic text=""P""><topic text=""A""><notes text=""x""/><link address=""http://a/""/><label name=""L""/><task resources=""Ann Lee""/><topic text=""A1""/></topic>" &
             "<topic text=""B""><notes text=""y""/><task resources=""Ann""/><attach path=""f.txt""/><topic text=""B1""/></topic><topic text=""C""><link address=""http://h/""/></topic></topic></topic></map>")
         Dim p = Tp(doc, "P"), t = If(target = "P", p, p.SubTopics()(1))
         p.SelectOnly()
@@ -116,7 +116,8 @@ Public Class TopicActionsTests
         Assert.Equal(kids, String.Join(",", t.SubTopics.Cast(Of Topic).Select(Function(k) k.Text)))
         Assert.Equal("Ann Lee, Ann, ", t.Task.Resources)
         Assert.Equal("f.txt", t.Attachments(1).FileName)
-        Assert.Equal("http://h/", t.Hyperlinks(1).Address)
+        Assert.Equal({"http://a/", "http://h/"}, t.Hyperlinks.Cast(Of Hyperlink).Select(Function(h) h.Address))
+        Assert.Equal({"L"}, t.TextLabels.Cast(Of TextLabel).Select(Function(l) l.Name))
         Assert.Empty(Messages)
     End Sub
 

@@ -84,6 +84,14 @@ Public Class TopicPropertiesTests
         Using sync As New Forms.FrmExcelSyncProgress
             Assert.Equal(DialogResult.OK, sync.ShowDialog())
         End Using
+        ' With no map open, the two commands that read the selection are disabled.
+        doc.Close()
+        Connect.cmd_MapExcelProperty = New Command()
+        For Each c In {Connect.cmd_MapExcelProperty, Connect.cmd_MapInsertExcelProperty}
+            enabled = True
+            c.DoUpdateState(enabled, False)
+            Assert.False(enabled)
+        Next
         Assert.Empty(Messages)
     End Sub
 
@@ -140,10 +148,10 @@ Public Class TopicPropertiesTests
     Public Sub TopicChangeStampIsWrittenOnModifyAndShownByTcd()
         Settings.SettExtendedPropertiesEnabled = True
         Book("B3", 42)
-        Dim doc = OpenMap("<map><topic text=""C""><topic text=""A""><prop uri=""u"" name=""Changed (#TCD)""/><prop uri=""x"" name=""X (xls)"" value=""0""/>" &
+        Dim doc = OpenMap("<map><topic text=""C""><topic text=""A""><prop uri=""u"" name=""Changed (#TCD)""/><prop uri=""n"" name=""By (#MUN)""/><prop uri=""x"" name=""X (xls)"" value=""0""/>" &
             XAttr("x", "ExcelPropertyFile", Path.Combine(Folder, "book.xlsx"), "ExcelPropertySheet", "Costs", "ExcelPropertyRange", "B3", "ExcelPropertyGuid", "x") & XAttr("gone", "ExcelPropertyGuid", "gone") &
             "<strip name=""cs_ExcelTopic""/></topic><topic text=""B""><task startDate=""2099-02-01"" dueDate=""2099-01-01""/><prop uri=""d"" name=""Days (#DTD)""/></topic></topic></map>")
-        Dim a = FindTopic(doc.CentralTopic, "A"), before = Date.Now.AddSeconds(-1)
+        Dim a = FindTopic(doc.CentralTopic, "A")
         Events.MEventDocumentModifiedAfter.EventInit()
         ' B's start lies after its due date, so the update stops at B; the handler stays on.
         m_Main.UpdateExtendedProperties()
@@ -151,11 +159,22 @@ Public Class TopicPropertiesTests
         doc.Selection.RemoveAll()
         Click("cmd_MapSyncExcelProperties")
         Assert.False(a.HasAttributesNamespace(Xns & "gone"))
-        a.Text = "A2"
-        Events.MEventDocumentModifiedAfter.EventDeInit()
-        Assert.InRange(m_Main.GetNorritroTopicChangeDateAndTime(a), before, Date.Now.AddSeconds(1))
+        ' The change is stamped and read back in a zone away from UTC, as local time.
+        Environment.SetEnvironmentVariable("TZ", "Asia/Tokyo") : TimeZoneInfo.ClearCachedData()
+        Try
+            Dim before = Date.Now.AddSeconds(-1)
+            a.Text = "A2"
+            Events.MEventDocumentModifiedAfter.EventDeInit()
+            Assert.InRange(m_Main.GetNorritroTopicChangeDateAndTime(a), before, Date.Now.AddSeconds(1))
+        Finally
+            Environment.SetEnvironmentVariable("TZ", Nothing) : TimeZoneInfo.ClearCachedData()
+        End Try
+        ' Another user views the topic: the name shown is the one stamped on it.
+        Dim stampedBy = Host.Options.UserName
+        Host.Options.UserName = "Someone Else"
         m_Main.UpdateExtendedProperties()
         Assert.Equal(m_Main.GetNorritroTopicChangeDateAndTime(a), CDate(Prop(a, "Changed (#TCD)").Value))
+        Assert.Equal(stampedBy, CStr(Prop(a, "By (#MUN)").Value))
         Assert.Empty(Messages)
     End Sub
 
@@ -164,7 +183,9 @@ Public Class TopicPropertiesTests
         Connect.cMapClearProperties_Click()
         Settings.SettCopyPropertyValues = True
         Dim doc = OpenMap("<map><topic text=""C""><topic text=""A""><prop uri=""u"" name=""Cost"" value=""5"" formatType=""mmCustomPropertyFormatTypeCurrency""/>" &
-            "<prop uri=""x"" name=""X (xls)"" value=""1""/>" & XAttr("x", "ExcelPropertyGuid", "x", "ExcelPropertyValue", "1") & "<prop uri=""v"" name=""Owner"" value=""Ann""/></topic><topic text=""B""/><topic text=""D""><prop uri=""w"" name=""Owner"" value=""Bob""/></topic></topic></map>")
+            "<prop uri=""x"" name=""X (xls)"" value=""1""/>" & XAttr("x", "ExcelPropertyGuid", "x", "ExcelPropertyValue", "1") & "<prop uri=""v"" name=""Owner"" value=""Ann""/>" &
+            "<prop uri=""t"" name=""Total""/><prop uri=""h"" name=""Half""/><formula text=""Total = [Cost]"" output=""t""/><formula text=""Half = [Cost]/2"" output=""h""/></topic><topic text=""B""/>" &
+            "<topic text=""D""><prop uri=""w"" name=""Owner"" value=""Bob""/></topic><topic text=""E""><prop uri=""o"" name=""Owner""/><xml>&lt;ap:ConditionalRules xmlns:ap=""urn:maphost:ap""/&gt;</xml></topic></topic></map>")
         Sel(doc, "A")
         Click("cmd_MapPropertyPainterDefault")
         Dim b = Sel(doc, "B", "D"), d = FindTopic(doc.CentralTopic, "D")
@@ -173,6 +194,18 @@ Public Class TopicPropertiesTests
         Assert.Equal(MmCustomPropertyFormatType.mmCustomPropertyFormatTypeCurrency, Prop(d, "Cost").CustomPropertyFormat.FormatType)
         Assert.True(d.ContainsControlStripType("cs_ExcelTopic"))
         Assert.False(Connect.bool_DefaultPainterLoaded)
+        ' Each property arrives once, and a formula's output only with its formula.
+        Assert.All({b, d}, Sub(t) Assert.Equal(2, t.Formulas.Count))
+        Assert.All({b, d}, Sub(t) Assert.Equal(4, t.DataContainer.CustomProperties.CustomPropertyCollection.Cast(Of CustomProperty).Count(Function(p) p.CustomPropertyName <> "X (xls)")))
+        ' Smart Fill: the rules copied from E reach B; a later copy from D, which has none, loads nothing.
+        Sel(doc, "E")
+        Click("cmd_CondFormatCopy")
+        Sel(doc, "B")
+        Click("cmd_MapPropertyPainterDefault")
+        Assert.Contains("ConditionalRules", b.Xml)
+        Sel(doc, "D")
+        Click("cmd_CondFormatCopy")
+        Assert.False(Connect.bool_ConditionalLoaded)
     End Sub
 
     <Fact>

@@ -155,8 +155,9 @@ Public Class F_TopicTrackerLERefresh
 
                 If bool_TrackSubTopics = False Then
                     ' When subtopics are not tracked, the copied subtopics are removed so only the
-                    ' topic itself mirrors its source.
-                    For Each objSourceSubTopic As Topic In arrItem.AllSubTopics
+                    ' topic itself mirrors its source. They are listed first, because each Delete
+                    ' shrinks the collection.
+                    For Each objSourceSubTopic As Topic In arrItem.AllSubTopics.Cast(Of Topic).ToList()
                         objSourceSubTopic.Delete()
                     Next
                 End If
