@@ -215,48 +215,45 @@ Module m_Main
                             If ary_Formulas.Count > 0 Then
                                 ' The property is added once, and only when no copied formula
                                 ' writes it as its output.
-                                For Each f As Formula In ary_Formulas
-                                    If ary_Formulas.Cast(Of Formula).All(Function(x) x.OutputProperty.CustomPropertyName <> mp.CustomPropertyName) Then
-                                        ' The property is created with its Uri, name and format
-                                        ' type first. The type-specific settings below apply only
-                                        ' after the type exists.
-                                        Dim d = oTopic.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(mp.Uri, mp.CustomPropertyName, mp.CustomPropertyFormat.FormatType)
-                                        Select Case d.CustomPropertyFormat.FormatType
-                                            Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeInteger
-                                                d.CustomPropertyFormat.MaximumIntegerLimit = mp.CustomPropertyFormat.MaximumIntegerLimit
-                                                d.CustomPropertyFormat.MinimumIntegerLimit = mp.CustomPropertyFormat.MinimumIntegerLimit
-                                            Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypePercentage
-                                                d.CustomPropertyFormat.DecimalPlaces = mp.CustomPropertyFormat.DecimalPlaces
-                                            Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeCurrency
-                                                d.CustomPropertyFormat.CurrencySymbol = mp.CustomPropertyFormat.CurrencySymbol
-                                                d.CustomPropertyFormat.DecimalPlaces = mp.CustomPropertyFormat.DecimalPlaces
-                                                d.CustomPropertyFormat.NegativeCurrencyRepresentation = mp.CustomPropertyFormat.NegativeCurrencyRepresentation
-                                                d.CustomPropertyFormat.PositiveCurrencyRepresentation = mp.CustomPropertyFormat.PositiveCurrencyRepresentation
-                                            Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeText
-                                                ' Text properties are given a fixed maximum length
-                                                ' of 256 rather than the source's limit.
-                                                d.CustomPropertyFormat.MaximumTextLength = 256
-                                            Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeList
-                                                ' Copies list options in order. For example, with 3
-                                                ' options m_int1 is 4 and the indexes read are 4-3,
-                                                ' 4-2 and 4-1, that is 1, 2 and 3. This treats
-                                                ' GetListOption as 1-based.
-                                                Dim m_int0 As Integer = mp.CustomPropertyFormat.GetListOptionCount
-                                                Dim m_int1 As Integer = m_int0 + 1
-                                                Do While m_int0 > 0
-                                                    d.CustomPropertyFormat.AddListOption(mp.CustomPropertyFormat.GetListOption(m_int1 - m_int0))
-                                                    m_int0 = m_int0 - 1
-                                                Loop
-                                            Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeFileOrFolderLink
-                                            Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeReal
-                                        End Select
-                                        ' Values are copied only when SettCopyPropertyValues is
-                                        ' on. Otherwise the property arrives empty with its
-                                        ' format.
-                                        If My.Settings.SettCopyPropertyValues = True Then d.Value = mp.Value
-                                        Exit For
-                                    End If
-                                Next
+                                If ary_Formulas.Cast(Of Formula).All(Function(x) x.OutputProperty.CustomPropertyName <> mp.CustomPropertyName) Then
+                                    ' The property is created with its Uri, name and format
+                                    ' type first. The type-specific settings below apply only
+                                    ' after the type exists.
+                                    Dim d = oTopic.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(mp.Uri, mp.CustomPropertyName, mp.CustomPropertyFormat.FormatType)
+                                    Select Case d.CustomPropertyFormat.FormatType
+                                        Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeInteger
+                                            d.CustomPropertyFormat.MaximumIntegerLimit = mp.CustomPropertyFormat.MaximumIntegerLimit
+                                            d.CustomPropertyFormat.MinimumIntegerLimit = mp.CustomPropertyFormat.MinimumIntegerLimit
+                                        Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypePercentage
+                                            d.CustomPropertyFormat.DecimalPlaces = mp.CustomPropertyFormat.DecimalPlaces
+                                        Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeCurrency
+                                            d.CustomPropertyFormat.CurrencySymbol = mp.CustomPropertyFormat.CurrencySymbol
+                                            d.CustomPropertyFormat.DecimalPlaces = mp.CustomPropertyFormat.DecimalPlaces
+                                            d.CustomPropertyFormat.NegativeCurrencyRepresentation = mp.CustomPropertyFormat.NegativeCurrencyRepresentation
+                                            d.CustomPropertyFormat.PositiveCurrencyRepresentation = mp.CustomPropertyFormat.PositiveCurrencyRepresentation
+                                        Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeText
+                                            ' Text properties are given a fixed maximum length
+                                            ' of 256 rather than the source's limit.
+                                            d.CustomPropertyFormat.MaximumTextLength = 256
+                                        Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeList
+                                            ' Copies list options in order. For example, with 3
+                                            ' options m_int1 is 4 and the indexes read are 4-3,
+                                            ' 4-2 and 4-1, that is 1, 2 and 3. This treats
+                                            ' GetListOption as 1-based.
+                                            Dim m_int0 As Integer = mp.CustomPropertyFormat.GetListOptionCount
+                                            Dim m_int1 As Integer = m_int0 + 1
+                                            Do While m_int0 > 0
+                                                d.CustomPropertyFormat.AddListOption(mp.CustomPropertyFormat.GetListOption(m_int1 - m_int0))
+                                                m_int0 = m_int0 - 1
+                                            Loop
+                                        Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeFileOrFolderLink
+                                        Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeReal
+                                    End Select
+                                    ' Values are copied only when SettCopyPropertyValues is
+                                    ' on. Otherwise the property arrives empty with its
+                                    ' format.
+                                    If My.Settings.SettCopyPropertyValues = True Then d.Value = mp.Value
+                                End If
                             Else
                                 Dim d = oTopic.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(mp.Uri, mp.CustomPropertyName, mp.CustomPropertyFormat.FormatType)
                                 Select Case d.CustomPropertyFormat.FormatType
@@ -384,36 +381,33 @@ Module m_Main
                 For Each p As CustomProperty In ary_Properties
                     'Add the custom property with its format and text/value
                     If ary_Formulas.Count > 0 Then
-                        For Each f As Formula In ary_Formulas
-                            If ary_Formulas.Cast(Of Formula).All(Function(x) x.OutputProperty.CustomPropertyName <> p.CustomPropertyName) Then
-                                Dim d = oTopic.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(p.Uri, p.CustomPropertyName, p.CustomPropertyFormat.FormatType)
-                                Select Case d.CustomPropertyFormat.FormatType
-                                    Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeInteger
-                                        d.CustomPropertyFormat.MaximumIntegerLimit = p.CustomPropertyFormat.MaximumIntegerLimit
-                                        d.CustomPropertyFormat.MinimumIntegerLimit = p.CustomPropertyFormat.MinimumIntegerLimit
-                                    Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypePercentage
-                                        d.CustomPropertyFormat.DecimalPlaces = p.CustomPropertyFormat.DecimalPlaces
-                                    Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeCurrency
-                                        d.CustomPropertyFormat.CurrencySymbol = p.CustomPropertyFormat.CurrencySymbol
-                                        d.CustomPropertyFormat.DecimalPlaces = p.CustomPropertyFormat.DecimalPlaces
-                                        d.CustomPropertyFormat.NegativeCurrencyRepresentation = p.CustomPropertyFormat.NegativeCurrencyRepresentation
-                                        d.CustomPropertyFormat.PositiveCurrencyRepresentation = p.CustomPropertyFormat.PositiveCurrencyRepresentation
-                                    Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeText
-                                        d.CustomPropertyFormat.MaximumTextLength = 256
-                                    Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeList
-                                        Dim m_int0 As Integer = p.CustomPropertyFormat.GetListOptionCount
-                                        Dim m_int1 As Integer = m_int0 + 1
-                                        Do While m_int0 > 0
-                                            d.CustomPropertyFormat.AddListOption(p.CustomPropertyFormat.GetListOption(m_int1 - m_int0))
-                                            m_int0 = m_int0 - 1
-                                        Loop
-                                    Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeFileOrFolderLink
-                                    Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeReal
-                                End Select
-                                If My.Settings.SettCopyPropertyValues = True Then d.Value = p.Value
-                                Exit For
-                            End If
-                        Next
+                        If ary_Formulas.Cast(Of Formula).All(Function(x) x.OutputProperty.CustomPropertyName <> p.CustomPropertyName) Then
+                            Dim d = oTopic.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(p.Uri, p.CustomPropertyName, p.CustomPropertyFormat.FormatType)
+                            Select Case d.CustomPropertyFormat.FormatType
+                                Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeInteger
+                                    d.CustomPropertyFormat.MaximumIntegerLimit = p.CustomPropertyFormat.MaximumIntegerLimit
+                                    d.CustomPropertyFormat.MinimumIntegerLimit = p.CustomPropertyFormat.MinimumIntegerLimit
+                                Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypePercentage
+                                    d.CustomPropertyFormat.DecimalPlaces = p.CustomPropertyFormat.DecimalPlaces
+                                Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeCurrency
+                                    d.CustomPropertyFormat.CurrencySymbol = p.CustomPropertyFormat.CurrencySymbol
+                                    d.CustomPropertyFormat.DecimalPlaces = p.CustomPropertyFormat.DecimalPlaces
+                                    d.CustomPropertyFormat.NegativeCurrencyRepresentation = p.CustomPropertyFormat.NegativeCurrencyRepresentation
+                                    d.CustomPropertyFormat.PositiveCurrencyRepresentation = p.CustomPropertyFormat.PositiveCurrencyRepresentation
+                                Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeText
+                                    d.CustomPropertyFormat.MaximumTextLength = 256
+                                Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeList
+                                    Dim m_int0 As Integer = p.CustomPropertyFormat.GetListOptionCount
+                                    Dim m_int1 As Integer = m_int0 + 1
+                                    Do While m_int0 > 0
+                                        d.CustomPropertyFormat.AddListOption(p.CustomPropertyFormat.GetListOption(m_int1 - m_int0))
+                                        m_int0 = m_int0 - 1
+                                    Loop
+                                Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeFileOrFolderLink
+                                Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeReal
+                            End Select
+                            If My.Settings.SettCopyPropertyValues = True Then d.Value = p.Value
+                        End If
                     Else
                         Dim d = oTopic.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(p.Uri, p.CustomPropertyName, p.CustomPropertyFormat.FormatType)
                         Select Case d.CustomPropertyFormat.FormatType
@@ -530,36 +524,33 @@ Module m_Main
             For Each p As CustomProperty In ary_Properties
                 'Add the custom property with its format and text/value
                 If ary_Formulas.Count > 0 Then
-                    For Each f As Formula In ary_Formulas
-                        If ary_Formulas.Cast(Of Formula).All(Function(x) x.OutputProperty.CustomPropertyName <> p.CustomPropertyName) Then
-                            Dim d = oTopic.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(p.Uri, p.CustomPropertyName, p.CustomPropertyFormat.FormatType)
-                            Select Case d.CustomPropertyFormat.FormatType
-                                Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeInteger
-                                    d.CustomPropertyFormat.MaximumIntegerLimit = p.CustomPropertyFormat.MaximumIntegerLimit
-                                    d.CustomPropertyFormat.MinimumIntegerLimit = p.CustomPropertyFormat.MinimumIntegerLimit
-                                Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypePercentage
-                                    d.CustomPropertyFormat.DecimalPlaces = p.CustomPropertyFormat.DecimalPlaces
-                                Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeCurrency
-                                    d.CustomPropertyFormat.CurrencySymbol = p.CustomPropertyFormat.CurrencySymbol
-                                    d.CustomPropertyFormat.DecimalPlaces = p.CustomPropertyFormat.DecimalPlaces
-                                    d.CustomPropertyFormat.NegativeCurrencyRepresentation = p.CustomPropertyFormat.NegativeCurrencyRepresentation
-                                    d.CustomPropertyFormat.PositiveCurrencyRepresentation = p.CustomPropertyFormat.PositiveCurrencyRepresentation
-                                Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeText
-                                    d.CustomPropertyFormat.MaximumTextLength = 256
-                                Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeList
-                                    Dim m_int0 As Integer = p.CustomPropertyFormat.GetListOptionCount
-                                    Dim m_int1 As Integer = m_int0 + 1
-                                    Do While m_int0 > 0
-                                        d.CustomPropertyFormat.AddListOption(p.CustomPropertyFormat.GetListOption(m_int1 - m_int0))
-                                        m_int0 = m_int0 - 1
-                                    Loop
-                                Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeFileOrFolderLink
-                                Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeReal
-                            End Select
-                            If My.Settings.SettCopyPropertyValues = True Then d.Value = p.Value
-                            Exit For
-                        End If
-                    Next
+                    If ary_Formulas.Cast(Of Formula).All(Function(x) x.OutputProperty.CustomPropertyName <> p.CustomPropertyName) Then
+                        Dim d = oTopic.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(p.Uri, p.CustomPropertyName, p.CustomPropertyFormat.FormatType)
+                        Select Case d.CustomPropertyFormat.FormatType
+                            Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeInteger
+                                d.CustomPropertyFormat.MaximumIntegerLimit = p.CustomPropertyFormat.MaximumIntegerLimit
+                                d.CustomPropertyFormat.MinimumIntegerLimit = p.CustomPropertyFormat.MinimumIntegerLimit
+                            Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypePercentage
+                                d.CustomPropertyFormat.DecimalPlaces = p.CustomPropertyFormat.DecimalPlaces
+                            Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeCurrency
+                                d.CustomPropertyFormat.CurrencySymbol = p.CustomPropertyFormat.CurrencySymbol
+                                d.CustomPropertyFormat.DecimalPlaces = p.CustomPropertyFormat.DecimalPlaces
+                                d.CustomPropertyFormat.NegativeCurrencyRepresentation = p.CustomPropertyFormat.NegativeCurrencyRepresentation
+                                d.CustomPropertyFormat.PositiveCurrencyRepresentation = p.CustomPropertyFormat.PositiveCurrencyRepresentation
+                            Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeText
+                                d.CustomPropertyFormat.MaximumTextLength = 256
+                            Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeList
+                                Dim m_int0 As Integer = p.CustomPropertyFormat.GetListOptionCount
+                                Dim m_int1 As Integer = m_int0 + 1
+                                Do While m_int0 > 0
+                                    d.CustomPropertyFormat.AddListOption(p.CustomPropertyFormat.GetListOption(m_int1 - m_int0))
+                                    m_int0 = m_int0 - 1
+                                Loop
+                            Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeFileOrFolderLink
+                            Case MmCustomPropertyFormatType.mmCustomPropertyFormatTypeReal
+                        End Select
+                        If My.Settings.SettCopyPropertyValues = True Then d.Value = p.Value
+                    End If
                 Else
                     Dim d = oTopic.DataContainer.CustomProperties.CustomPropertyCollection.AddCustomProperty(p.Uri, p.CustomPropertyName, p.CustomPropertyFormat.FormatType)
                     Select Case d.CustomPropertyFormat.FormatType
